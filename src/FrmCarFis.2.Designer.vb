@@ -1,0 +1,56 @@
+Partial Class FrmCarFis
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents BarManager1 As DevExpress.XtraBars.BarManager
+    Friend WithEvents Bar1 As DevExpress.XtraBars.Bar
+    Friend WithEvents btnKaydet As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnKaydetYeni As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnSil As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnYazdir As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnListe As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarSubItem1 As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents btnKapat As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents BarButtonItem6 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnYeni As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnYeniCari As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnSeciliCari As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents XtraTabControl1 As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents tabFisBilgileri As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents lblOzkod3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblOzkod2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblOzkod1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblkarcarunvan As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblkarcarkod As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblcarunvan As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblcarkod As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents tabEkBilgiler As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents tabDuzenleme As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents tabDovizDegerleri As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents tabBaglanti As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents StandaloneBarDockControl1 As DevExpress.XtraBars.StandaloneBarDockControl
+    Friend WithEvents BarDockControl3 As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents BarManager2 As DevExpress.XtraBars.BarManager
+    Friend WithEvents btnSatirEkle As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnSatirSil As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarDockControl1 As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents BarDockControl2 As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents BarDockControl4 As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents btnOtoGenislik As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnKopyala As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnYukari As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnAsagi As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnDisardanAl As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents Bar3 As DevExpress.XtraBars.Bar
+    Friend WithEvents btnYapistir As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnKolonSecimi As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnDisaVer As DevExpress.XtraBars.BarButtonItem
+End Class

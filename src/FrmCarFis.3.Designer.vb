@@ -1,0 +1,54 @@
+Partial Class FrmCarFis
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents GridControl1 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridViewCariFisKalem As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents colCARHARCARKOD As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCARHARCARUNVAN As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCARHARCARKARSIKOD As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCARHARCARKARSIUNVAN As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCARHARISTIPNO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCARHARISTIPKOD As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCARHAREVRAKNO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCARHARACIKLAMA As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCARHARTUTAR As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCARHARDOVKOD As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCARHARDOVTUR As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCARHARDOVTUTAR As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCARHARVADETAR As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCARHARVALORTAR As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCARHAROZKOD As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCARHARCSKENDI As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCARHARODENDI As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCARHARACIKLAMA1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCARHARACIKLAMA2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCARHARACIKLAMA3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCARHARMUHKOD As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCARHARMASMER As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCARHARIADEFLAG As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCARHARKDVVADESI As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCARHARKDVTUTAR As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCARHARALACAK As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents txtcarfisisykod As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtcarfismasmer As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl20 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl19 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtcarfisaciklama3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtcarfisaciklama2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtcarfisaciklama1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblacik3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblacik2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblacik1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtcarfisonaykod As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtcarfisonaytar As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents txtcarfisonaynot As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtcarfiskontkod As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtcarfiskonttar As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents txtcarfiskontnot As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtcarfishaznot As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtcarfishaztar As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents txtcarfishazkod As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl23 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl22 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl21 As DevExpress.XtraEditors.LabelControl
+End Class

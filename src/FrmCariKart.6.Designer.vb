@@ -1,0 +1,56 @@
+Partial Class FrmCariKart
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents GridColumn96 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn97 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents btnTeknikNotDisaVer As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents StandaloneBarDockControl2 As DevExpress.XtraBars.StandaloneBarDockControl
+    Friend WithEvents BarButtonItem1 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents Bar4 As DevExpress.XtraBars.Bar
+    Friend WithEvents btnAlisSiparisiAcma As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnSiparisDuzenle As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnSiparisDisaVer As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents Bar3 As DevExpress.XtraBars.Bar
+    Friend WithEvents StandaloneBarDockControl3 As DevExpress.XtraBars.StandaloneBarDockControl
+    Friend WithEvents Bar7 As DevExpress.XtraBars.Bar
+    Friend WithEvents BarButtonItem2 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents Bar8 As DevExpress.XtraBars.Bar
+    Friend WithEvents BarButtonItem4 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem3 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents Bar6 As DevExpress.XtraBars.Bar
+    Friend WithEvents Bar9 As DevExpress.XtraBars.Bar
+    Friend WithEvents btnAktiviteYeni As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnAktiviteDuzenle As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnAktiviteDisaVer As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarSubItem4 As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents btnSatisSiparisiAcma As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnAktiviteYenile As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnNitelikliHaleGetir As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents txtteslimat As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents comboUlke As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents comboIl As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents comboIlce As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents BarHeaderItem1 As DevExpress.XtraBars.BarHeaderItem
+    Friend WithEvents Bar10 As DevExpress.XtraBars.Bar
+    Friend WithEvents btnAdresDisaVer As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents StandaloneBarDockControl4 As DevExpress.XtraBars.StandaloneBarDockControl
+    Friend WithEvents btnSiparisYenile As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents StandaloneBarDockControl5 As DevExpress.XtraBars.StandaloneBarDockControl
+    Friend WithEvents GroupControl12 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GroupControl13 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents Bar11 As DevExpress.XtraBars.Bar
+    Friend WithEvents secKullanici As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+    Friend WithEvents StandaloneBarDockControl1 As DevExpress.XtraBars.StandaloneBarDockControl
+    Friend WithEvents Bar12 As DevExpress.XtraBars.Bar
+    Friend WithEvents BarSubItem2 As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents btnYeniCariFis As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnYeniCariFatura As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents GroupControl14 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents btnHareketDuzenle As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnHareketYenile As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnHareketDisaVer As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents GroupControl15 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents BarDockControl7 As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents BarManager3 As DevExpress.XtraBars.BarManager
+End Class

@@ -1,0 +1,54 @@
+Partial Class FrmCariKart
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents BarManager2 As DevExpress.XtraBars.BarManager
+    Friend WithEvents Bar5 As DevExpress.XtraBars.Bar
+    Friend WithEvents btnKaydet As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnKaydetYeni As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnYeni As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnSil As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnList As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem7 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnKayitBilgisi As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnKapat As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarDockControl1 As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents BarDockControl2 As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents BarDockControl3 As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents BarDockControl4 As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents Label8 As Windows.Forms.Label
+    Friend WithEvents Label6 As Windows.Forms.Label
+    Friend WithEvents txtsatozkod5 As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtcarsektorgrupkodu As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtsatozkod4 As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtsatozkod2 As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtcarbolgegrupkodu As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtsatozkod3 As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtdurum As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtsatozkod1 As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents Label9 As Windows.Forms.Label
+    Friend WithEvents Label10 As Windows.Forms.Label
+    Friend WithEvents txtsatasgrupkodu As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtcargrup As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl17 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl18 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblozkod5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblozkod4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblozkod2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblozkod3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblozkod1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents GroupBox3 As Windows.Forms.GroupBox
+    Friend WithEvents txtcaryazisma As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents lblSevk As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblFatura As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl12 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtpotcalflag As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents chksatkaraliste As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LabelControl25 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl26 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl24 As DevExpress.XtraEditors.LabelControl
+End Class

@@ -1,0 +1,4 @@
+Partial Class UnvanDegisikligiPenceresi
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,51 @@
+Partial Class FrmCarFis
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents txtcarfiskartdovtop As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl28 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl27 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtcarfisdovtar As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents txtcarfisdovkod As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtcarfisdovtur As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl26 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl25 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl24 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtcarfissevno As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtcarfistrntar As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtcarfistrnrefno As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtcarfistrntipi As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LabelControl35 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl34 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl33 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtcarfiskaynak As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LabelControl32 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblKarsiRefTxt As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl30 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl29 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtcarfisozkod1 As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtcarfisozkod2 As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtcarfisozkod3 As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtcarfistar As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents txtcarfisevrakno2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtcarfisevrakno3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtcarfiscarkod As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtcarfiscarunvan As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtcarfiscarkarsikod As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtcarfiscarkarsiunvan As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents GroupControl2 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents carisec As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents seckarsicar As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents secislemtip As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+    Friend WithEvents secdovkod As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents secdovtur As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents secozkod As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents secodendi As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents secmuhkod As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents secmasmer As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents RepositoryItemCheckEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents RepositoryItemCalcEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnKayitBilgisi As DevExpress.XtraBars.BarButtonItem
+End Class
