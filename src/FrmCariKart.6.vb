@@ -98,7 +98,7 @@ ON TEKAKTKOD=SS.TEKAKTILGKOD AND TEKAKTSIRANO=SS.TEKAKTILGSIRANO WHERE TEKAKTMOD
             ' When KULACIKLAMA1 is "1", the value "%" makes the LIKE match every sales code, so
             ' the user sees everyone's activities. Otherwise LIKE compares with the user's own
             ' code and has no wildcard. A Nothing code becomes "".
-            cmd.Parameters.AddWithValue("@KULKOD", If(KulInfo.KULACIKLAMA1 = "1", "%", If(KulKod, "")))
+            cmd.Parameters.AddWithValue("@KULKOD", If(KulInfo.KULACIKLAMA1 = "1", "%", CStr(KulKod)))
             ' The department match only applies when GDepartmanAktiviteGor equals 1. Otherwise the
             ' TKULDETAY subquery returns no row and that branch never matches.
             cmd.Parameters.AddWithValue("@KULDEPARTMAN", If(KulDepartman, ""))

@@ -68,7 +68,6 @@ Partial Public Class FrmCariKart
         End Try
     End Sub
 
-    Public Property MUHKONTSTR As String
 
     Private Sub txtdurum_EditValueChanged(sender As Object, e As EventArgs) Handles txtdurum.EditValueChanged
         Try
@@ -229,7 +228,7 @@ Partial Public Class FrmCariKart
                         Komut.Parameters.AddWithValue("@RESIM", veri)
                         Komut.Parameters.AddWithValue("@DOKUZANTI", exx)
                         Komut.Parameters.AddWithValue("@DOKADI", fileinf.Name.ToString.Trim)
-                        Komut.Parameters.AddWithValue("@DOKEKLEYEN", If(KulKod, ""))
+                        Komut.Parameters.AddWithValue("@DOKEKLEYEN", CStr(KulKod))
                         ' A text timestamp in yyyyMMdd HH:mm:ss form, so values sort in time order
                         ' as plain strings.
                         Komut.Parameters.AddWithValue("@DOKTARIH", Now.ToString("yyyyMMdd HH:mm:ss"))

@@ -68,7 +68,7 @@ Partial Public Class FrmRprCarEkstre
     Dim Msg As New Obredex.Editors.Messages(Islemler.ApplicationName)
     Dim con As New Obredex.Convert
     Dim Kisit As New Obredex.Kisit.Controls(Islemler.KulInfo.KULKISITKOD, Islemler.Command)
-    Dim Bekle As Boolean = False
+    Public Bekle As Boolean = False
 
     Public Sub FrmRprCarEkstre_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 

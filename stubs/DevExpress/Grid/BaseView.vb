@@ -1,0 +1,318 @@
+' Stand-in for the DevExpress WinForms grid: the base views and their event args (DevExpress.XtraGrid.Views.Base, .Drawing).
+Imports System.ComponentModel
+Imports System.IO
+Imports DevExpress.Utils
+Imports DevExpress.XtraGrid.Columns
+
+Namespace DevExpress.XtraGrid.Views.Base
+
+    ''' <summary>A view of a GridControl; the control draws its MainView.</summary>
+    Public MustInherit Class BaseView
+        Inherits Component
+        Implements ISupportInitialize
+
+        Private _gridControl As GridControl
+        Private _initCount As Integer
+
+        Public Property Name As String = ""
+        Public Property Tag As Object
+        Public Property ViewCaption As String = ""
+        Public Property ViewCaptionHeight As Integer = -1
+
+        Public Event DoubleClick As EventHandler
+        Public Event Click As EventHandler
+        Public Event KeyDown As KeyEventHandler
+        Public Event KeyPress As KeyPressEventHandler
+
+        Public Property GridControl As GridControl
+            Get
+                Return _gridControl
+            End Get
+            Set(value As GridControl)
+                If value Is _gridControl Then Return
+                _gridControl = value
+                If value IsNot Nothing AndAlso value.MainView Is Me Then Attach()
+            End Set
+        End Property
+
+        ''' <summary>True between BeginInit and EndInit of the view or of its control.</summary>
+        Protected ReadOnly Property IsInitializing As Boolean
+            Get
+                Return _initCount > 0 OrElse (_gridControl IsNot Nothing AndAlso _gridControl.IsInitializing)
+            End Get
+        End Property
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            _initCount += 1
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+            _initCount -= 1
+            If _initCount = 0 AndAlso _gridControl IsNot Nothing AndAlso _gridControl.MainView Is Me Then Attach()
+        End Sub
+
+        Public Sub BeginUpdate()
+            BeginInit()
+        End Sub
+
+        Public Sub EndUpdate()
+            EndInit()
+        End Sub
+
+        Public Function Focus() As Boolean
+            If _gridControl Is Nothing Then Return False
+            Return _gridControl.Focus()
+        End Function
+
+        Public ReadOnly Property IsFocusedView As Boolean
+            Get
+                Return _gridControl IsNot Nothing AndAlso _gridControl.MainView Is Me
+            End Get
+        End Property
+
+        ''' <summary>Binds the view to its control's drawing surface and data (called when it becomes the MainView).</summary>
+        Friend Overridable Sub Attach()
+        End Sub
+
+        Friend Overridable Sub Detach()
+        End Sub
+
+        Protected Friend Overridable Sub OnDataSourceChanged()
+        End Sub
+
+        Public Overridable Sub RefreshData()
+        End Sub
+
+        Public Overridable Sub LayoutChanged()
+        End Sub
+
+        Public Overridable Sub SaveLayoutToStream(stream As Stream)
+        End Sub
+
+        Public Overridable Sub RestoreLayoutFromStream(stream As Stream)
+        End Sub
+
+        Public Sub SaveLayoutToXml(xmlFile As String)
+            Using fs As New FileStream(xmlFile, FileMode.Create, FileAccess.Write)
+                SaveLayoutToStream(fs)
+            End Using
+        End Sub
+
+        Public Sub RestoreLayoutFromXml(xmlFile As String)
+            If Not File.Exists(xmlFile) Then Return
+            Using fs As New FileStream(xmlFile, FileMode.Open, FileAccess.Read)
+                RestoreLayoutFromStream(fs)
+            End Using
+        End Sub
+
+        Protected Sub RaiseDoubleClick(e As EventArgs)
+            RaiseEvent DoubleClick(Me, e)
+        End Sub
+
+        Protected Sub RaiseClick(e As EventArgs)
+            RaiseEvent Click(Me, e)
+        End Sub
+
+        Protected Sub RaiseKeyDown(e As KeyEventArgs)
+            RaiseEvent KeyDown(Me, e)
+        End Sub
+
+        Protected Sub RaiseKeyPress(e As KeyPressEventArgs)
+            RaiseEvent KeyPress(Me, e)
+        End Sub
+    End Class
+
+    ''' <summary>A view made of columns; GridView does the work.</summary>
+    Public MustInherit Class ColumnView
+        Inherits BaseView
+
+        Public Sub New()
+            Columns = New GridColumnCollection(Me)
+            SortInfo = New GridColumnSortInfoCollection(Me)
+        End Sub
+
+        Public ReadOnly Property Columns As GridColumnCollection
+        Public ReadOnly Property SortInfo As GridColumnSortInfoCollection
+
+        Public MustOverride ReadOnly Property VisibleColumns As List(Of GridColumn)
+        Friend MustOverride Sub OnColumnChanged(column As GridColumn, layout As Boolean)
+        Friend MustOverride Sub OnSortChanged()
+        Friend MustOverride Function GetSortOrder(column As GridColumn) As DevExpress.Data.ColumnSortOrder
+        Friend MustOverride Sub SetSortOrder(column As GridColumn, order As DevExpress.Data.ColumnSortOrder)
+        Friend MustOverride Sub BestFitColumn(column As GridColumn)
+    End Class
+
+    Public Class CellValueChangedEventArgs
+        Inherits EventArgs
+
+        Public Sub New(rowHandle As Integer, column As GridColumn, value As Object)
+            Me.RowHandle = rowHandle
+            Me.Column = column
+            Me.Value = value
+        End Sub
+
+        Public ReadOnly Property RowHandle As Integer
+        Public ReadOnly Property Column As GridColumn
+        Public ReadOnly Property Value As Object
+    End Class
+
+    Public Delegate Sub CellValueChangedEventHandler(sender As Object, e As CellValueChangedEventArgs)
+
+    Public Class CustomColumnDisplayTextEventArgs
+        Inherits EventArgs
+
+        Public Sub New(column As GridColumn, value As Object, displayText As String, listSourceRowIndex As Integer)
+            Me.Column = column
+            Me.Value = value
+            Me.DisplayText = displayText
+            Me.ListSourceRowIndex = listSourceRowIndex
+        End Sub
+
+        Public ReadOnly Property Column As GridColumn
+        Public ReadOnly Property Value As Object
+        Public Property DisplayText As String
+        Public ReadOnly Property ListSourceRowIndex As Integer
+        Public ReadOnly Property IsForGroupRow As Boolean
+    End Class
+
+    Public Delegate Sub CustomColumnDisplayTextEventHandler(sender As Object, e As CustomColumnDisplayTextEventArgs)
+
+    Public Class FocusedRowChangedEventArgs
+        Inherits EventArgs
+
+        Public Sub New(prevFocusedRowHandle As Integer, focusedRowHandle As Integer)
+            Me.PrevFocusedRowHandle = prevFocusedRowHandle
+            Me.FocusedRowHandle = focusedRowHandle
+        End Sub
+
+        Public ReadOnly Property PrevFocusedRowHandle As Integer
+        Public ReadOnly Property FocusedRowHandle As Integer
+    End Class
+
+    Public Delegate Sub FocusedRowChangedEventHandler(sender As Object, e As FocusedRowChangedEventArgs)
+
+    Public Class FocusedRowObjectChangedEventArgs
+        Inherits EventArgs
+
+        Public Sub New(rowHandle As Integer, row As Object)
+            Me.RowHandle = rowHandle
+            Me.Row = row
+        End Sub
+
+        Public ReadOnly Property RowHandle As Integer
+        Public ReadOnly Property Row As Object
+    End Class
+
+    Public Delegate Sub FocusedRowObjectChangedEventHandler(sender As Object, e As FocusedRowObjectChangedEventArgs)
+
+    Public Class FocusedColumnChangedEventArgs
+        Inherits EventArgs
+
+        Public Sub New(prevFocusedColumn As GridColumn, focusedColumn As GridColumn)
+            Me.PrevFocusedColumn = prevFocusedColumn
+            Me.FocusedColumn = focusedColumn
+        End Sub
+
+        Public ReadOnly Property PrevFocusedColumn As GridColumn
+        Public ReadOnly Property FocusedColumn As GridColumn
+    End Class
+
+    Public Delegate Sub FocusedColumnChangedEventHandler(sender As Object, e As FocusedColumnChangedEventArgs)
+
+    Public Class InitNewRowEventArgs
+        Inherits EventArgs
+
+        Public Sub New(rowHandle As Integer)
+            Me.RowHandle = rowHandle
+        End Sub
+
+        Public ReadOnly Property RowHandle As Integer
+    End Class
+
+    Public Delegate Sub InitNewRowEventHandler(sender As Object, e As InitNewRowEventArgs)
+
+    ''' <summary>Drawing of a grid part: a handler may draw it itself (Handled) or draw the default first (DefaultDraw).</summary>
+    Public Class CustomDrawEventArgs
+        Inherits EventArgs
+
+        Private ReadOnly _defaultDraw As Action
+
+        Public Sub New(graphics As Graphics, bounds As Rectangle, appearance As AppearanceObject, defaultDraw As Action)
+            Me.Graphics = graphics
+            Me.Bounds = bounds
+            Me.Appearance = appearance
+            Cache = New DevExpress.XtraGrid.Drawing.GraphicsCache(graphics)
+            _defaultDraw = defaultDraw
+        End Sub
+
+        Public ReadOnly Property Graphics As Graphics
+        Public ReadOnly Property Cache As DevExpress.XtraGrid.Drawing.GraphicsCache
+        Public ReadOnly Property Bounds As Rectangle
+        Public ReadOnly Property Appearance As AppearanceObject
+        Public Property Handled As Boolean
+
+        ''' <summary>Draws the part as it would be drawn without the handler, and marks it handled.</summary>
+        Public Sub DefaultDraw()
+            If _defaultDraw IsNot Nothing Then _defaultDraw()
+            Handled = True
+        End Sub
+    End Class
+
+    Public Class RowCellCustomDrawEventArgs
+        Inherits CustomDrawEventArgs
+
+        Public Sub New(graphics As Graphics, bounds As Rectangle, appearance As AppearanceObject, defaultDraw As Action,
+                       rowHandle As Integer, column As GridColumn, cellValue As Object, displayText As String)
+            MyBase.New(graphics, bounds, appearance, defaultDraw)
+            Me.RowHandle = rowHandle
+            Me.Column = column
+            Me.CellValue = cellValue
+            Me.DisplayText = displayText
+        End Sub
+
+        Public ReadOnly Property RowHandle As Integer
+        Public ReadOnly Property Column As GridColumn
+        Public ReadOnly Property CellValue As Object
+        Public Property DisplayText As String
+    End Class
+
+    Public Delegate Sub RowCellCustomDrawEventHandler(sender As Object, e As RowCellCustomDrawEventArgs)
+
+End Namespace
+
+Namespace DevExpress.XtraGrid.Drawing
+
+    ''' <summary>Drawing helpers over the Graphics of a custom-draw event.</summary>
+    Public Class GraphicsCache
+        Public Sub New(graphics As Graphics)
+            Me.Graphics = graphics
+        End Sub
+
+        Public ReadOnly Property Graphics As Graphics
+
+        Public Sub DrawImage(image As Image, location As Point)
+            If image IsNot Nothing Then Graphics.DrawImage(image, New Rectangle(location, image.Size))
+        End Sub
+
+        Public Sub DrawImage(image As Image, bounds As Rectangle)
+            If image IsNot Nothing Then Graphics.DrawImage(image, bounds)
+        End Sub
+
+        Public Sub DrawString(text As String, font As Font, brush As Brush, bounds As Rectangle)
+            Graphics.DrawString(text, font, brush, bounds)
+        End Sub
+
+        Public Sub FillRectangle(brush As Brush, bounds As Rectangle)
+            Graphics.FillRectangle(brush, bounds)
+        End Sub
+    End Class
+
+    ''' <summary>What the row indicator cell shows.</summary>
+    Public Class IndicatorObjectInfoArgs
+        Public Property DisplayText As String
+        Public Property IsRowIndicator As Boolean = True
+        Public Property ImageIndex As Integer = -1
+        Public Property Bounds As Rectangle
+    End Class
+
+End Namespace
