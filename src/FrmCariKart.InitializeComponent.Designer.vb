@@ -876,154 +876,154 @@ Partial Class FrmCariKart
         Me.GroupControl2.Dock = System.Windows.Forms.DockStyle.Top
         Me.GroupControl2.Location = New System.Drawing.Point(0, 0)
         Me.GroupControl2.Name = "GroupControl2"
-        Me.GroupControl2.Size = New System.Drawing.Size(1280, 140)
+        Me.GroupControl2.Size = New System.Drawing.Size(1080, 140)
         Me.GroupControl2.Text = "Cari Bilgileri"
         '
         'LabelControl1
         '
         Me.LabelControl1.Location = New System.Drawing.Point(10, 33)
         Me.LabelControl1.Name = "LabelControl1"
-        Me.LabelControl1.Size = New System.Drawing.Size(104, 13)
+        Me.LabelControl1.Size = New System.Drawing.Size(94, 13)
         Me.LabelControl1.Text = "Cari Kodu"
         '
         'txtsatkod
         '
-        Me.txtsatkod.Location = New System.Drawing.Point(120, 30)
+        Me.txtsatkod.Location = New System.Drawing.Point(110, 30)
         Me.txtsatkod.Name = "txtsatkod"
         Me.txtsatkod.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(), New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Glyph, "Yeni Kod", -1, True, True, False, EditorButtonImageOptions1, New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject1, SerializableAppearanceObject2, SerializableAppearanceObject3, SerializableAppearanceObject4, "", Nothing, Nothing, DevExpress.Utils.ToolTipAnchor.[Default])})
-        Me.txtsatkod.Size = New System.Drawing.Size(230, 20)
+        Me.txtsatkod.Size = New System.Drawing.Size(220, 20)
         '
         'LabelControl10
         '
-        Me.LabelControl10.Location = New System.Drawing.Point(370, 33)
+        Me.LabelControl10.Location = New System.Drawing.Point(350, 33)
         Me.LabelControl10.Name = "LabelControl10"
-        Me.LabelControl10.Size = New System.Drawing.Size(104, 13)
+        Me.LabelControl10.Size = New System.Drawing.Size(94, 13)
         Me.LabelControl10.Text = "Durum"
         '
         'txtdurum
         '
-        Me.txtdurum.Location = New System.Drawing.Point(480, 30)
+        Me.txtdurum.Location = New System.Drawing.Point(450, 30)
         Me.txtdurum.Name = "txtdurum"
         Me.txtdurum.Properties.ReadOnly = True
-        Me.txtdurum.Size = New System.Drawing.Size(230, 20)
+        Me.txtdurum.Size = New System.Drawing.Size(220, 20)
         '
         'LabelControl2
         '
         Me.LabelControl2.Location = New System.Drawing.Point(10, 59)
         Me.LabelControl2.Name = "LabelControl2"
-        Me.LabelControl2.Size = New System.Drawing.Size(104, 13)
+        Me.LabelControl2.Size = New System.Drawing.Size(94, 13)
         Me.LabelControl2.Text = "Ünvan"
         '
         'txtsatunvan
         '
-        Me.txtsatunvan.Location = New System.Drawing.Point(120, 56)
+        Me.txtsatunvan.Location = New System.Drawing.Point(110, 56)
         Me.txtsatunvan.Name = "txtsatunvan"
-        Me.txtsatunvan.Size = New System.Drawing.Size(230, 20)
+        Me.txtsatunvan.Size = New System.Drawing.Size(220, 20)
         '
         'LabelControl3
         '
-        Me.LabelControl3.Location = New System.Drawing.Point(370, 59)
+        Me.LabelControl3.Location = New System.Drawing.Point(350, 59)
         Me.LabelControl3.Name = "LabelControl3"
-        Me.LabelControl3.Size = New System.Drawing.Size(104, 13)
+        Me.LabelControl3.Size = New System.Drawing.Size(94, 13)
         Me.LabelControl3.Text = "Ünvan 2"
         '
         'txtsatunvan2
         '
-        Me.txtsatunvan2.Location = New System.Drawing.Point(480, 56)
+        Me.txtsatunvan2.Location = New System.Drawing.Point(450, 56)
         Me.txtsatunvan2.Name = "txtsatunvan2"
-        Me.txtsatunvan2.Size = New System.Drawing.Size(230, 20)
+        Me.txtsatunvan2.Size = New System.Drawing.Size(220, 20)
         '
         'LabelControl17
         '
-        Me.LabelControl17.Location = New System.Drawing.Point(730, 59)
+        Me.LabelControl17.Location = New System.Drawing.Point(690, 59)
         Me.LabelControl17.Name = "LabelControl17"
-        Me.LabelControl17.Size = New System.Drawing.Size(104, 13)
+        Me.LabelControl17.Size = New System.Drawing.Size(94, 13)
         Me.LabelControl17.Text = "Ünvan 3"
         '
         'txtsatunvan3
         '
-        Me.txtsatunvan3.Location = New System.Drawing.Point(840, 56)
+        Me.txtsatunvan3.Location = New System.Drawing.Point(790, 56)
         Me.txtsatunvan3.Name = "txtsatunvan3"
-        Me.txtsatunvan3.Size = New System.Drawing.Size(230, 20)
+        Me.txtsatunvan3.Size = New System.Drawing.Size(220, 20)
         '
         'LabelControl5
         '
         Me.LabelControl5.Location = New System.Drawing.Point(10, 85)
         Me.LabelControl5.Name = "LabelControl5"
-        Me.LabelControl5.Size = New System.Drawing.Size(104, 13)
+        Me.LabelControl5.Size = New System.Drawing.Size(94, 13)
         Me.LabelControl5.Text = "Yetkili"
         '
         'txtsatyetkili
         '
-        Me.txtsatyetkili.Location = New System.Drawing.Point(120, 82)
+        Me.txtsatyetkili.Location = New System.Drawing.Point(110, 82)
         Me.txtsatyetkili.Name = "txtsatyetkili"
-        Me.txtsatyetkili.Size = New System.Drawing.Size(230, 20)
+        Me.txtsatyetkili.Size = New System.Drawing.Size(220, 20)
         '
         'LabelControl18
         '
-        Me.LabelControl18.Location = New System.Drawing.Point(370, 85)
+        Me.LabelControl18.Location = New System.Drawing.Point(350, 85)
         Me.LabelControl18.Name = "LabelControl18"
-        Me.LabelControl18.Size = New System.Drawing.Size(104, 13)
+        Me.LabelControl18.Size = New System.Drawing.Size(94, 13)
         Me.LabelControl18.Text = "Yetkili 2"
         '
         'txtsatyetkili2
         '
-        Me.txtsatyetkili2.Location = New System.Drawing.Point(480, 82)
+        Me.txtsatyetkili2.Location = New System.Drawing.Point(450, 82)
         Me.txtsatyetkili2.Name = "txtsatyetkili2"
-        Me.txtsatyetkili2.Size = New System.Drawing.Size(230, 20)
+        Me.txtsatyetkili2.Size = New System.Drawing.Size(220, 20)
         '
         'LabelControl21
         '
-        Me.LabelControl21.Location = New System.Drawing.Point(730, 85)
+        Me.LabelControl21.Location = New System.Drawing.Point(690, 85)
         Me.LabelControl21.Name = "LabelControl21"
-        Me.LabelControl21.Size = New System.Drawing.Size(104, 13)
+        Me.LabelControl21.Size = New System.Drawing.Size(94, 13)
         Me.LabelControl21.Text = "Yetkili 3"
         '
         'txtsatyetkili3
         '
-        Me.txtsatyetkili3.Location = New System.Drawing.Point(840, 82)
+        Me.txtsatyetkili3.Location = New System.Drawing.Point(790, 82)
         Me.txtsatyetkili3.Name = "txtsatyetkili3"
-        Me.txtsatyetkili3.Size = New System.Drawing.Size(230, 20)
+        Me.txtsatyetkili3.Size = New System.Drawing.Size(220, 20)
         '
         'LabelControl30
         '
         Me.LabelControl30.Location = New System.Drawing.Point(10, 111)
         Me.LabelControl30.Name = "LabelControl30"
-        Me.LabelControl30.Size = New System.Drawing.Size(104, 13)
+        Me.LabelControl30.Size = New System.Drawing.Size(94, 13)
         Me.LabelControl30.Text = "Vergi Dairesi"
         '
         'txtsatvergidaire
         '
-        Me.txtsatvergidaire.Location = New System.Drawing.Point(120, 108)
+        Me.txtsatvergidaire.Location = New System.Drawing.Point(110, 108)
         Me.txtsatvergidaire.Name = "txtsatvergidaire"
         Me.txtsatvergidaire.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
-        Me.txtsatvergidaire.Size = New System.Drawing.Size(230, 20)
+        Me.txtsatvergidaire.Size = New System.Drawing.Size(220, 20)
         '
         'LabelControl31
         '
-        Me.LabelControl31.Location = New System.Drawing.Point(370, 111)
+        Me.LabelControl31.Location = New System.Drawing.Point(350, 111)
         Me.LabelControl31.Name = "LabelControl31"
-        Me.LabelControl31.Size = New System.Drawing.Size(104, 13)
+        Me.LabelControl31.Size = New System.Drawing.Size(94, 13)
         Me.LabelControl31.Text = "Vergi No"
         '
         'txtsatvergino
         '
-        Me.txtsatvergino.Location = New System.Drawing.Point(480, 108)
+        Me.txtsatvergino.Location = New System.Drawing.Point(450, 108)
         Me.txtsatvergino.Name = "txtsatvergino"
-        Me.txtsatvergino.Size = New System.Drawing.Size(230, 20)
+        Me.txtsatvergino.Size = New System.Drawing.Size(220, 20)
         '
         'LabelControl32
         '
-        Me.LabelControl32.Location = New System.Drawing.Point(730, 111)
+        Me.LabelControl32.Location = New System.Drawing.Point(690, 111)
         Me.LabelControl32.Name = "LabelControl32"
-        Me.LabelControl32.Size = New System.Drawing.Size(104, 13)
+        Me.LabelControl32.Size = New System.Drawing.Size(94, 13)
         Me.LabelControl32.Text = "TC Kimlik No"
         '
         'txtsattcno
         '
-        Me.txtsattcno.Location = New System.Drawing.Point(840, 108)
+        Me.txtsattcno.Location = New System.Drawing.Point(790, 108)
         Me.txtsattcno.Name = "txtsattcno"
-        Me.txtsattcno.Size = New System.Drawing.Size(230, 20)
+        Me.txtsattcno.Size = New System.Drawing.Size(220, 20)
         '
         'XtraTabControl1
         '
@@ -1238,82 +1238,82 @@ Partial Class FrmCariKart
         Me.GroupControl5.Dock = System.Windows.Forms.DockStyle.Left
         Me.GroupControl5.Location = New System.Drawing.Point(0, 0)
         Me.GroupControl5.Name = "GroupControl5"
-        Me.GroupControl5.Size = New System.Drawing.Size(330, 300)
+        Me.GroupControl5.Size = New System.Drawing.Size(300, 300)
         Me.GroupControl5.Text = "Özel Kodlar"
         '
         'lblozkod1
         '
         Me.lblozkod1.Location = New System.Drawing.Point(10, 33)
         Me.lblozkod1.Name = "lblozkod1"
-        Me.lblozkod1.Size = New System.Drawing.Size(104, 13)
+        Me.lblozkod1.Size = New System.Drawing.Size(94, 13)
         Me.lblozkod1.Text = "Özel Kod 1"
         '
         'txtsatozkod1
         '
-        Me.txtsatozkod1.Location = New System.Drawing.Point(120, 30)
+        Me.txtsatozkod1.Location = New System.Drawing.Point(110, 30)
         Me.txtsatozkod1.Name = "txtsatozkod1"
         Me.txtsatozkod1.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
-        Me.txtsatozkod1.Size = New System.Drawing.Size(200, 20)
+        Me.txtsatozkod1.Size = New System.Drawing.Size(180, 20)
         Me.txtsatozkod1.Tag = "1"
         '
         'lblozkod2
         '
         Me.lblozkod2.Location = New System.Drawing.Point(10, 59)
         Me.lblozkod2.Name = "lblozkod2"
-        Me.lblozkod2.Size = New System.Drawing.Size(104, 13)
+        Me.lblozkod2.Size = New System.Drawing.Size(94, 13)
         Me.lblozkod2.Text = "Özel Kod 2"
         '
         'txtsatozkod2
         '
-        Me.txtsatozkod2.Location = New System.Drawing.Point(120, 56)
+        Me.txtsatozkod2.Location = New System.Drawing.Point(110, 56)
         Me.txtsatozkod2.Name = "txtsatozkod2"
         Me.txtsatozkod2.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
-        Me.txtsatozkod2.Size = New System.Drawing.Size(200, 20)
+        Me.txtsatozkod2.Size = New System.Drawing.Size(180, 20)
         Me.txtsatozkod2.Tag = "2"
         '
         'lblozkod3
         '
         Me.lblozkod3.Location = New System.Drawing.Point(10, 85)
         Me.lblozkod3.Name = "lblozkod3"
-        Me.lblozkod3.Size = New System.Drawing.Size(104, 13)
+        Me.lblozkod3.Size = New System.Drawing.Size(94, 13)
         Me.lblozkod3.Text = "Özel Kod 3"
         '
         'txtsatozkod3
         '
-        Me.txtsatozkod3.Location = New System.Drawing.Point(120, 82)
+        Me.txtsatozkod3.Location = New System.Drawing.Point(110, 82)
         Me.txtsatozkod3.Name = "txtsatozkod3"
         Me.txtsatozkod3.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
-        Me.txtsatozkod3.Size = New System.Drawing.Size(200, 20)
+        Me.txtsatozkod3.Size = New System.Drawing.Size(180, 20)
         Me.txtsatozkod3.Tag = "3"
         '
         'lblozkod4
         '
         Me.lblozkod4.Location = New System.Drawing.Point(10, 111)
         Me.lblozkod4.Name = "lblozkod4"
-        Me.lblozkod4.Size = New System.Drawing.Size(104, 13)
+        Me.lblozkod4.Size = New System.Drawing.Size(94, 13)
         Me.lblozkod4.Text = "Özel Kod 4"
         '
         'txtsatozkod4
         '
-        Me.txtsatozkod4.Location = New System.Drawing.Point(120, 108)
+        Me.txtsatozkod4.Location = New System.Drawing.Point(110, 108)
         Me.txtsatozkod4.Name = "txtsatozkod4"
         Me.txtsatozkod4.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
-        Me.txtsatozkod4.Size = New System.Drawing.Size(200, 20)
+        Me.txtsatozkod4.Size = New System.Drawing.Size(180, 20)
         Me.txtsatozkod4.Tag = "4"
         '
         'lblozkod5
         '
         Me.lblozkod5.Location = New System.Drawing.Point(10, 137)
         Me.lblozkod5.Name = "lblozkod5"
-        Me.lblozkod5.Size = New System.Drawing.Size(104, 13)
+        Me.lblozkod5.Size = New System.Drawing.Size(94, 13)
         Me.lblozkod5.Text = "Özel Kod 5"
         '
         'txtsatozkod5
         '
-        Me.txtsatozkod5.Location = New System.Drawing.Point(120, 134)
+        Me.txtsatozkod5.Location = New System.Drawing.Point(110, 134)
         Me.txtsatozkod5.Name = "txtsatozkod5"
         Me.txtsatozkod5.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
-        Me.txtsatozkod5.Size = New System.Drawing.Size(200, 20)
+        Me.txtsatozkod5.Size = New System.Drawing.Size(180, 20)
         Me.txtsatozkod5.Tag = "5"
         '
         'Label8
@@ -1321,15 +1321,15 @@ Partial Class FrmCariKart
         Me.Label8.AutoSize = True
         Me.Label8.Location = New System.Drawing.Point(10, 163)
         Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(104, 13)
+        Me.Label8.Size = New System.Drawing.Size(94, 13)
         Me.Label8.Text = "Grup Kodu"
         '
         'txtsatasgrupkodu
         '
-        Me.txtsatasgrupkodu.Location = New System.Drawing.Point(120, 160)
+        Me.txtsatasgrupkodu.Location = New System.Drawing.Point(110, 160)
         Me.txtsatasgrupkodu.Name = "txtsatasgrupkodu"
         Me.txtsatasgrupkodu.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
-        Me.txtsatasgrupkodu.Size = New System.Drawing.Size(200, 20)
+        Me.txtsatasgrupkodu.Size = New System.Drawing.Size(180, 20)
         Me.txtsatasgrupkodu.Tag = "6"
         '
         'Label6
@@ -1337,15 +1337,15 @@ Partial Class FrmCariKart
         Me.Label6.AutoSize = True
         Me.Label6.Location = New System.Drawing.Point(10, 189)
         Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(104, 13)
+        Me.Label6.Size = New System.Drawing.Size(94, 13)
         Me.Label6.Text = "Sektör Kodu"
         '
         'txtcarsektorgrupkodu
         '
-        Me.txtcarsektorgrupkodu.Location = New System.Drawing.Point(120, 186)
+        Me.txtcarsektorgrupkodu.Location = New System.Drawing.Point(110, 186)
         Me.txtcarsektorgrupkodu.Name = "txtcarsektorgrupkodu"
         Me.txtcarsektorgrupkodu.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
-        Me.txtcarsektorgrupkodu.Size = New System.Drawing.Size(200, 20)
+        Me.txtcarsektorgrupkodu.Size = New System.Drawing.Size(180, 20)
         Me.txtcarsektorgrupkodu.Tag = "7"
         '
         'Label9
@@ -1353,15 +1353,15 @@ Partial Class FrmCariKart
         Me.Label9.AutoSize = True
         Me.Label9.Location = New System.Drawing.Point(10, 215)
         Me.Label9.Name = "Label9"
-        Me.Label9.Size = New System.Drawing.Size(104, 13)
+        Me.Label9.Size = New System.Drawing.Size(94, 13)
         Me.Label9.Text = "Bölge Kodu"
         '
         'txtcarbolgegrupkodu
         '
-        Me.txtcarbolgegrupkodu.Location = New System.Drawing.Point(120, 212)
+        Me.txtcarbolgegrupkodu.Location = New System.Drawing.Point(110, 212)
         Me.txtcarbolgegrupkodu.Name = "txtcarbolgegrupkodu"
         Me.txtcarbolgegrupkodu.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
-        Me.txtcarbolgegrupkodu.Size = New System.Drawing.Size(200, 20)
+        Me.txtcarbolgegrupkodu.Size = New System.Drawing.Size(180, 20)
         Me.txtcarbolgegrupkodu.Tag = "8"
         '
         'Label10
@@ -1369,15 +1369,15 @@ Partial Class FrmCariKart
         Me.Label10.AutoSize = True
         Me.Label10.Location = New System.Drawing.Point(10, 241)
         Me.Label10.Name = "Label10"
-        Me.Label10.Size = New System.Drawing.Size(104, 13)
+        Me.Label10.Size = New System.Drawing.Size(94, 13)
         Me.Label10.Text = "Cari Grup"
         '
         'txtcargrup
         '
-        Me.txtcargrup.Location = New System.Drawing.Point(120, 238)
+        Me.txtcargrup.Location = New System.Drawing.Point(110, 238)
         Me.txtcargrup.Name = "txtcargrup"
         Me.txtcargrup.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
-        Me.txtcargrup.Size = New System.Drawing.Size(200, 20)
+        Me.txtcargrup.Size = New System.Drawing.Size(180, 20)
         '
         'GroupControl7
         '
@@ -1394,73 +1394,73 @@ Partial Class FrmCariKart
         Me.GroupControl7.Dock = System.Windows.Forms.DockStyle.Left
         Me.GroupControl7.Location = New System.Drawing.Point(0, 0)
         Me.GroupControl7.Name = "GroupControl7"
-        Me.GroupControl7.Size = New System.Drawing.Size(330, 300)
+        Me.GroupControl7.Size = New System.Drawing.Size(300, 300)
         Me.GroupControl7.Text = "Açıklamalar"
         '
         'lblacik1
         '
         Me.lblacik1.Location = New System.Drawing.Point(10, 33)
         Me.lblacik1.Name = "lblacik1"
-        Me.lblacik1.Size = New System.Drawing.Size(104, 13)
+        Me.lblacik1.Size = New System.Drawing.Size(94, 13)
         Me.lblacik1.Text = "Açıklama 1"
         '
         'txtsataciklama1
         '
-        Me.txtsataciklama1.Location = New System.Drawing.Point(120, 30)
+        Me.txtsataciklama1.Location = New System.Drawing.Point(110, 30)
         Me.txtsataciklama1.Name = "txtsataciklama1"
-        Me.txtsataciklama1.Size = New System.Drawing.Size(200, 20)
+        Me.txtsataciklama1.Size = New System.Drawing.Size(180, 20)
         '
         'lblacik2
         '
         Me.lblacik2.Location = New System.Drawing.Point(10, 59)
         Me.lblacik2.Name = "lblacik2"
-        Me.lblacik2.Size = New System.Drawing.Size(104, 13)
+        Me.lblacik2.Size = New System.Drawing.Size(94, 13)
         Me.lblacik2.Text = "Açıklama 2"
         '
         'txtsataciklama2
         '
-        Me.txtsataciklama2.Location = New System.Drawing.Point(120, 56)
+        Me.txtsataciklama2.Location = New System.Drawing.Point(110, 56)
         Me.txtsataciklama2.Name = "txtsataciklama2"
-        Me.txtsataciklama2.Size = New System.Drawing.Size(200, 20)
+        Me.txtsataciklama2.Size = New System.Drawing.Size(180, 20)
         '
         'lblacik3
         '
         Me.lblacik3.Location = New System.Drawing.Point(10, 85)
         Me.lblacik3.Name = "lblacik3"
-        Me.lblacik3.Size = New System.Drawing.Size(104, 13)
+        Me.lblacik3.Size = New System.Drawing.Size(94, 13)
         Me.lblacik3.Text = "Açıklama 3"
         '
         'txtsataciklama3
         '
-        Me.txtsataciklama3.Location = New System.Drawing.Point(120, 82)
+        Me.txtsataciklama3.Location = New System.Drawing.Point(110, 82)
         Me.txtsataciklama3.Name = "txtsataciklama3"
-        Me.txtsataciklama3.Size = New System.Drawing.Size(200, 20)
+        Me.txtsataciklama3.Size = New System.Drawing.Size(180, 20)
         '
         'lblacik4
         '
         Me.lblacik4.Location = New System.Drawing.Point(10, 111)
         Me.lblacik4.Name = "lblacik4"
-        Me.lblacik4.Size = New System.Drawing.Size(104, 13)
+        Me.lblacik4.Size = New System.Drawing.Size(94, 13)
         Me.lblacik4.Text = "Açıklama 4"
         '
         'txtsataciklama4
         '
-        Me.txtsataciklama4.Location = New System.Drawing.Point(120, 108)
+        Me.txtsataciklama4.Location = New System.Drawing.Point(110, 108)
         Me.txtsataciklama4.Name = "txtsataciklama4"
-        Me.txtsataciklama4.Size = New System.Drawing.Size(200, 20)
+        Me.txtsataciklama4.Size = New System.Drawing.Size(180, 20)
         '
         'lblacik5
         '
         Me.lblacik5.Location = New System.Drawing.Point(10, 137)
         Me.lblacik5.Name = "lblacik5"
-        Me.lblacik5.Size = New System.Drawing.Size(104, 13)
+        Me.lblacik5.Size = New System.Drawing.Size(94, 13)
         Me.lblacik5.Text = "Açıklama 5"
         '
         'txtsataciklama5
         '
-        Me.txtsataciklama5.Location = New System.Drawing.Point(120, 134)
+        Me.txtsataciklama5.Location = New System.Drawing.Point(110, 134)
         Me.txtsataciklama5.Name = "txtsataciklama5"
-        Me.txtsataciklama5.Size = New System.Drawing.Size(200, 20)
+        Me.txtsataciklama5.Size = New System.Drawing.Size(180, 20)
         '
         'GroupControl6
         '
@@ -1484,85 +1484,85 @@ Partial Class FrmCariKart
         '
         Me.LabelControl13.Location = New System.Drawing.Point(10, 33)
         Me.LabelControl13.Name = "LabelControl13"
-        Me.LabelControl13.Size = New System.Drawing.Size(104, 13)
+        Me.LabelControl13.Size = New System.Drawing.Size(94, 13)
         Me.LabelControl13.Text = "Ödeme Şekli"
         '
         'txtodemesekli
         '
-        Me.txtodemesekli.Location = New System.Drawing.Point(120, 30)
+        Me.txtodemesekli.Location = New System.Drawing.Point(110, 30)
         Me.txtodemesekli.Name = "txtodemesekli"
         Me.txtodemesekli.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
-        Me.txtodemesekli.Size = New System.Drawing.Size(200, 20)
+        Me.txtodemesekli.Size = New System.Drawing.Size(180, 20)
         '
         'LabelControl9
         '
         Me.LabelControl9.Location = New System.Drawing.Point(10, 59)
         Me.LabelControl9.Name = "LabelControl9"
-        Me.LabelControl9.Size = New System.Drawing.Size(104, 13)
+        Me.LabelControl9.Size = New System.Drawing.Size(94, 13)
         Me.LabelControl9.Text = "Ödeme Günü"
         '
         'txtodemegun
         '
-        Me.txtodemegun.Location = New System.Drawing.Point(120, 56)
+        Me.txtodemegun.Location = New System.Drawing.Point(110, 56)
         Me.txtodemegun.Name = "txtodemegun"
-        Me.txtodemegun.Size = New System.Drawing.Size(200, 20)
+        Me.txtodemegun.Size = New System.Drawing.Size(180, 20)
         '
         'LabelControl35
         '
         Me.LabelControl35.Location = New System.Drawing.Point(10, 85)
         Me.LabelControl35.Name = "LabelControl35"
-        Me.LabelControl35.Size = New System.Drawing.Size(104, 13)
+        Me.LabelControl35.Size = New System.Drawing.Size(94, 13)
         Me.LabelControl35.Text = "Teslimat Şekli"
         '
         'txtteslimat
         '
-        Me.txtteslimat.Location = New System.Drawing.Point(120, 82)
+        Me.txtteslimat.Location = New System.Drawing.Point(110, 82)
         Me.txtteslimat.Name = "txtteslimat"
         Me.txtteslimat.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo), New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Glyph, "Yenile", -1, True, True, False, EditorButtonImageOptions5, New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject17, SerializableAppearanceObject18, SerializableAppearanceObject19, SerializableAppearanceObject20, "", Nothing, Nothing, DevExpress.Utils.ToolTipAnchor.[Default])})
         Me.txtteslimat.Properties.NullText = ""
-        Me.txtteslimat.Size = New System.Drawing.Size(200, 20)
+        Me.txtteslimat.Size = New System.Drawing.Size(180, 20)
         '
         'LabelControl36
         '
         Me.LabelControl36.Location = New System.Drawing.Point(10, 111)
         Me.LabelControl36.Name = "LabelControl36"
-        Me.LabelControl36.Size = New System.Drawing.Size(104, 13)
+        Me.LabelControl36.Size = New System.Drawing.Size(94, 13)
         Me.LabelControl36.Text = "Ödeme Seçenekleri"
         '
         'chkodemesekli
         '
         Me.chkodemesekli.Items.AddRange(New DevExpress.XtraEditors.Controls.CheckedListBoxItem() {New DevExpress.XtraEditors.Controls.CheckedListBoxItem("1", "Nakit", System.Windows.Forms.CheckState.Unchecked), New DevExpress.XtraEditors.Controls.CheckedListBoxItem("2", "Çek", System.Windows.Forms.CheckState.Unchecked), New DevExpress.XtraEditors.Controls.CheckedListBoxItem("3", "Senet", System.Windows.Forms.CheckState.Unchecked), New DevExpress.XtraEditors.Controls.CheckedListBoxItem("4", "Kredi Kartı", System.Windows.Forms.CheckState.Unchecked), New DevExpress.XtraEditors.Controls.CheckedListBoxItem("5", "Havale / EFT", System.Windows.Forms.CheckState.Unchecked)})
-        Me.chkodemesekli.Location = New System.Drawing.Point(120, 108)
+        Me.chkodemesekli.Location = New System.Drawing.Point(110, 108)
         Me.chkodemesekli.Name = "chkodemesekli"
-        Me.chkodemesekli.Size = New System.Drawing.Size(200, 95)
+        Me.chkodemesekli.Size = New System.Drawing.Size(180, 95)
         '
         'LabelControl37
         '
         Me.LabelControl37.Location = New System.Drawing.Point(10, 212)
         Me.LabelControl37.Name = "LabelControl37"
-        Me.LabelControl37.Size = New System.Drawing.Size(104, 13)
+        Me.LabelControl37.Size = New System.Drawing.Size(94, 13)
         Me.LabelControl37.Text = "Ödeme Notu"
         '
         'txtodemenotu
         '
-        Me.txtodemenotu.Location = New System.Drawing.Point(120, 209)
+        Me.txtodemenotu.Location = New System.Drawing.Point(110, 209)
         Me.txtodemenotu.Name = "txtodemenotu"
-        Me.txtodemenotu.Size = New System.Drawing.Size(200, 60)
+        Me.txtodemenotu.Size = New System.Drawing.Size(180, 60)
         '
         'PanelControl1
         '
         Me.PanelControl1.Controls.Add(Me.txtlogo)
         Me.PanelControl1.Dock = System.Windows.Forms.DockStyle.Right
-        Me.PanelControl1.Location = New System.Drawing.Point(1050, 0)
+        Me.PanelControl1.Location = New System.Drawing.Point(880, 0)
         Me.PanelControl1.Name = "PanelControl1"
-        Me.PanelControl1.Size = New System.Drawing.Size(220, 300)
+        Me.PanelControl1.Size = New System.Drawing.Size(180, 300)
         '
         'txtlogo
         '
         Me.txtlogo.Dock = System.Windows.Forms.DockStyle.Fill
         Me.txtlogo.Location = New System.Drawing.Point(2, 2)
         Me.txtlogo.Name = "txtlogo"
-        Me.txtlogo.Size = New System.Drawing.Size(216, 296)
+        Me.txtlogo.Size = New System.Drawing.Size(176, 296)
         '
         'PanelControl3
         '
@@ -5115,7 +5115,7 @@ Partial Class FrmCariKart
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(1280, 760)
+        Me.ClientSize = New System.Drawing.Size(1080, 700)
         Me.Controls.Add(Me.XtraTabControl1)
         Me.Controls.Add(Me.GroupControl2)
         Me.Controls.Add(Me.sol)

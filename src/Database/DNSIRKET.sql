@@ -157,7 +157,8 @@ CREATE TABLE KIMLIKLER (
     KIMMERNISNO nvarchar(20) NOT NULL DEFAULT ''
 );
 
--- Headings: BASKONU 41 = address headings, 1 = special-code captions, 2 = description captions
+-- Headings: BASKONU 41 = address headings; 1, 2 = captions of the card special codes and descriptions,
+-- 3 = captions of the voucher special codes
 CREATE TABLE BASLIKTAN (
     BASMODUL int NOT NULL,
     BASKONU int NOT NULL,
@@ -400,7 +401,9 @@ CREATE TABLE EDEFISLEMTAKIP (
 -- Orders
 CREATE TABLE SIPFISTIP (
     SIPFTNO int NOT NULL PRIMARY KEY,
-    SIPFTKOD nvarchar(40) NOT NULL DEFAULT ''
+    SIPFTKOD nvarchar(40) NOT NULL DEFAULT '',
+    SIPFTACIKLAMA nvarchar(200) NOT NULL DEFAULT '',
+    SIPFTGCFLAG int NOT NULL DEFAULT 0
 );
 
 CREATE TABLE SIPFIS (
@@ -474,6 +477,12 @@ CREATE TABLE IRSHAR (
     IRSHARPARTINO nvarchar(40) NOT NULL DEFAULT ''
 );
 
+CREATE TABLE IRSFISTIP (
+    IRSFTNO int NOT NULL PRIMARY KEY,
+    IRSFTKOD nvarchar(40) NOT NULL DEFAULT '',
+    IRSFTACIKLAMA nvarchar(200) NOT NULL DEFAULT ''
+);
+
 -- Invoices, bank and cash vouchers (only their links to account vouchers and addresses)
 CREATE TABLE FATFIS (
     FATFISREFNO int IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -485,6 +494,12 @@ CREATE TABLE FATFIS (
     FATFISIL nvarchar(100) NOT NULL DEFAULT '',
     FATFISILCE nvarchar(100) NOT NULL DEFAULT '',
     FATFISULKE nvarchar(100) NOT NULL DEFAULT ''
+);
+
+CREATE TABLE FATFISTIP (
+    FATFTNO int NOT NULL PRIMARY KEY,
+    FATFTKOD nvarchar(40) NOT NULL DEFAULT '',
+    FATFTACIKLAMA nvarchar(200) NOT NULL DEFAULT ''
 );
 
 CREATE TABLE BANKAFIS (
@@ -653,6 +668,13 @@ CREATE TABLE TSERVISAKT (
 CREATE TABLE TSERVISTANTIP (
     SERTIPID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     SERTIPACIKLAMA nvarchar(100) NOT NULL DEFAULT ''
+);
+
+-- Stock cards (the supplier rows and the stock picker)
+CREATE TABLE STKKART (
+    STKKOD nvarchar(40) NOT NULL PRIMARY KEY,
+    STKCINS nvarchar(200) NOT NULL DEFAULT '',
+    STKBRM nvarchar(20) NOT NULL DEFAULT ''
 );
 
 -- Lists that the pickers read: special codes per module and slot, account groups, price lists,

@@ -139,8 +139,26 @@ Namespace DevExpress.XtraEditors.Controls
                 Case ButtonPredefines.SpinDown : Return "▾"
                 Case ButtonPredefines.Plus : Return "+"
                 Case ButtonPredefines.Minus : Return "-"
-                Case Else : Return If(ImageOptions.Image Is Nothing, "...", "")
+                Case Else : Return If(HasVisibleImage(), "", "...")
             End Select
+        End Function
+
+        ''' <summary>True when the button's image shows something (not missing, not one flat colour).</summary>
+        Public Function HasVisibleImage() As Boolean
+            Dim bmp = TryCast(ImageOptions.Image, Bitmap)
+            If bmp Is Nothing Then Return ImageOptions.Image IsNot Nothing
+            Try
+                Dim first = bmp.GetPixel(0, 0)
+                For y = 0 To Math.Min(bmp.Height, 64) - 1
+                    For x = 0 To Math.Min(bmp.Width, 64) - 1
+                        Dim c = bmp.GetPixel(x, y)
+                        If c.A > 0 AndAlso c <> first Then Return True
+                    Next
+                Next
+            Catch ex As Exception
+                Return True
+            End Try
+            Return False
         End Function
     End Class
 

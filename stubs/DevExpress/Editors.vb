@@ -442,6 +442,15 @@ Namespace DevExpress.XtraEditors
             ApplyProperties()
         End Sub
 
+        ''' <summary>Keeps a one-line box in the middle of a taller editor.</summary>
+        Protected Overrides Sub OnLayout(levent As LayoutEventArgs)
+            If TextBox IsNot Nothing AndAlso Not TextBox.Multiline Then
+                Dim pad = Math.Max(0, (Height - TextBox.PreferredHeight - 4) \ 2)
+                If Padding.Top <> pad Then Padding = New Padding(0, pad, 0, pad)
+            End If
+            MyBase.OnLayout(levent)
+        End Sub
+
         Protected Overrides Sub OnForeColorChanged(e As EventArgs)
             MyBase.OnForeColorChanged(e)
             If TextBox IsNot Nothing AndAlso Not _promptShown Then TextBox.ForeColor = ForeColor
@@ -520,6 +529,11 @@ Namespace DevExpress.XtraEditors
             Return Properties.TextEditStyle <> TextEditStyles.Standard
         End Function
 
+        ''' <summary>True for the button that opens the editor's drop-down.</summary>
+        Protected Overridable Function IsDropDownButton(button As EditorButton) As Boolean
+            Return False
+        End Function
+
         ''' <summary>Buttons shown when Properties.Buttons is empty (a drop-down button for popup editors).</summary>
         Protected Overridable Function DefaultButtons() As EditorButton()
             Return {}
@@ -546,10 +560,10 @@ Namespace DevExpress.XtraEditors
             For Each eb In list
                 If Not eb.Visible Then Continue For
                 Dim b As New CaptionButton With {.Tag = eb, .TabStop = False, .Margin = Padding.Empty, .Padding = Padding.Empty,
-                    .Enabled = eb.Enabled AndAlso Properties.Enabled, .Height = Math.Max(Height, 18)}
+                    .Enabled = eb.Enabled AndAlso Properties.Enabled, .Height = ButtonHeight()}
                 Dim img = eb.ImageOptions.Image
-                If img IsNot Nothing AndAlso (eb.Kind = ButtonPredefines.Glyph OrElse eb.Caption <> "") Then b.Glyph = img
-                b.Caption = eb.GetDisplayText()
+                If img IsNot Nothing AndAlso eb.HasVisibleImage() AndAlso (eb.Kind = ButtonPredefines.Glyph OrElse eb.Caption <> "") Then b.Glyph = img
+                b.Caption = If(b.Glyph Is Nothing AndAlso eb.Caption = "" AndAlso IsDropDownButton(eb), "▾", eb.GetDisplayText())
                 Dim w = eb.Width
                 If w <= 0 Then w = Math.Max(20, b.PreferredWidth())
                 b.Width = w
@@ -566,9 +580,13 @@ Namespace DevExpress.XtraEditors
             MyBase.OnSizeChanged(e)
             If _rightPanel Is Nothing Then Return
             For Each c As Control In _rightPanel.Controls.Cast(Of Control).Concat(_leftPanel.Controls.Cast(Of Control))
-                c.Height = Math.Max(Height, 18)
+                c.Height = ButtonHeight()
             Next
         End Sub
+
+        Private Function ButtonHeight() As Integer
+            Return Math.Max(18, Math.Min(Height, TextBox.PreferredHeight + 4))
+        End Function
 
         ''' <summary>Presses the button: raises ButtonPressed and ButtonClick (the editor's and its item's).</summary>
         Public Overridable Sub PerformClick(button As EditorButton)
@@ -616,6 +634,11 @@ Namespace DevExpress.XtraEditors
             Return {New EditorButton(ButtonPredefines.Combo)}
         End Function
 
+        ''' <summary>False for editors without a drop-down list (all their buttons raise ButtonClick).</summary>
+        Protected Overridable Function CreatesPopup() As Boolean
+            Return True
+        End Function
+
         ''' <summary>The control the drop-down shows; Nothing for none.</summary>
         Protected Overridable Function CreatePopupControl() As Control
             Return Nothing
@@ -660,8 +683,15 @@ Namespace DevExpress.XtraEditors
             ClosePopup()
         End Sub
 
+        ''' <summary>A Combo or DropDown button; with none, a first Glyph button opens the drop-down.</summary>
+        Protected Overrides Function IsDropDownButton(button As EditorButton) As Boolean
+            If button.Kind = ButtonPredefines.Combo OrElse button.Kind = ButtonPredefines.DropDown Then Return True
+            If button.Kind <> ButtonPredefines.Glyph OrElse Properties.Buttons.IndexOf(button) <> 0 Then Return False
+            Return Not Properties.Buttons.Any(Function(b) b.Kind = ButtonPredefines.Combo OrElse b.Kind = ButtonPredefines.DropDown)
+        End Function
+
         Public Overrides Sub PerformClick(button As EditorButton)
-            If button IsNot Nothing AndAlso (button.Kind = ButtonPredefines.Combo OrElse button.Kind = ButtonPredefines.DropDown) AndAlso Properties.ShowDropDown Then
+            If button IsNot Nothing AndAlso IsDropDownButton(button) AndAlso Properties.ShowDropDown AndAlso CreatesPopup() Then
                 If IsPopupOpen Then ClosePopup() Else ShowPopup()
                 Return
             End If

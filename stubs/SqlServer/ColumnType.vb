@@ -26,7 +26,7 @@ Public Class ColumnType
         If String.IsNullOrWhiteSpace(decl) AndAlso hint IsNot Nothing Then
             If Not hint.StartsWith("~") Then Return From(hint, Nothing, values)
             Dim t = Infer(values)
-            If t.Token = &H26 OrElse (t.Token = &H6A AndAlso t.Scale < 2) Then Return From(hint.Substring(1), Nothing, values)
+            If t.Token = &H26 OrElse (t.Token = &H6A AndAlso t.Scale < 2) OrElse values.All(Function(v) v Is Nothing) Then Return From(hint.Substring(1), Nothing, values)
             Return t
         End If
         If String.IsNullOrWhiteSpace(decl) Then Return Infer(values)

@@ -22,10 +22,6 @@ Public Class ServerConfig
         Return hit
     End Function
 
-    Public Function SchemaName(name As String) As String
-        Return CanonicalName(name)
-    End Function
-
     ''' <summary>All client connections to one database share one SQLite connection, so that a write on one
     ''' client connection never waits on another one's open transaction (SQLite has one writer per file).
     ''' Batches run one at a time under Lock; Owner is the session whose transaction is open.</summary>

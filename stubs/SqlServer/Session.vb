@@ -1,5 +1,6 @@
 ' Stand-in for SQL Server: one connection's database, variables and transaction; runs batches statement by statement on SQLite.
 Imports SQLitePCL
+Imports System.Runtime.CompilerServices
 
 Public Class ResultColumn
     Public Name As String
@@ -56,38 +57,50 @@ Public Class Session
         End Using
     End Sub
 
-    ' Another session's open transaction is waited for, as SQL Server would block on its locks.
+    ' A transaction begun while another client connection's is open becomes a savepoint inside it (all client
+    ' connections share one SQLite connection): it never waits, and its rollback undoes only its own work.
+    Private _nested As Boolean
+
+    Private ReadOnly Property SavePointName As String
+        Get
+            Return """tran_" & RuntimeHelpers.GetHashCode(Me) & """"
+        End Get
+    End Property
+
     Public Sub Begin()
         SyncLock _db.Lock
             If _inTran Then Return
-            Dim until = DateTime.Now.AddSeconds(30)
-            While _db.Owner IsNot Nothing
-                If DateTime.Now > until OrElse Not Threading.Monitor.Wait(_db.Lock, until - DateTime.Now) Then
-                    Throw New SqlError("Lock request time out period exceeded.", 1222)
-                End If
-            End While
-            Exec("BEGIN")
-            _db.Owner = Me
+            _nested = _db.Owner IsNot Nothing
+            If _nested Then Exec("SAVEPOINT " & SavePointName) Else Exec("BEGIN")
+            If Not _nested Then _db.Owner = Me
             _inTran = True
         End SyncLock
     End Sub
 
-    Private Sub EndTran(sql As String)
+    Private Sub EndTran(commit As Boolean)
         SyncLock _db.Lock
             If Not _inTran Then Return
             _inTran = False
-            _db.Owner = Nothing
-            Threading.Monitor.PulseAll(_db.Lock)
-            Exec(sql)
+            If Not _nested Then
+                _db.Owner = Nothing
+                Exec(If(commit, "COMMIT", "ROLLBACK"))
+                Return
+            End If
+            ' the outer transaction may have ended first; then there is nothing left to end
+            Try
+                If Not commit Then Exec("ROLLBACK TO " & SavePointName)
+                Exec("RELEASE " & SavePointName)
+            Catch ex As SqliteException
+            End Try
         End SyncLock
     End Sub
 
     Public Sub Commit()
-        EndTran("COMMIT")
+        EndTran(True)
     End Sub
 
     Public Sub Rollback()
-        EndTran("ROLLBACK")
+        EndTran(False)
     End Sub
 
     Public Sub SavePoint(name As String)
@@ -98,10 +111,22 @@ Public Class Session
 
     ' ---- batches ----
 
+    Private _running As Boolean
+
     Public Sub ExecuteBatch(text As String, params As Dictionary(Of String, Object), results As List(Of StatementResult))
         SyncLock _db.Lock
-            RunBatch(text, params, results)
+            _running = True
+            Try
+                RunBatch(text, params, results)
+            Finally
+                _running = False
+            End Try
         End SyncLock
+    End Sub
+
+    ''' <summary>Attention from the client: stops this session's running statement.</summary>
+    Public Sub Interrupt()
+        If _running Then raw.sqlite3_interrupt(_conn.Handle)
     End Sub
 
     Private Sub RunBatch(text As String, params As Dictionary(Of String, Object), results As List(Of StatementResult))
@@ -255,7 +280,7 @@ Public Class Session
                     s = New List(Of Tok)(Tokenize("DELETE FROM")).Concat(s.Skip(2)).ToList()
                 End If
                 If kw = "ALTER" AndAlso s.Any(Function(z) z.Kw = "DEFAULT" OrElse z.Kw = "CONSTRAINT") Then Return
-                Dim r = RunSql(NewTranslator(vars).Translate(s), vars)
+                RunSql(NewTranslator(vars).Translate(s), vars)
                 _server.LoadColumns()
             Case Else
                 If kw = "SELECT" AndAlso IsAssignSelect(s) Then
@@ -349,7 +374,7 @@ Public Class Session
                     For c = 0 To cols - 1
                         Dim name = raw.sqlite3_column_name(stmt, c).utf8_to_string()
                         ' an expression without alias has no name, as on SQL Server
-                        If (name.Contains(" "c) OrElse name.Contains("("c) OrElse name.Contains("'"c)) AndAlso Not sql.Contains(ChrW(34) & name & ChrW(34)) Then name = ""
+                        If Not Text.RegularExpressions.Regex.IsMatch(name, "^[\p{L}_#][\p{L}\p{N}_@#$]*$") AndAlso Not sql.Contains(ChrW(34) & name & ChrW(34)) Then name = ""
                         Dim hint As String = Nothing
                         If hints IsNot Nothing AndAlso name <> "" Then hints.TryGetValue(name, hint)
                         result.Columns.Add(New ResultColumn With {.Name = name, .DeclType = raw.sqlite3_column_decltype(stmt, c).utf8_to_string(), .Hint = hint})

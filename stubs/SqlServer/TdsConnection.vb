@@ -21,11 +21,33 @@ Public Class TdsConnection
         _server = server
     End Sub
 
-    Public Sub Run()
+    ' Requests are read on their own thread, so that an attention (cancel) reaches a running batch.
+    Private ReadOnly _inbox As New System.Collections.Concurrent.BlockingCollection(Of (Byte, Byte()))
+
+    Private Sub ReadLoop()
         Try
             Do
                 Dim type As Byte
                 Dim data = ReadMessage(type)
+                If data Is Nothing Then Exit Do
+                If type = 6 AndAlso _session IsNot Nothing Then _session.Interrupt()
+                _inbox.Add((type, data))
+            Loop
+        Catch ex As Exception
+        End Try
+        ' the client is gone: what it left running is stopped
+        If _session IsNot Nothing Then _session.Interrupt()
+        _inbox.Add((0, Nothing))
+    End Sub
+
+    Public Sub Run()
+        Dim reader As New Threading.Thread(AddressOf ReadLoop) With {.IsBackground = True}
+        reader.Start()
+        Try
+            Do
+                Dim msg = _inbox.Take()
+                Dim type = msg.Item1
+                Dim data = msg.Item2
                 If data Is Nothing Then Exit Do
                 _out = New MemoryStream()
                 Select Case type

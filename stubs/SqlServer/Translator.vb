@@ -155,7 +155,11 @@ Public Class Translator
                                 scale = Math.Max(scale, ScaleOf(h))
                             End If
                         Next
-                        If scale >= 0 Then hint = "~decimal(28," & scale & ")"
+                        If scale >= 0 Then
+                            hint = "~decimal(28," & scale & ")"
+                        ElseIf Enumerable.Range(a, e - a).Any(Function(k) t(k).Kw = "COUNT" AndAlso t(k + 1).Is_("(")) Then
+                            hint = "int"
+                        End If
                     End If
                     If hint IsNot Nothing AndAlso Not Hints.ContainsKey(alias_) Then Hints(alias_) = hint
                 Next
@@ -205,7 +209,7 @@ Public Class Translator
         End While
     End Sub
 
-    ' DB..T, [DB].dbo.T, dbo.T, #temp
+    ' DB..T, [DB].dbo.T, dbo.T
     Private Sub ResolveNames(t As List(Of Tok))
         Dim i = 0
         While i < t.Count
@@ -230,7 +234,7 @@ Public Class Translator
                 If parts.Count >= 3 AndAlso _server.IsDatabase(parts(0)) AndAlso (parts(1) = "" OrElse parts(1).Equals("dbo", StringComparison.OrdinalIgnoreCase)) Then
                     repl = New List(Of Tok)
                     If Not parts(0).Equals(_database, StringComparison.OrdinalIgnoreCase) Then
-                        repl.Add(New Tok(TokKind.Word, _server.SchemaName(parts(0))))
+                        repl.Add(New Tok(TokKind.Word, _server.CanonicalName(parts(0))))
                         repl.Add(New Tok(TokKind.Op, "."))
                     End If
                     For k = 2 To parts.Count - 1
@@ -250,9 +254,6 @@ Public Class Translator
                     i += repl.Count
                     Continue While
                 End If
-            End If
-            If t(i).Kind = TokKind.Word AndAlso t(i).Text.StartsWith("#") Then
-                t(i) = New Tok(TokKind.Quoted, "temp_" & t(i).Text.TrimStart("#"c))
             End If
             i += 1
         End While

@@ -32,7 +32,6 @@ Namespace ObredexForms
             Size = New Size(700, 500)
             StartPosition = FormStartPosition.CenterScreen
             MinimizeBox = False
-            KeyPreview = True
 
             GridView1.OptionsBehavior.Editable = False
             GridView1.OptionsBehavior.AutoPopulateColumns = False
@@ -104,16 +103,20 @@ Namespace ObredexForms
             Sec()
         End Sub
 
-        Private Sub FrmListSecim_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
-            If e.KeyCode = Keys.Enter Then
-                e.Handled = True
+        ''' <summary>Enter picks and Escape closes wherever the focus is; Down leaves the search box for the grid.</summary>
+        Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
+            If keyData = Keys.Enter Then
                 Sec()
-            ElseIf e.KeyCode = Keys.Escape Then
+                Return True
+            ElseIf keyData = Keys.Escape Then
                 Close()
-            ElseIf e.KeyCode = Keys.Down AndAlso txtara.ContainsFocus Then
+                Return True
+            ElseIf keyData = Keys.Down AndAlso txtara.ContainsFocus Then
                 GridControl1.Focus()
+                Return True
             End If
-        End Sub
+            Return MyBase.ProcessCmdKey(msg, keyData)
+        End Function
 
     End Class
 

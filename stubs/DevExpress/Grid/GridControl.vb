@@ -234,6 +234,12 @@ Namespace DevExpress.XtraGrid
             MyBase.OnPaint(e)
         End Sub
 
+        ''' <summary>The view raises its and the control's DoubleClick; the base is skipped because a handler may close
+        ''' the form, and the base goes on to hit-test the then disposed grid.</summary>
+        Protected Overrides Sub OnDoubleClick(e As EventArgs)
+            If View IsNot Nothing Then View.OnSurfaceDoubleClick(e)
+        End Sub
+
         Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
             MyBase.OnKeyPress(e)
             If Not e.Handled AndAlso View IsNot Nothing Then View.ProcessGridChar(e)

@@ -122,7 +122,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 AddHandler s.ColumnHeaderMouseClick, AddressOf Surface_ColumnHeaderMouseClick
                 AddHandler s.ColumnWidthChanged, AddressOf Surface_ColumnWidthChanged
                 AddHandler s.Scroll, AddressOf Surface_Scroll
-                AddHandler s.DoubleClick, AddressOf Surface_DoubleClick
                 AddHandler s.Click, AddressOf Surface_Click
                 AddHandler s.Paint, AddressOf Surface_Paint
                 AddHandler s.RowPostPaint, AddressOf Surface_RowPostPaint
@@ -150,7 +149,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             RemoveHandler s.ColumnHeaderMouseClick, AddressOf Surface_ColumnHeaderMouseClick
             RemoveHandler s.ColumnWidthChanged, AddressOf Surface_ColumnWidthChanged
             RemoveHandler s.Scroll, AddressOf Surface_Scroll
-            RemoveHandler s.DoubleClick, AddressOf Surface_DoubleClick
             RemoveHandler s.Click, AddressOf Surface_Click
             RemoveHandler s.Paint, AddressOf Surface_Paint
             RemoveHandler s.RowPostPaint, AddressOf Surface_RowPostPaint
@@ -1787,7 +1785,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             GridControl.RaiseClick()
         End Sub
 
-        Private Sub Surface_DoubleClick(sender As Object, e As EventArgs)
+        Friend Sub OnSurfaceDoubleClick(e As EventArgs)
             RaiseDoubleClick(e)
             GridControl.RaiseDoubleClick()
         End Sub
