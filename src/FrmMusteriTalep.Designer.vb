@@ -859,6 +859,7 @@ Partial Class FrmMusteriTalep
         'GridControl1
         '
         Me.GridControl1.AllowDrop = True
+        Me.GridControl1.ContextMenuStrip = Me.ContextMenuStrip1
         Me.GridControl1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.GridControl1.Location = New System.Drawing.Point(2, 32)
         Me.GridControl1.LookAndFeel.SkinName = "DevExpress Dark Style"
@@ -1056,19 +1057,15 @@ Partial Class FrmMusteriTalep
         '
         'btncopy
         '
-        Me.btncopy.Enabled = False
         Me.btncopy.Name = "btncopy"
         Me.btncopy.Size = New System.Drawing.Size(145, 22)
         Me.btncopy.Text = "Kopyala"
-        Me.btncopy.Visible = False
         '
         'btnpaste
         '
-        Me.btnpaste.Enabled = False
         Me.btnpaste.Name = "btnpaste"
         Me.btnpaste.Size = New System.Drawing.Size(145, 22)
         Me.btnpaste.Text = "Yapıştır"
-        Me.btnpaste.Visible = False
         '
         'YeniToolStripMenuItem
         '
@@ -1091,11 +1088,13 @@ Partial Class FrmMusteriTalep
         'btnxls
         '
         Me.btnxls.Name = "btnxls"
+        Me.btnxls.Text = "Yeni Excel Çalışma Sayfası (.xls 2003)"
         Me.btnxls.Size = New System.Drawing.Size(229, 22)
         '
         'btnxlsx
         '
         Me.btnxlsx.Name = "btnxlsx"
+        Me.btnxlsx.Text = "Yeni Excel Çalışma Sayfası (.xlsx)"
         Me.btnxlsx.Size = New System.Drawing.Size(229, 22)
         '
         'btndoc

@@ -126,7 +126,7 @@ Partial Class FrmMusteriTeknikNot
         Me.btnsil.ImageOptions.LargeImage = CType(resources.GetObject("btnsil.ImageOptions.LargeImage"), System.Drawing.Image)
         Me.btnsil.ItemShortcut = New DevExpress.XtraBars.BarShortcut(System.Windows.Forms.Keys.F3)
         Me.btnsil.Name = "btnsil"
-        Me.btnsil.Visibility = DevExpress.XtraBars.BarItemVisibility.OnlyInCustomizing
+        Me.btnsil.Visibility = DevExpress.XtraBars.BarItemVisibility.Always
         Me.btnsil.VisibleInSearchMenu = False
         '
         'BarButtonItem2

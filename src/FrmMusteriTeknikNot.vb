@@ -61,8 +61,10 @@ Public Class FrmMusteriTeknikNot
         Else
             cmd.CommandText = "select TOP 1 SATUNVAN FROM SATKART WITH(NOLOCK) WHERE SATKOD=@CARKOD"
         End If
-        TextEdit2.Text = cmd.ExecuteScalar.ToString.Trim
+        ' An account without a title row (a card not saved yet) shows an empty title.
+        TextEdit2.Text = If(cmd.ExecuteScalar, "").ToString.Trim
         If Baglanti.State = ConnectionState.Open Then Baglanti.Close()
+        bekle = False
     End Sub
 
     Private Sub BarButtonItem5_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem5.ItemClick
@@ -124,7 +126,8 @@ Public Class FrmMusteriTeknikNot
                                   "INSERT INTO CARDETAY(CARDETKOD, CARDETSIRANO, CARDETBOLUM, CARDETNOT,CAREKLEYEN,CARGUNCELLEYEN," & vbNewLine & _
                                   "CAREKLEMETAR,CARGUNCELLEMETAR)" & vbNewLine & _
                                   "VALUES(@CARKOD,@SIRA,@BOLUM,@NOTMETNI," & vbNewLine & _
-                                  "@KULKOD,@KULKOD,@EKLEMETAR,@GUNCELLEMETAR)"
+                                  "@KULKOD,@KULKOD,@EKLEMETAR,@GUNCELLEMETAR)" & vbNewLine & _
+                                  "SELECT @SIRA"
                 cmd.Parameters.AddWithValue("@BOLUM", txtbolum.SelectedItem.ToString.Trim)
                 cmd.Parameters.AddWithValue("@NOTMETNI", txtnot.Text.Trim)
                 ' Appending "" turns a Nothing user code into an empty string.
@@ -132,7 +135,8 @@ Public Class FrmMusteriTeknikNot
                 ' Timestamps are sent as text in the yyyyMMdd HH:mm:ss form.
                 cmd.Parameters.AddWithValue("@EKLEMETAR", Now.ToString("yyyyMMdd HH:mm:ss"))
                 cmd.Parameters.AddWithValue("@GUNCELLEMETAR", Now.ToString("yyyyMMdd HH:mm:ss"))
-                cmd.ExecuteNonQuery()
+                ' The new sequence stays in the editor, so saving again updates this note.
+                txtsirano.Text = cmd.ExecuteScalar
             Else
                 cmd.CommandText = "UPDATE CARDETAY" & vbNewLine & _
                                   "SET CARDETBOLUM=@BOLUM,CARDETNOT=@NOTMETNI," & vbNewLine & _
@@ -159,8 +163,8 @@ Public Class FrmMusteriTeknikNot
                 txtnot.Text = ""
                 txtsirano.Text = ""
                 txtbolum.Focus()
-                bekle = False
             End If
+            bekle = False
 
         Catch ex As Exception
             msg.Hata(ex)
@@ -182,7 +186,7 @@ Public Class FrmMusteriTeknikNot
         Catch ex As Exception : End Try
     End Sub
 
-    Private Sub txtbolum_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtbolum_TextChanged(sender As Object, e As EventArgs) Handles txtbolum.TextChanged, txtnot.TextChanged
         Try
             bekle = True
         Catch ex As Exception : End Try
@@ -250,7 +254,7 @@ Public Class FrmMusteriTeknikNot
     ''' <summary>
     ''' Delete is enabled only while a stored note, with a non-zero sequence, is loaded.
     ''' </summary>
-    Private Sub txtsirano_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtsirano_TextChanged(sender As Object, e As EventArgs) Handles txtsirano.TextChanged
         Try
             If txtsirano.Text.Trim = "" Or txtsirano.Text.Trim = "0" Then
                 btnsil.Enabled = False

@@ -658,27 +658,30 @@ Namespace DevExpress.XtraEditors
             Return If(v Is Nothing, "", v.ToString)
         End Function
 
-        ''' <summary>The template's lines: the text of each innermost element, a new line where a block holding other blocks ends.</summary>
+        ''' <summary>The template's lines: each innermost element is a cell (empty ones too); a line ends where a block holding other blocks closes.</summary>
         Public Function GetLines() As List(Of List(Of String))
             Dim filled = Regex.Replace(If(HtmlTemplate.Template, ""), "\$\{(\w+)\}", Function(m) FieldValue(m.Groups(1).Value))
             Dim lines As New List(Of List(Of String))
             Dim current As New List(Of String)
-            Dim lastWasClose = False
-            For Each m As Match In Regex.Matches(filled, "<(/?)(\w+)[^>]*>|([^<]+)")
-                If m.Groups(3).Success Then
-                    Dim t = Net.WebUtility.HtmlDecode(m.Groups(3).Value).Trim
-                    If t <> "" Then current.Add(t) : lastWasClose = False
+            Dim innermost = False
+            Dim text As New Text.StringBuilder
+            For Each m As Match In Regex.Matches(filled, "<(/?)(\w+)[^>]*?(/?)>|([^<]+)")
+                If m.Groups(4).Success Then
+                    text.Append(Net.WebUtility.HtmlDecode(m.Groups(4).Value))
+                ElseIf m.Groups(2).Value.ToLowerInvariant = "br" OrElse m.Groups(3).Value = "/" Then
+                    Continue For
                 ElseIf m.Groups(1).Value = "/" Then
-                    If lastWasClose AndAlso current.Count > 0 Then
+                    If innermost Then
+                        current.Add(text.ToString.Trim)
+                    ElseIf current.Count > 0 Then
                         lines.Add(current)
                         current = New List(Of String)
                     End If
-                    lastWasClose = True
-                ElseIf m.Groups(2).Value.ToLowerInvariant = "br" Then
-                    lines.Add(current)
-                    current = New List(Of String)
+                    innermost = False
+                    text.Clear()
                 Else
-                    lastWasClose = False
+                    innermost = True
+                    text.Clear()
                 End If
             Next
             If current.Count > 0 Then lines.Add(current)
@@ -715,6 +718,12 @@ Namespace DevExpress.XtraEditors
     ''' <summary>A small button that draws its own caption and image (Mono leaves the text out of buttons shorter than a text line).</summary>
     Friend Class CaptionButton
         Inherits Button
+
+        Public Sub New()
+            FlatStyle = FlatStyle.Flat
+            FlatAppearance.BorderColor = SystemColors.ControlDark
+            BackColor = SystemColors.ControlLight
+        End Sub
 
         Public Property Caption As String = ""
         Public Property Glyph As Image

@@ -290,7 +290,9 @@ Namespace DevExpress.XtraEditors
 
         Private Sub ApplyColors()
             Dim p = Properties
-            TextBox.BackColor = If(p.Appearance.Options.UseBackColor AndAlso Not p.Appearance.BackColor.IsEmpty, p.Appearance.BackColor, If(Enabled, SystemColors.Window, SystemColors.Control))
+            Dim back = If(p.Appearance.Options.UseBackColor AndAlso Not p.Appearance.BackColor.IsEmpty, p.Appearance.BackColor, If(Enabled, SystemColors.Window, SystemColors.Control))
+            If back.A < 255 Then back = If(Parent IsNot Nothing, Parent.BackColor, SystemColors.Control)
+            TextBox.BackColor = back
             If Not _promptShown Then TextBox.ForeColor = If(p.Appearance.Options.UseForeColor AndAlso Not p.Appearance.ForeColor.IsEmpty, p.Appearance.ForeColor, SystemColors.WindowText)
         End Sub
 
@@ -458,7 +460,7 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Sub OnBackColorChanged(e As EventArgs)
             MyBase.OnBackColorChanged(e)
-            If TextBox IsNot Nothing Then TextBox.BackColor = BackColor
+            If TextBox IsNot Nothing AndAlso BackColor.A = 255 Then TextBox.BackColor = BackColor
         End Sub
     End Class
 
@@ -542,7 +544,7 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Sub ApplyProperties()
             MyBase.ApplyProperties()
             If _rightPanel Is Nothing Then Return
-            If TextBox IsNot Nothing AndAlso TextIsReadOnly() AndAlso Not Properties.ReadOnly Then TextBox.BackColor = If(Enabled, SystemColors.Window, SystemColors.Control)
+            If TextBox IsNot Nothing AndAlso TextIsReadOnly() AndAlso Not Properties.ReadOnly AndAlso Not Properties.Appearance.Options.UseBackColor Then TextBox.BackColor = If(Enabled, SystemColors.Window, SystemColors.Control)
             TextBox.Visible = Properties.TextEditStyle <> TextEditStyles.HideTextEditor
             BuildButtons()
         End Sub

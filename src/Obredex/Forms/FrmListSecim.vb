@@ -103,7 +103,14 @@ Namespace ObredexForms
             Sec()
         End Sub
 
-        ''' <summary>Enter picks and Escape closes wherever the focus is; Down leaves the search box for the grid.</summary>
+        Private Sub GridControl1_KeyDown(sender As Object, e As KeyEventArgs) Handles GridControl1.KeyDown
+            If e.KeyCode = Keys.Enter Then
+                e.Handled = True
+                Sec()
+            End If
+        End Sub
+
+        ''' <summary>Enter picks and Escape closes outside the grid too; Down leaves the search box for the grid.</summary>
         Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
             If keyData = Keys.Enter Then
                 Sec()

@@ -1010,6 +1010,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
 #Region "Display"
 
         Private Function IsNumericColumn(c As GridColumn) As Boolean
+            ' A column shown through an editor (lookup, button, date...) aligns as text, unless the editor is a calculator.
+            If c.ColumnEdit IsNot Nothing AndAlso Not TypeOf c.ColumnEdit Is RepositoryItemCalcEdit AndAlso c.ColumnEdit.GetType() IsNot GetType(RepositoryItemTextEdit) Then Return False
             If c.DisplayFormat.FormatType = FormatType.Numeric Then Return True
             If _table IsNot Nothing AndAlso _table.Columns.Contains(c.FieldName) Then
                 Dim t = _table.Columns(c.FieldName).DataType
