@@ -150,7 +150,7 @@ Partial Public Class FrmCariKart
         End Try
     End Sub
 
-    Private Sub txtodemesekli_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub txtodemesekli_SelectedIndexChanged(sender As Object, e As EventArgs) Handles txtodemesekli.SelectedIndexChanged
         Try
             ' The match is on the displayed text. Cash and credit card hide the payment-days field
             ' and its label. Any other value shows them.
@@ -263,12 +263,11 @@ Partial Public Class FrmCariKart
 
                 Dim com As New SqlClient.SqlCommand
                 com.Connection = Baglan
-                ' The count is taken for the customer code, not for the text in the clicked
-                ' editor. 0 opens a new card prefilled with the editor text (or the customer code)
-                ' and the title. 1 opens the account in the editor. More than 1 shows the list
-                ' filtered by the editor text.
+                ' The count is taken for the text in the clicked editor. 0 opens a new card
+                ' prefilled with the editor text (or the customer code) and the title. 1 opens the
+                ' account in the editor. More than 1 shows the list filtered by the editor text.
                 com.CommandText = "SELECT COUNT(*) FROM MUHHESAP WHERE MUHKOD =@MUHKOD"
-                com.Parameters.AddWithValue("@MUHKOD", txtsatkod.Text.Trim)
+                com.Parameters.AddWithValue("@MUHKOD", TryCast(sender, ButtonEdit).Text.Trim)
                 Dim say As Integer = CInt(com.ExecuteScalar)
 
                 If say = 0 Then

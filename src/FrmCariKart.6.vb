@@ -97,7 +97,7 @@ SELECT * FROM TEKAKT INNER JOIN
 ON TEKAKTKOD=SS.TEKAKTILGKOD AND TEKAKTSIRANO=SS.TEKAKTILGSIRANO WHERE TEKAKTMODUL=" & Moduller.Musteriler & " )A)X WHERE X.CARKOD = @CARKOD  AND X.TEKAKTDURUMU NOT LIKE '%Oluşturuldu%' AND  X.TEKAKTDURUMU NOT LIKE '%Güncellendi%'"
             ' When KULACIKLAMA1 is "1", the value "%" makes the LIKE match every sales code, so
             ' the user sees everyone's activities. Otherwise LIKE compares with the user's own
-            ' code and has no wildcard. A Nothing code becomes "".
+            ' code, as text, and has no wildcard.
             cmd.Parameters.AddWithValue("@KULKOD", If(KulInfo.KULACIKLAMA1 = "1", "%", CStr(KulKod)))
             ' The department match only applies when GDepartmanAktiviteGor equals 1. Otherwise the
             ' TKULDETAY subquery returns no row and that branch never matches.
@@ -121,7 +121,7 @@ ON TEKAKTKOD=SS.TEKAKTILGKOD AND TEKAKTSIRANO=SS.TEKAKTILGSIRANO WHERE TEKAKTMOD
     End Sub
     ''' <summary>
     ''' Loads the document types defined for the current module into the type lookup, sorted by
-    ''' name.
+    ''' name, and the card's documents into the list.
     ''' </summary>
     Public Sub DokumanGetir()
         Try
@@ -143,6 +143,14 @@ ON TEKAKTKOD=SS.TEKAKTILGKOD AND TEKAKTSIRANO=SS.TEKAKTILGSIRANO WHERE TEKAKTMOD
             ' values.
             txtdoktip.Properties.ValueMember = "DOKTIPID"
             txtdoktip.Properties.DisplayMember = "DOKTIPADI"
+
+            ' The documents attached to this card, for the list below the form.
+            cmd.CommandText = "SELECT * FROM " & MasterName & "..DOKUMAN WHERE DOKMODUL=@MODUL AND DOKKOD1=@KOD ORDER BY DOKID"
+            cmd.Parameters.AddWithValue("@MODUL", CInt(modul))
+            cmd.Parameters.AddWithValue("@KOD", doktip)
+            Dim dtListe As New DataTable
+            da.Fill(dtListe)
+            GridControl2.DataSource = dtListe
 
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
 

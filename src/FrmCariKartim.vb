@@ -251,6 +251,7 @@ Partial Public Class FrmCariKart
                         txtdokacik.Text = ""
                         txtdoktip.Text = ""
                         txtdokid.Text = ""
+                        DokumanGetir()
                         Msg.Mesaj("Kayıt İşlemi Tamamlandı ...", False)
                     End If
                 Catch ex As Exception
@@ -313,6 +314,7 @@ Partial Public Class FrmCariKart
                 Komut.Parameters.AddWithValue("@DOKID", GridViewDokumanListesi.GetFocusedRowCellValue("DOKID").ToString.Trim)
                 Komut.ExecuteNonQuery()
                 Baglan.Close()
+                DokumanGetir()
                 Msg.Mesaj("Doküman Başarıyla Silindi ...", False)
             Else
                 ' Any button other than open (0) and delete (1) saves a copy. The dialog suggests

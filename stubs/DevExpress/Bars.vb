@@ -456,7 +456,10 @@ Namespace DevExpress.XtraBars
             End Get
             Set(value As Boolean)
                 _visible = value
-                If Strip IsNot Nothing Then Strip.Visible = value
+                If Strip Is Nothing Then Return
+                Strip.Visible = value
+                Dim dock = If(TryCast(Strip.Parent, BarDockControl), TryCast(Strip.Parent?.Parent, BarDockControl))
+                dock?.FitToStrips()
             End Set
         End Property
 
@@ -531,28 +534,52 @@ Namespace DevExpress.XtraBars
             End Get
         End Property
 
-        Friend Sub PlaceStrips(strips As IEnumerable(Of ToolStrip))
+        ''' <summary>Shows the bars' strips: one line per DockRow, bars of a line side by side in DockCol order.</summary>
+        Friend Sub PlaceStrips(bars As IEnumerable(Of Bar))
             SuspendLayout()
-            For Each c In Controls.OfType(Of ToolStrip).ToList
+            For Each c In Controls.Cast(Of Control).ToList
                 Controls.Remove(c)
             Next
             Dim vertical = BarDockStyle = XtraBars.BarDockStyle.Left OrElse BarDockStyle = XtraBars.BarDockStyle.Right
-            For Each s In strips.Reverse
-                s.Dock = If(vertical, System.Windows.Forms.DockStyle.Left, System.Windows.Forms.DockStyle.Top)
-                If vertical Then s.LayoutStyle = ToolStripLayoutStyle.VerticalStackWithOverflow
-                Controls.Add(s)
+            Dim rows = bars.GroupBy(Function(b) b.DockRow).OrderBy(Function(g) g.Key).ToList
+            For Each row In Enumerable.Reverse(rows)
+                Dim inRow = row.OrderBy(Function(b) b.DockCol).ToList
+                If vertical OrElse inRow.Count = 1 Then
+                    For Each b In Enumerable.Reverse(inRow)
+                        b.Strip.Dock = If(vertical, System.Windows.Forms.DockStyle.Left, System.Windows.Forms.DockStyle.Top)
+                        If vertical Then b.Strip.LayoutStyle = ToolStripLayoutStyle.VerticalStackWithOverflow
+                        Controls.Add(b.Strip)
+                    Next
+                Else
+                    Dim line As New FlowLayoutPanel With {.Dock = System.Windows.Forms.DockStyle.Top, .WrapContents = False, .Margin = Padding.Empty, .Padding = Padding.Empty,
+                        .Height = inRow.Max(Function(b) b.Strip.PreferredSize.Height)}
+                    For Each b In inRow
+                        b.Strip.Dock = System.Windows.Forms.DockStyle.None
+                        b.Strip.AutoSize = True
+                        b.Strip.Margin = Padding.Empty
+                        line.Controls.Add(b.Strip)
+                    Next
+                    Controls.Add(line)
+                End If
             Next
             ResumeLayout()
             FitToStrips()
         End Sub
 
+        ''' <summary>The height (or width) of a line of bars.</summary>
+        Protected Shared Function LineExtent(c As Control, vertical As Boolean) As Integer
+            If TypeOf c Is ToolStrip Then Return If(c.Visible OrElse Not c.IsHandleCreated, If(vertical, c.PreferredSize.Width, c.PreferredSize.Height), 0)
+            Dim shown = c.Controls.Cast(Of Control).Where(Function(s) s.Visible OrElse Not s.IsHandleCreated).ToList
+            If shown.Count = 0 Then Return 0
+            Return shown.Max(Function(s) s.PreferredSize.Height)
+        End Function
+
         Friend Overridable Sub FitToStrips()
-            Dim shown = Controls.OfType(Of ToolStrip).Where(Function(s) s.Visible OrElse Not IsHandleCreated).ToList
             Select Case BarDockStyle
                 Case XtraBars.BarDockStyle.Top, XtraBars.BarDockStyle.Bottom
-                    Height = shown.Sum(Function(s) s.PreferredSize.Height)
+                    Height = Controls.Cast(Of Control).Sum(Function(c) LineExtent(c, False))
                 Case XtraBars.BarDockStyle.Left, XtraBars.BarDockStyle.Right
-                    Width = shown.Sum(Function(s) s.PreferredSize.Width)
+                    Width = Controls.Cast(Of Control).Sum(Function(c) LineExtent(c, True))
             End Select
         End Sub
     End Class
@@ -573,7 +600,7 @@ Namespace DevExpress.XtraBars
 
         Friend Overrides Sub FitToStrips()
             If Dock = System.Windows.Forms.DockStyle.Top OrElse Dock = System.Windows.Forms.DockStyle.Bottom Then
-                Height = Math.Max(Height, Controls.OfType(Of ToolStrip).Sum(Function(s) s.PreferredSize.Height))
+                Height = Math.Max(Height, Controls.Cast(Of Control).Sum(Function(c) LineExtent(c, False)))
             End If
         End Sub
     End Class
@@ -665,7 +692,7 @@ Namespace DevExpress.XtraBars
         Public Sub BuildBars()
             If _form Is Nothing Then Return
             Built = True
-            Dim placed As New Dictionary(Of BarDockControl, List(Of ToolStrip))
+            Dim placed As New Dictionary(Of BarDockControl, List(Of Bar))
             For Each b In Bars.OrderBy(Function(x) x.DockRow).ThenBy(Function(x) x.DockCol)
                 If b.Strip IsNot Nothing Then
                     b.Strip.Parent?.Controls.Remove(b.Strip)
@@ -689,8 +716,8 @@ Namespace DevExpress.XtraBars
                     dock = DockControls.FirstOrDefault(Function(d) d.BarDockStyle = style)
                 End If
                 If dock Is Nothing Then Continue For
-                If Not placed.ContainsKey(dock) Then placed(dock) = New List(Of ToolStrip)
-                placed(dock).Add(strip)
+                If Not placed.ContainsKey(dock) Then placed(dock) = New List(Of Bar)
+                placed(dock).Add(b)
             Next
             For Each kv In placed
                 kv.Key.PlaceStrips(kv.Value)

@@ -48,14 +48,7 @@ Namespace ObredexForms
 
         ''' <summary>Adds a visible grid column for a field of the query.</summary>
         Protected Sub Kolon(alan As String, baslik As String)
-            Dim col As New DevExpress.XtraGrid.Columns.GridColumn
-            col.FieldName = alan
-            col.Caption = baslik
-            col.Name = "col" & alan
-            col.Visible = True
-            col.VisibleIndex = GridView1.Columns.Count
-            col.Width = 150
-            GridView1.Columns.Add(col)
+            GridView1.Columns.AddVisible(alan, baslik).Width = 150
         End Sub
 
         ''' <summary>Builds the returned item from the picked row.</summary>
