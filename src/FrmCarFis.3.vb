@@ -71,6 +71,8 @@ Partial Public Class FrmCarFis
                 txtcarfisdovtar.Text = If(CDate(ayraccmdreader("CARFISDOVTAR").ToString().Trim()).Year = 1900, String.Empty, CDate(ayraccmdreader("CARFISDOVTAR").ToString().Trim()))
                 btnSil.Enabled = True
                 btnYazdir.Enabled = True
+                ' The date may not change, so the buttons that need a stored voucher follow the ref no. here.
+                txtcarfistar_TextChanged(txtcarfistar, EventArgs.Empty)
                 ' The reader must be closed before kmut is reused by the adapter below, because a
                 ' connection can have only one open reader here.
                 ayraccmdreader.Close()

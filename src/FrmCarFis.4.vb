@@ -40,8 +40,10 @@ Partial Public Class FrmCarFis
                             Dim Frm As New FrmListCarKart(True)
                             Frm.txtAra.Text = cell
                             If Frm.ShowDialog = Windows.Forms.DialogResult.OK Then
+                                yanbekle = True
                                 GridViewCariFisKalem.SetRowCellValue(e.RowHandle, "CARHARCARKOD", Frm.Result(0).CarKod)
                                 GridViewCariFisKalem.SetRowCellValue(e.RowHandle, "CARHARCARUNVAN", Frm.Result(0).Unvan1)
+                                yanbekle = False
                             End If
                         Else
                             CmdGetir.CommandText = "select top 1 CARKOD,CARUNVAN FROM " & ObredexCommon.Islemler.SirketName & "..CARKART WITH(NOLOCK) WHERE 1=1 " & Kisit & " AND CARKOD + ' ' + CARUNVAN LIKE '%'+ @Ara +'%'"
@@ -64,8 +66,10 @@ Partial Public Class FrmCarFis
                                 Frm.txtAra.Text = cell
 
                                 If Frm.ShowDialog = Windows.Forms.DialogResult.OK Then
+                                    yanbekle = True
                                     GridViewCariFisKalem.SetRowCellValue(e.RowHandle, "CARHARCARKOD", Frm.Result(0).CarKod.ToString)
                                     GridViewCariFisKalem.SetRowCellValue(e.RowHandle, "CARHARCARUNVAN", Frm.Result(0).Unvan1.ToString)
+                                    yanbekle = False
                                 End If
                             End If
                         End If
@@ -89,8 +93,10 @@ Partial Public Class FrmCarFis
                             Dim Frm As New FrmListCarKart(True)
                             Frm.txtAra.Text = cell
                             If Frm.ShowDialog = Windows.Forms.DialogResult.OK Then
+                                yanbekle = True
                                 GridViewCariFisKalem.SetRowCellValue(e.RowHandle, "CARHARCARKARSIKOD", Frm.Result(0).CarKod.ToString)
                                 GridViewCariFisKalem.SetRowCellValue(e.RowHandle, "CARHARCARKARSIUNVAN", Frm.Result(0).Unvan1.ToString)
+                                yanbekle = False
                             End If
                         Else
                             CmdGetir.CommandText = "select top 1 CARKOD,CARUNVAN FROM " & ObredexCommon.Islemler.SirketName & "..CARKART WITH(NOLOCK) WHERE 1=1 " & Kisit & " AND CARKOD + ' ' + CARUNVAN LIKE '%'+ @Ara +'%'"
@@ -108,8 +114,10 @@ Partial Public Class FrmCarFis
                                 Dim Frm As New FrmListCarKart(True)
                                 Frm.txtAra.Text = cell
                                 If Frm.ShowDialog = Windows.Forms.DialogResult.OK Then
+                                    yanbekle = True
                                     GridViewCariFisKalem.SetRowCellValue(e.RowHandle, "CARHARCARKARSIKOD", Frm.Result(0).CarKod.ToString)
                                     GridViewCariFisKalem.SetRowCellValue(e.RowHandle, "CARHARCARKARSIUNVAN", Frm.Result(0).Unvan1.ToString)
+                                    yanbekle = False
                                 End If
                             End If
                         End If

@@ -30,9 +30,9 @@ Partial Public Class FrmCarFis
     ''' </summary>
     Private Sub btnKaydet_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnKaydet.ItemClick, btnKaydetYeni.ItemClick
         Try
-            ' An empty number means a new voucher and needs the add right. Any other number needs
-            ' the edit right.
-            If txtcarfisrefno.Text = "" Then
+            ' An empty or "0" number means a new voucher and needs the add right. Any other number
+            ' needs the edit right.
+            If txtcarfisrefno.Text = "" Or txtcarfisrefno.Text = "0" Then
                 If Yetki.Cari(ObredexCommon.Obredex.Yetki.Cari.YETKICARIFISEKLE, True) Then
                 Else : Exit Sub : End If
             Else
@@ -504,8 +504,8 @@ Partial Public Class FrmCarFis
                             Dim varISLEMTIPI As String = row("CARHARISTIPNO").ToString.Trim
                             ' The flag columns may hold either numeric or boolean values, so both
                             ' "1" and "True" count as set.
-                            Dim varIADEFLAG As Integer = If(row("CARHARIADEFLAG").ToString.Trim = "1" Or row("CARHARIADEFLAG").ToString.Trim = "True", 1, 0)
-                            Dim varCSKENDIFLAG As Integer = If(row("CARHARCSKENDI").ToString.Trim = "1" Or row("CARHARCSKENDI").ToString.Trim = "True", 1, 0)
+                            Dim varIADEFLAG As Integer = If(row("CARHARIADEFLAG2").ToString.Trim = "1" Or row("CARHARIADEFLAG2").ToString.Trim = "True", 1, 0)
+                            Dim varCSKENDIFLAG As Integer = If(row("CARHARCSKENDI2").ToString.Trim = "1" Or row("CARHARCSKENDI2").ToString.Trim = "True", 1, 0)
 
                             Dim varCARHARCARKOD As String = row("CARHARCARKOD").ToString.Trim
                             Dim varCARHARCARUNVAN As String = row("CARHARCARUNVAN").ToString.Trim
@@ -792,6 +792,8 @@ Partial Public Class FrmCarFis
                 Next
 
                 Me.Text = "Cari Fiş (" + TipFis.CARFTKOD.ToString + ")(" + txtcarfisrefno.Text.Trim + ")"
+                ' The buttons that need a stored voucher follow the new ref no.
+                txtcarfistar_TextChanged(txtcarfistar, EventArgs.Empty)
 
                 ' An exception before this point goes to the Catch below, which rolls the
                 ' transaction back.

@@ -264,9 +264,9 @@ Partial Public Class FrmCarFis
                 Cari.DeleteCariFis(txtcarfisrefno.Text.Trim)
                 obredexGenel.SetLockTable(Enums.Moduller.Cari)
                 Tran.Commit()
-                ' This runs only after Commit, so the form is reset to a new voucher of type
-                ' TipGenel.CARGENFTNO only once the deletion has been committed.
-                yenicarifis(TipGenel.CARGENFTNO)
+                ' This runs only after Commit, so the form is reset to a new voucher of the same
+                ' type only once the deletion has been committed.
+                yenicarifis(TipFis.CARFTNO)
                 Msg.Mesaj(Msg.Deleted, False)
                 txtcarfistar.Focus()
             Catch ex As Exception
@@ -381,7 +381,7 @@ Partial Public Class FrmCarFis
                 btnSeciliKarsiMusteriBilgileri.Enabled = False
                 btnSeciliKarMusteriHesapEkstresi.Enabled = False
             End If
-            If txtcarfisrefno.Text.Trim = "" Then
+            If txtcarfisrefno.Text.Trim = "" Or txtcarfisrefno.Text.Trim = "0" Then
                 btnKayitBilgisi.Enabled = False
             Else
                 btnKayitBilgisi.Enabled = True
@@ -460,7 +460,10 @@ Partial Public Class FrmCarFis
             Dim prevcar As String = (GridViewCariFisKalem.GetFocusedRowCellValue("CARHARCARKOD")).ToString.Trim
             kart.txtAra.Text = prevcar
             If kart.ShowDialog = Windows.Forms.DialogResult.OK Then
+                yanbekle = True
                 GridViewCariFisKalem.SetFocusedRowCellValue("CARHARCARKOD", kart.Result(0).CarKod.Trim)
+                GridViewCariFisKalem.SetFocusedRowCellValue("CARHARCARUNVAN", kart.Result(0).Unvan1)
+                yanbekle = False
             End If
         Catch ex As Exception
             Msg.Hata(ex)

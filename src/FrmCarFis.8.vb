@@ -144,18 +144,13 @@ Partial Public Class FrmCarFis
 
                     If Baglan.State = ConnectionState.Open Then Baglan.Close()
 
-                    ' After this step Baki is never negative, so any nonzero balance goes into
-                    ' CARHARALACAK whatever its sign. For example, a balance of -250 and one of
-                    ' 250 both write 250 as a credit.
-                    If Baki < 0 Then
-                        Baki = Baki * (-1)
-                    End If
-                    ' The CARHARBORC branch is reached only when the balance is exactly zero, so
-                    ' it writes 0 into the debit cell.
+                    ' A debit balance goes in as a credit and a credit balance as a debit, so the
+                    ' line closes the balance. For example, 250 writes a credit of 250 and -250 a
+                    ' debit of 250.
                     If Baki > 0 Then
                         GridViewCariFisKalem.SetFocusedRowCellValue("CARHARALACAK", Baki)
                     Else
-                        GridViewCariFisKalem.SetFocusedRowCellValue("CARHARBORC", Baki)
+                        GridViewCariFisKalem.SetFocusedRowCellValue("CARHARBORC", Baki * (-1))
                     End If
                 End If
             End If

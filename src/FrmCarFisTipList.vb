@@ -45,7 +45,7 @@ Public Class FrmCarFisTipList
                     "and CAST(CARFTNO AS VARCHAR) + ' ' + CARFTKOD + ' ' + CARFTACIKLAMA LIKE '%' + @ara   +'%'"
             ' A typed '*' becomes the SQL wildcard '%', so "A*B" matches any text with A followed
             ' later by B.
-            DtCom.Parameters.AddWithValue("@ara", Replace(txtara.Text.Trim, "*", "%"))
+            DtCom.Parameters.AddWithValue("@ara", txtara.Text.Trim.Replace("*", "%"))
 
 
 

@@ -172,8 +172,8 @@ Partial Public Class FrmCariKart
             If sonKod = "" Then Throw New InvalidOperationException("Bu aralıkta son kullanılan kod bulunamadı. İlk kart kodunu elle giriniz veya kod aralığını belirtiniz (örnek: POT*).")
 
             ' The connection is still open here because the check runs once for each candidate
-            ' code. A code counts as free when no title is stored for it.
-            Return CariKartGuvenligi.SonrakiBosKod(sonKod, Function(kod) String.IsNullOrWhiteSpace(KayitliKartUnvani(baglanti, kod)))
+            ' code. A code counts as used when a card has it.
+            Return CariKartGuvenligi.SonrakiBosKod(sonKod, Function(kod) KayitliKartUnvani(baglanti, kod) IsNot Nothing)
         End Using
     End Function
 

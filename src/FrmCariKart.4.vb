@@ -539,7 +539,7 @@ Partial Public Class FrmCariKart
                 ' the visible ones. ADRITEMNO is the row's heading number (BASITEMNO), which
                 ' the load matches on; the grid rows follow the heading list's order.
                 GridViewAdresler.ClearColumnsFilter()
-                Dim basliklar = CType(txtcaryazisma.Properties.DataSource, DataTable)
+                Dim basliklar = CType(txtcaryazisma.Properties.DataSource, System.Data.DataTable)
                 For i = 0 To GridViewAdresler.DataRowCount - 1
                     Komut.Parameters.Clear()
                     Dim baslikSatiri = GridViewAdresler.GetDataSourceRowIndex(i)

@@ -113,10 +113,10 @@ Public Class FrmTopluCariKarti
         Try
             Dim gCol As GridColumn = GridViewTopluCariKarti.FocusedColumn
             ' The special-code columns carry their slot number, 1 to 5, in Tag. That number tells
-            ' the picker which code list to show. A column without a numeric Tag fails this
-            ' conversion.
+            ' the picker which code list (slot, module) to show. A column without a numeric Tag
+            ' fails this conversion.
             Dim TagMdl As Integer = gCol.Tag
-            Dim frm As New ObredexForms.FrmListOzkod(2, TagMdl)
+            Dim frm As New ObredexForms.FrmListOzkod(TagMdl, 2)
             If frm.ShowDialog = DialogResult.OK Then
                 ' The chosen code goes into the column that was focused when the button was
                 ' pressed.
@@ -198,8 +198,9 @@ Public Class FrmTopluCariKarti
             YanBekle = False
             Dim Sayac As Integer = 0
             Dim tam As Object()
-            ' Reads the focused row, not necessarily the row whose cell changed.
-            tam = GridViewTopluCariKarti.GetDataRow(GridViewTopluCariKarti.FocusedRowHandle).ItemArray
+            ' Reads the focused row, not necessarily the row whose cell changed. FLAG and CARSTATE
+            ' (the first two items) are skipped, so only the card's own cells count.
+            tam = GridViewTopluCariKarti.GetDataRow(GridViewTopluCariKarti.FocusedRowHandle).ItemArray.Skip(2).Select(Function(x) x.ToString).ToArray
             For Each dazs As String In tam
                 If dazs Is Nothing Then
                 Else
@@ -535,9 +536,9 @@ Public Class FrmTopluCariKarti
     End Sub
 
     ''' <summary>
-    ''' Requires an untrimmed code and title on every row, so it stops at the first empty row,
-    ''' including the blank rows the grid starts with. It marks each row as existing or new and
-    ''' writes nothing to the database.
+    ''' Requires an untrimmed code and title on every row that has either; rows with neither, such
+    ''' as the blank rows the grid starts with, are skipped. It marks each row as existing or new
+    ''' and writes nothing to the database.
     ''' </summary>
     Private Sub btnKontrolEt_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnKontrolEt.ItemClick
         Try
@@ -550,6 +551,7 @@ Public Class FrmTopluCariKarti
                 Dim CariKodu As String = karti("CARKOD").ToString
                 Dim CariUnvan As String = karti("CARUNVAN").ToString
                 Dim CariUnvan2 As String = karti("CARUNVAN2").ToString
+                If CariKodu.Trim = "" And CariUnvan.Trim = "" Then Continue For
                 If CariKodu = "" Then
                     Msg.Mesaj("Lütfen Cari Kodu Belirtiniz ...", True)
                     GridViewTopluCariKarti.FocusedRowHandle = i
@@ -573,9 +575,9 @@ Public Class FrmTopluCariKarti
                     dr.Close()
                 Else
                     dr.Close()
-                    ' This write is not guarded by YanBekle, so it also runs YanTopla and sets
-                    ' FLAG on that row.
+                    YanBekle = True
                     GridViewTopluCariKarti.SetRowCellValue(i, "CARSTATE", "Yeni Cari")
+                    YanBekle = False
                 End If
             Next
         Catch ex As Exception
@@ -709,7 +711,35 @@ Public Class FrmTopluCariKarti
 
     Private Sub btnSablonOlustur_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnSablonOlustur.ItemClick
         Try
+            ' The template is the grid's columns without rows, written through the export, so
+            ' Dışardan Al reads it back once filled.
+            GridControl1.DataSource = DtCari.Clone
+            Dim frm As New ObredexForms.FrmExport(GridViewTopluCariKarti, "Toplu Cari Kartı Şablonu")
+            frm.ShowDialog()
+        Catch ex As Exception
+            Msg.Hata(ex)
+        Finally
+            GridControl1.DataSource = DtCari
+        End Try
+    End Sub
 
+    Private Sub btnYapistir_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnYapistir.ItemClick
+        Try
+            ' Clipboard text as a spreadsheet copies it: one line per row, cells split by tabs. It
+            ' is written from the focused cell on, in the shown column order; rows are added at the
+            ' end as needed. Save checks the pasted cards.
+            Dim Kolonlar = GridViewTopluCariKarti.Columns.Cast(Of GridColumn).Where(Function(c) c.Visible).OrderBy(Function(c) c.VisibleIndex).ToList
+            Dim Ilk = Math.Max(0, Kolonlar.IndexOf(GridViewTopluCariKarti.FocusedColumn))
+            Dim Satir = Math.Max(0, GridViewTopluCariKarti.FocusedRowHandle)
+            For Each Metin In Clipboard.GetText.Replace(vbCr, "").Split(vbLf).Where(Function(m) m <> "")
+                Dim karti As DataRow = If(Satir < GridViewTopluCariKarti.DataRowCount, GridViewTopluCariKarti.GetDataRow(Satir), DtCari.Rows.Add())
+                Dim Hucreler = Metin.Split(vbTab)
+                For j = 0 To Math.Min(Hucreler.Length, Kolonlar.Count - Ilk) - 1
+                    karti(Kolonlar(Ilk + j).FieldName) = Hucreler(j).Trim
+                Next
+                Satir += 1
+            Next
+            Bekle = True
         Catch ex As Exception
             Msg.Hata(ex)
         End Try

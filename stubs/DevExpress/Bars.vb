@@ -1,4 +1,4 @@
-' Stand-in for the DevExpress WinForms controls: bar manager, bars, bar items and popup menus, shown as WinForms tool strips.
+' Stand-in for the DevExpress WinForms controls: bar manager, bars, bar items, popup menus (shown as WinForms tool strips) and the Windows-UI button panel.
 Imports System.Collections.ObjectModel
 Imports System.ComponentModel
 Imports DevExpress.Utils
@@ -54,13 +54,9 @@ Namespace DevExpress.XtraBars
             Me.Key = key
         End Sub
 
-        Public Sub New(key1 As Keys, key2 As Keys)
-            Me.Key = key1
-        End Sub
-
         Public ReadOnly Property Key As Keys
 
-        Public ReadOnly Property IsExist As Boolean
+        Friend ReadOnly Property IsExist As Boolean
             Get
                 Return Key <> Keys.None
             End Get
@@ -77,22 +73,17 @@ Namespace DevExpress.XtraBars
     Public Class ItemClickEventArgs
         Inherits EventArgs
 
-        Public Sub New(item As BarItem, link As BarItemLink)
+        Public Sub New(item As BarItem)
             Me.Item = item
-            Me.Link = link
         End Sub
 
         Public ReadOnly Property Item As BarItem
-        Public ReadOnly Property Link As BarItemLink
     End Class
 
     Public Delegate Sub ItemClickEventHandler(sender As Object, e As ItemClickEventArgs)
 
     Public Class BarItemAppearances
         Public ReadOnly Property Normal As New AppearanceObject
-        Public ReadOnly Property Hovered As New AppearanceObject
-        Public ReadOnly Property Pressed As New AppearanceObject
-        Public ReadOnly Property Disabled As New AppearanceObject
     End Class
 
     Public Class BarItemImageOptions
@@ -109,7 +100,6 @@ Namespace DevExpress.XtraBars
         Private ReadOnly _shown As New List(Of ToolStripItem)
 
         Public Event ItemClick As ItemClickEventHandler
-        Public Event ItemPress As ItemClickEventHandler
 
         Public Sub New()
             AddHandler ImageOptions.Changed, Sub() Refresh()
@@ -118,13 +108,11 @@ Namespace DevExpress.XtraBars
         Public Property Name As String = ""
         Public Property Id As Integer
         Public Property Tag As Object
-        Public Property Hint As String = ""
         Public Property SuperTip As SuperToolTip
         Public Property PaintStyle As BarItemPaintStyle
         Public Property ItemShortcut As BarShortcut = BarShortcut.Empty
         Public Property VisibleInSearchMenu As Boolean = True
         Public Property Manager As BarManager
-        Public Property Description As String = ""
         Public ReadOnly Property ImageOptions As New BarItemImageOptions
         Public ReadOnly Property ItemAppearance As New BarItemAppearances
         Public ReadOnly Property ItemInMenuAppearance As New BarItemAppearances
@@ -159,19 +147,10 @@ Namespace DevExpress.XtraBars
             End Set
         End Property
 
-        Public ReadOnly Property IsShown As Boolean
+        Friend ReadOnly Property IsShown As Boolean
             Get
                 Return _visibility = BarItemVisibility.Always OrElse _visibility = BarItemVisibility.OnlyInRuntime
             End Get
-        End Property
-
-        Public Property Glyph As Image
-            Get
-                Return ImageOptions.Image
-            End Get
-            Set(value As Image)
-                ImageOptions.Image = value
-            End Set
         End Property
 
         ''' <summary>Raises ItemClick as a click on the item would.</summary>
@@ -181,8 +160,7 @@ Namespace DevExpress.XtraBars
 
         Friend Sub PerformClick(link As BarItemLink)
             If Not _enabled Then Return
-            Dim args As New ItemClickEventArgs(Me, link)
-            RaiseEvent ItemPress(Me, args)
+            Dim args As New ItemClickEventArgs(Me)
             RaiseEvent ItemClick(Me, args)
             If Manager IsNot Nothing Then Manager.RaiseItemClick(Me, args)
         End Sub
@@ -233,7 +211,7 @@ Namespace DevExpress.XtraBars
             Else
                 ti.DisplayStyle = If(_caption = "", ToolStripItemDisplayStyle.Image, ToolStripItemDisplayStyle.ImageAndText)
             End If
-            Dim tip = If(SuperTip IsNot Nothing, SuperTip.ToString, Hint)
+            Dim tip = If(SuperTip IsNot Nothing, SuperTip.ToString, "")
             If tip = "" Then tip = _caption
             If ItemShortcut IsNot Nothing AndAlso ItemShortcut.IsExist Then tip &= " (" & ItemShortcut.ToString & ")"
             ti.ToolTipText = tip
@@ -250,17 +228,7 @@ Namespace DevExpress.XtraBars
         Public Sub New()
         End Sub
 
-        Public Sub New(manager As BarManager, caption As String)
-            Me.Manager = manager
-            Me.Caption = caption
-            If manager IsNot Nothing Then manager.Items.Add(Me)
-        End Sub
-
-        Public Property ButtonStyle As BarButtonStyle
-        Public Property Down As Boolean
         Public Property AllowDrawArrow As DefaultBoolean
-        Public Property ActAsDropDown As Boolean
-        Public Property DropDownControl As PopupMenu
     End Class
 
     ''' <summary>A drop-down that lists its links.</summary>
@@ -269,18 +237,16 @@ Namespace DevExpress.XtraBars
 
         Public ReadOnly Property LinksPersistInfo As New LinksInfo
         Public Property AllowDrawArrow As DefaultBoolean
-        Public Property MenuDrawMode As Integer
-
-        Public Event Popup As EventHandler
 
         Friend Overrides Function CreateStripItem(link As BarItemLink, inMenu As Boolean) As ToolStripItem
             Dim dd As ToolStripDropDownItem
             If inMenu Then dd = New ToolStripMenuItem Else dd = New ToolStripDropDownButton With {.ShowDropDownArrow = AllowDrawArrow <> DefaultBoolean.False}
             dd.DropDownItems.Add(New ToolStripSeparator)
             AddHandler dd.DropDownOpening, Sub()
+                                               ' Opening the menu is the sub item's click: its handler may set the items first.
+                                               PerformClick(link)
                                                dd.DropDownItems.Clear()
                                                BarManager.AddLinks(dd.DropDownItems, LinksPersistInfo, True)
-                                               RaiseEvent Popup(Me, EventArgs.Empty)
                                            End Sub
             Return dd
         End Function
@@ -307,9 +273,6 @@ Namespace DevExpress.XtraBars
     Public Class BarStaticItem
         Inherits BarItem
 
-        Public Property AutoSize As Integer
-        Public Property TextAlignment As StringAlignment
-
         Friend Overrides Function CreateStripItem(link As BarItemLink, inMenu As Boolean) As ToolStripItem
             Dim l As New ToolStripLabel
             AddHandler l.Click, Sub() PerformClick(link)
@@ -324,10 +287,9 @@ Namespace DevExpress.XtraBars
         End Sub
 
         Public ReadOnly Property Item As BarItem
-        Public Property BeginGroup As Boolean
+        Friend Property BeginGroup As Boolean
         Public Property Visible As Boolean = True
         Public Property PaintStyle As BarItemPaintStyle
-        Public Property KeyTip As String = ""
         Public Property Width As Integer
 
         Public ReadOnly Property Caption As String
@@ -356,26 +318,21 @@ Namespace DevExpress.XtraBars
 
         Public Sub New(userDefine As BarLinkUserDefines, item As BarItem, paintStyle As BarItemPaintStyle)
             MyBase.New(item)
-            Me.UserDefine = userDefine
             Me.PaintStyle = paintStyle
         End Sub
 
         Public Sub New(userDefine As BarLinkUserDefines, item As BarItem, keyTip As String, visible As Boolean, mostRecentlyUsed As Boolean, allowed As Boolean, width As Integer, imageOptions As Object, paintStyle As BarItemPaintStyle)
             MyBase.New(item)
-            Me.UserDefine = userDefine
-            Me.KeyTip = keyTip
             Me.Visible = visible
             Me.Width = width
             Me.PaintStyle = paintStyle
         End Sub
-
-        Public Property UserDefine As BarLinkUserDefines
     End Class
 
     Public Class LinksInfo
         Inherits Collection(Of LinkPersistInfo)
 
-        Public Event CollectionChanged As EventHandler
+        Friend Event CollectionChanged As EventHandler
 
         Public Sub AddRange(links As LinkPersistInfo())
             For Each l In links
@@ -406,8 +363,6 @@ Namespace DevExpress.XtraBars
         Public Property UseWholeRow As Boolean
         Public Property MultiLine As Boolean
         Public Property RotateWhenVertical As Boolean = True
-        Public Property AllowRename As Boolean
-        Public Property DisableClose As Boolean
     End Class
 
     ''' <summary>A tool bar: its links shown as a ToolStrip in its dock control.</summary>
@@ -416,12 +371,6 @@ Namespace DevExpress.XtraBars
         Private _text As String = ""
 
         Public Sub New()
-        End Sub
-
-        Public Sub New(manager As BarManager, name As String)
-            Me.Manager = manager
-            BarName = name
-            If manager IsNot Nothing Then manager.Bars.Add(Me)
         End Sub
 
         Public Property Manager As BarManager
@@ -435,10 +384,9 @@ Namespace DevExpress.XtraBars
         Public Property StandaloneBarDockControl As StandaloneBarDockControl
         Public ReadOnly Property OptionsBar As New BarOptions
         Public ReadOnly Property LinksPersistInfo As New LinksInfo
-        Public Property Tag As Object
 
         ''' <summary>The tool strip showing this bar, once built.</summary>
-        Public Property Strip As ToolStrip
+        Friend Property Strip As ToolStrip
 
         Public Property Text As String
             Get
@@ -463,16 +411,11 @@ Namespace DevExpress.XtraBars
             End Set
         End Property
 
-        Public ReadOnly Property IsMainMenu As Boolean
+        Friend ReadOnly Property IsMainMenu As Boolean
             Get
                 Return Manager IsNot Nothing AndAlso Manager.MainMenu Is Me
             End Get
         End Property
-
-        Public Sub AddItem(item As BarItem)
-            LinksPersistInfo.Add(New LinkPersistInfo(item))
-            Manager?.BuildBars()
-        End Sub
     End Class
 
     Public Class BarsCollection
@@ -588,10 +531,6 @@ Namespace DevExpress.XtraBars
     Public Class StandaloneBarDockControl
         Inherits BarDockControl
 
-        Public Property AutoSizeInLayoutControl As Boolean
-        Public ReadOnly Property Appearance As New AppearanceObject
-        Public Property IsVertical As Boolean
-
         Public Overrides ReadOnly Property BarDockStyle As BarDockStyle
             Get
                 Return XtraBars.BarDockStyle.Standalone
@@ -628,15 +567,8 @@ Namespace DevExpress.XtraBars
         Public ReadOnly Property DockControls As New BarDockControls
         Public Property MaxItemId As Integer
         Public Property MainMenu As Bar
-        Public Property StatusBar As Bar
         Public Property AllowCustomization As Boolean = True
         Public Property AllowQuickCustomization As Boolean = True
-        Public Property AllowShowToolbarsPopup As Boolean = True
-        Public Property ShowFullMenus As Boolean
-        Public Property Images As Object
-        Public Property LargeImages As Object
-        Public Property Controller As Object
-        Public Property Tag As Object
 
         Public Property Form As Control
             Get
@@ -666,7 +598,7 @@ Namespace DevExpress.XtraBars
         End Sub
 
         ''' <summary>Clicks the shown, enabled item whose shortcut is the key; True when one took it.</summary>
-        Public Function ProcessShortcut(keyData As Keys) As Boolean
+        Friend Function ProcessShortcut(keyData As Keys) As Boolean
             If keyData = Keys.None Then Return False
             For Each it In Items
                 If it.ItemShortcut IsNot Nothing AndAlso it.ItemShortcut.Key = keyData AndAlso it.Enabled AndAlso it.IsShown Then
@@ -689,7 +621,7 @@ Namespace DevExpress.XtraBars
         End Sub
 
         ''' <summary>Builds each bar's tool strip and puts it in its dock control.</summary>
-        Public Sub BuildBars()
+        Friend Sub BuildBars()
             If _form Is Nothing Then Return
             Built = True
             Dim placed As New Dictionary(Of BarDockControl, List(Of Bar))
@@ -734,12 +666,6 @@ Namespace DevExpress.XtraBars
             End If
         End Sub
 
-        Public Function GetPopupContextMenu(control As Control) As PopupMenu
-            Dim m As PopupMenu = Nothing
-            _popupMenus.TryGetValue(control, m)
-            Return m
-        End Function
-
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
             _initializing = True
         End Sub
@@ -752,12 +678,6 @@ Namespace DevExpress.XtraBars
             BuildBars()
         End Sub
 
-        Public Sub BeginUpdate()
-        End Sub
-
-        Public Sub EndUpdate()
-            BuildBars()
-        End Sub
     End Class
 
     ''' <summary>A context menu of links, shown with ShowPopup.</summary>
@@ -766,10 +686,6 @@ Namespace DevExpress.XtraBars
         Implements ISupportInitialize
 
         Private _strip As ContextMenuStrip
-
-        Public Event Popup As EventHandler
-        Public Event CloseUp As EventHandler
-        Public Event BeforePopup As CancelEventHandler
 
         Public Sub New()
         End Sub
@@ -785,8 +701,6 @@ Namespace DevExpress.XtraBars
         Public Property Manager As BarManager
         Public Property Name As String = ""
         Public ReadOnly Property LinksPersistInfo As New LinksInfo
-        Public Property MenuCaption As String = ""
-        Public Property ShowCaption As Boolean
 
         ''' <summary>The context menu strip; its items are made afresh each time it opens.</summary>
         Friend Function GetStrip() As ContextMenuStrip
@@ -794,58 +708,22 @@ Namespace DevExpress.XtraBars
                 _strip = New ContextMenuStrip
                 _strip.Items.Add(New ToolStripSeparator)
                 AddHandler _strip.Opening, Sub(s, e)
-                                               Dim c As New CancelEventArgs
-                                               RaiseEvent BeforePopup(Me, c)
-                                               If c.Cancel Then e.Cancel = True : Return
                                                For Each ti In _strip.Items.Cast(Of ToolStripItem).ToList
                                                    ti.Dispose()
                                                Next
                                                _strip.Items.Clear()
-                                               If ShowCaption AndAlso MenuCaption <> "" Then
-                                                   _strip.Items.Add(New ToolStripLabel(MenuCaption) With {.Font = New Font(_strip.Font, FontStyle.Bold)})
-                                                   _strip.Items.Add(New ToolStripSeparator)
-                                               End If
                                                BarManager.AddLinks(_strip.Items, LinksPersistInfo, True)
                                                e.Cancel = False
-                                               RaiseEvent Popup(Me, EventArgs.Empty)
                                            End Sub
-                AddHandler _strip.Closed, Sub() RaiseEvent CloseUp(Me, EventArgs.Empty)
             End If
             Return _strip
         End Function
-
-        Public Sub ShowPopup(screenPoint As Point)
-            GetStrip().Show(screenPoint)
-        End Sub
-
-        Public Sub ShowPopup(manager As BarManager, screenPoint As Point)
-            ShowPopup(screenPoint)
-        End Sub
-
-        Public Sub HidePopup()
-            If _strip IsNot Nothing Then _strip.Close()
-        End Sub
-
-        Public ReadOnly Property Visible As Boolean
-            Get
-                Return _strip IsNot Nothing AndAlso _strip.Visible
-            End Get
-        End Property
-
-        Public Sub AddItem(item As BarItem)
-            LinksPersistInfo.Add(New LinkPersistInfo(item))
-        End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
-    End Class
-
-    ''' <summary>A form with a bar area in its title region; here a plain XtraForm.</summary>
-    Public Class ToolbarForm
-        Inherits XtraEditors.XtraForm
     End Class
 
 End Namespace
@@ -857,7 +735,6 @@ Namespace DevExpress.XtraBars.Ribbon
 
         Public Property Name As String = ""
         Public Property Text As String = ""
-        Public Property Visible As Boolean = True
     End Class
 
 End Namespace
@@ -928,7 +805,6 @@ Namespace DevExpress.XtraBars.Docking2010
         Private ReadOnly _flow As FlowLayoutPanel
 
         Public Event ButtonClick As ButtonEventHandler
-        Public Event ButtonChecked As ButtonEventHandler
 
         Public Sub New()
             _flow = New FlowLayoutPanel With {.Dock = DockStyle.Fill, .WrapContents = False}
@@ -938,8 +814,6 @@ Namespace DevExpress.XtraBars.Docking2010
 
         Public ReadOnly Property Buttons As New XtraEditors.ButtonsPanelControl.BaseButtonCollection
         Public Property AllowGlyphSkinning As Boolean
-        Public Property UseButtonBackgroundImages As Boolean
-        Public ReadOnly Property AppearanceButton As New XtraEditors.ButtonsPanelControl.BaseButtonProperties
 
         Private Sub BuildButtons()
             For Each c As Control In _flow.Controls.Cast(Of Control).ToList
@@ -963,286 +837,6 @@ Namespace DevExpress.XtraBars.Docking2010
                 AddHandler b.Click, Sub(s, e) RaiseEvent ButtonClick(Me, New ButtonEventArgs(CType(CType(s, Control).Tag, XtraEditors.ButtonPanel.IBaseButton)))
                 _flow.Controls.Add(b)
             Next
-        End Sub
-    End Class
-
-End Namespace
-
-Namespace DevExpress.XtraTab
-
-    Public Enum TabButtons
-        None = 0
-        Prev = 1
-        [Next] = 2
-        Close = 4
-        [Default] = 8
-    End Enum
-
-    Public Class TabPageChangedEventArgs
-        Inherits EventArgs
-
-        Public Sub New(prevPage As XtraTabPage, page As XtraTabPage)
-            Me.PrevPage = prevPage
-            Me.Page = page
-        End Sub
-
-        Public ReadOnly Property PrevPage As XtraTabPage
-        Public ReadOnly Property Page As XtraTabPage
-    End Class
-
-    Public Delegate Sub TabPageChangedEventHandler(sender As Object, e As TabPageChangedEventArgs)
-
-    Public Class TabPageChangingEventArgs
-        Inherits TabPageChangedEventArgs
-
-        Public Sub New(prevPage As XtraTabPage, page As XtraTabPage)
-            MyBase.New(prevPage, page)
-        End Sub
-
-        Public Property Cancel As Boolean
-    End Class
-
-    Public Delegate Sub TabPageChangingEventHandler(sender As Object, e As TabPageChangingEventArgs)
-
-    Public Class PageAppearance
-        Public ReadOnly Property Header As New AppearanceObject
-        Public ReadOnly Property HeaderActive As New AppearanceObject
-        Public ReadOnly Property PageClient As New AppearanceObject
-    End Class
-
-    ''' <summary>A tab page; PageVisible False takes its tab away.</summary>
-    Public Class XtraTabPage
-        Inherits TabPage
-
-        Private _pageVisible As Boolean = True
-
-        Public Sub New()
-            UseVisualStyleBackColor = True
-        End Sub
-
-        Public Property Owner As XtraTabControl
-        Public ReadOnly Property ImageOptions As New ImageOptions
-        Public ReadOnly Property Appearance As New PageAppearance
-        Public Property PageEnabled As Boolean = True
-        Public Property Tooltip As String = ""
-        Public Property ShowCloseButton As DefaultBoolean
-
-        Public Property PageVisible As Boolean
-            Get
-                Return _pageVisible
-            End Get
-            Set(value As Boolean)
-                If _pageVisible = value Then Return
-                _pageVisible = value
-                Owner?.SyncPages()
-            End Set
-        End Property
-    End Class
-
-    Public Class XtraTabPageCollection
-        Inherits Collection(Of XtraTabPage)
-
-        Private ReadOnly _owner As XtraTabControl
-
-        Friend Sub New(owner As XtraTabControl)
-            _owner = owner
-        End Sub
-
-        Public Sub AddRange(pages As XtraTabPage())
-            For Each p In pages
-                Add(p)
-            Next
-        End Sub
-
-        Public Overloads Function Add(text As String) As XtraTabPage
-            Dim p As New XtraTabPage With {.Text = text}
-            Add(p)
-            Return p
-        End Function
-
-        Protected Overrides Sub InsertItem(index As Integer, item As XtraTabPage)
-            MyBase.InsertItem(index, item)
-            item.Owner = _owner
-            _owner.SyncPages()
-        End Sub
-
-        Protected Overrides Sub RemoveItem(index As Integer)
-            Items(index).Owner = Nothing
-            MyBase.RemoveItem(index)
-            _owner.SyncPages()
-        End Sub
-
-        Protected Overrides Sub ClearItems()
-            For Each p In Items
-                p.Owner = Nothing
-            Next
-            MyBase.ClearItems()
-            _owner.SyncPages()
-        End Sub
-    End Class
-
-    ''' <summary>A tab control over XtraTabPage; only pages with PageVisible show a tab.</summary>
-    Public Class XtraTabControl
-        Inherits TabControl
-        Implements ISupportInitialize
-
-        Private _syncing As Boolean
-        Private _selected As XtraTabPage
-        Private _pending As XtraTabPage
-
-        Public Event SelectedPageChanged As TabPageChangedEventHandler
-        Public Event SelectedPageChanging As TabPageChangingEventHandler
-        Public Event CustomHeaderButtonClick As ViewInfo.CustomHeaderButtonEventHandler
-        Public Event CloseButtonClick As EventHandler
-
-        Public Sub New()
-            TabPages = New XtraTabPageCollection(Me)
-        End Sub
-
-        Public Shadows ReadOnly Property TabPages As XtraTabPageCollection
-        Public ReadOnly Property AppearancePage As New PageAppearance
-        Public ReadOnly Property Appearance As New AppearanceObject
-        Public ReadOnly Property LookAndFeel As New LookAndFeel.UserLookAndFeel
-        Public Property HeaderButtons As TabButtons
-        Public Property HeaderButtonsShowMode As Integer
-        Public Property HeaderAutoFill As DefaultBoolean
-        Public Property HeaderLocation As Integer
-        Public Property HeaderOrientation As Integer
-        Public Property PaintStyleName As String = ""
-        Public Property ShowHeaderFocus As DefaultBoolean
-        Public Property ShowTabHeader As DefaultBoolean
-        Public Property ClosePageButtonShowMode As Integer
-        Public Property BorderStyle As Integer
-        Public Property MultiLine As DefaultBoolean
-
-        Public Property SelectedTabPage As XtraTabPage
-            Get
-                Return If(TryCast(MyBase.SelectedTab, XtraTabPage), _pending)
-            End Get
-            Set(value As XtraTabPage)
-                If value Is Nothing Then Return
-                If MyBase.TabPages.Contains(value) Then
-                    _pending = Nothing
-                    MyBase.SelectedTab = value
-                Else
-                    _pending = value
-                End If
-            End Set
-        End Property
-
-        Public Property SelectedTabPageIndex As Integer
-            Get
-                Return TabPages.IndexOf(SelectedTabPage)
-            End Get
-            Set(value As Integer)
-                If value >= 0 AndAlso value < TabPages.Count Then SelectedTabPage = TabPages(value)
-            End Set
-        End Property
-
-        ''' <summary>Shows the tabs of the visible pages, in order, keeping the selection when it can.</summary>
-        Friend Sub SyncPages()
-            If TabPages Is Nothing Then Return
-            Dim wanted = TabPages.Where(Function(p) p.PageVisible).ToList
-            Dim current = MyBase.TabPages.Cast(Of TabPage).ToList
-            If wanted.Cast(Of TabPage).SequenceEqual(current) Then
-                ApplyPending()
-                Return
-            End If
-            Dim keep = SelectedTabPage
-            _syncing = True
-            Try
-                SuspendLayout()
-                MyBase.TabPages.Clear()
-                For Each p In wanted
-                    MyBase.TabPages.Add(p)
-                Next
-                If keep IsNot Nothing AndAlso wanted.Contains(keep) Then MyBase.SelectedTab = keep
-                ResumeLayout()
-            Finally
-                _syncing = False
-            End Try
-            ApplyPending()
-            NotifySelection()
-        End Sub
-
-        Private Sub ApplyPending()
-            If _pending IsNot Nothing AndAlso MyBase.TabPages.Contains(_pending) Then
-                Dim p = _pending
-                _pending = Nothing
-                MyBase.SelectedTab = p
-            End If
-        End Sub
-
-        Private Sub NotifySelection()
-            Dim now = TryCast(MyBase.SelectedTab, XtraTabPage)
-            If now Is _selected Then Return
-            Dim prev = _selected
-            _selected = now
-            RaiseEvent SelectedPageChanged(Me, New TabPageChangedEventArgs(prev, now))
-        End Sub
-
-        Protected Overrides Sub OnSelecting(e As TabControlCancelEventArgs)
-            MyBase.OnSelecting(e)
-            If _syncing OrElse e.Cancel Then Return
-            Dim args As New TabPageChangingEventArgs(_selected, TryCast(e.TabPage, XtraTabPage))
-            RaiseEvent SelectedPageChanging(Me, args)
-            If args.Cancel Then e.Cancel = True
-        End Sub
-
-        Protected Overrides Sub OnSelectedIndexChanged(e As EventArgs)
-            MyBase.OnSelectedIndexChanged(e)
-            If _syncing Then Return
-            NotifySelection()
-        End Sub
-
-        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
-        End Sub
-
-        Public Sub EndInit() Implements ISupportInitialize.EndInit
-            SyncPages()
-        End Sub
-    End Class
-
-End Namespace
-
-Namespace DevExpress.XtraTab.ViewInfo
-
-    Public Class CustomHeaderButtonEventArgs
-        Inherits EventArgs
-
-        Public Sub New(button As Object, activePage As XtraTabPage)
-            Me.Button = button
-            Me.ActivePage = activePage
-        End Sub
-
-        Public ReadOnly Property Button As Object
-        Public ReadOnly Property ActivePage As XtraTabPage
-    End Class
-
-    Public Delegate Sub CustomHeaderButtonEventHandler(sender As Object, e As CustomHeaderButtonEventArgs)
-
-End Namespace
-
-Namespace DevExpress.XtraSplashScreen
-
-    ''' <summary>Shows and closes a wait form.</summary>
-    Public Class SplashScreenManager
-        Inherits Component
-
-        Private Shared _form As Form
-
-        Public Shared Sub ShowForm(formType As Type)
-            CloseForm()
-            _form = CType(Activator.CreateInstance(formType), Form)
-            _form.Show()
-            _form.Refresh()
-        End Sub
-
-        Public Shared Sub CloseForm()
-            If _form Is Nothing Then Return
-            _form.Close()
-            _form.Dispose()
-            _form = Nothing
         End Sub
     End Class
 

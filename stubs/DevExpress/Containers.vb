@@ -38,9 +38,6 @@ Namespace DevExpress.XtraEditors
                 If value IsNot Nothing Then _form.Icon = value
             End Set
         End Property
-
-        Public Property ShowIcon As Boolean = True
-        Public Property SvgImage As Object
     End Class
 
     ''' <summary>The base form.</summary>
@@ -52,11 +49,6 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Public ReadOnly Property IconOptions As FormIconOptions
-        Public ReadOnly Property LookAndFeel As New LookAndFeel.UserLookAndFeel
-        Public ReadOnly Property Appearance As New AppearanceObject
-        Public Property AllowFormSkin As Boolean = True
-        Public Property FormBorderEffect As Integer
-        Public Property ShowMdiChildCaptionInParentTitle As Boolean
 
         Private ReadOnly _barManagers As New List(Of XtraBars.BarManager)
 
@@ -75,9 +67,6 @@ Namespace DevExpress.XtraEditors
 
     Public Class XtraUserControl
         Inherits UserControl
-
-        Public ReadOnly Property LookAndFeel As New LookAndFeel.UserLookAndFeel
-        Public ReadOnly Property Appearance As New AppearanceObject
     End Class
 
     ''' <summary>A label whose Appearance sets its font, colours and alignment.</summary>
@@ -90,11 +79,6 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Public ReadOnly Property Appearance As New AppearanceObject
-        Public ReadOnly Property ImageOptions As New ImageOptions
-        Public Property AllowHtmlString As Boolean
-        Public Property AutoSizeMode As LabelAutoSizeMode = LabelAutoSizeMode.Default
-        Public Property LineVisible As Boolean
-        Public Property SuperTip As SuperToolTip
 
         Private Sub ApplyAppearance()
             Appearance.ApplyTo(Me)
@@ -110,16 +94,8 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Sub OnCreateControl()
             MyBase.OnCreateControl()
             ApplyAppearance()
-            If AutoSizeMode = LabelAutoSizeMode.None OrElse AutoSizeMode = LabelAutoSizeMode.Vertical Then AutoSize = False
         End Sub
     End Class
-
-    Public Enum LabelAutoSizeMode
-        [Default] = 0
-        None = 1
-        Horizontal = 2
-        Vertical = 3
-    End Enum
 
     Public Class SimpleButtonImageOptions
         Inherits ImageOptions
@@ -138,8 +114,6 @@ Namespace DevExpress.XtraEditors
         Public ReadOnly Property Appearance As New AppearanceObject
         Public ReadOnly Property LookAndFeel As New LookAndFeel.UserLookAndFeel
         Public Property SuperTip As SuperToolTip
-        Public Property AllowFocus As Boolean = True
-        Public Property PaintStyle As Integer
 
         Private Sub ApplyImage()
             Image = ImageOptions.Image
@@ -171,8 +145,6 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Public ReadOnly Property Appearance As New AppearanceObject
-        Public ReadOnly Property LookAndFeel As New LookAndFeel.UserLookAndFeel
-        Public Property ContentImage As Image
 
         Public Shadows Property BorderStyle As BorderStyles
             Get
@@ -201,7 +173,6 @@ Namespace DevExpress.XtraEditors
         Private ReadOnly _headerButtons As New List(Of CaptionButton)
 
         Public Event CustomButtonClick As XtraBars.Docking2010.BaseButtonEventHandler
-        Public Event CustomButtonChecked As XtraBars.Docking2010.BaseButtonEventHandler
 
         Public Sub New()
             SetStyle(ControlStyles.ResizeRedraw Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.UserPaint, True)
@@ -213,14 +184,10 @@ Namespace DevExpress.XtraEditors
 
         Public ReadOnly Property CaptionImageOptions As New ImageOptions
         Public ReadOnly Property AppearanceCaption As New AppearanceObject
-        Public ReadOnly Property Appearance As New AppearanceObject
-        Public ReadOnly Property LookAndFeel As New LookAndFeel.UserLookAndFeel
         Public ReadOnly Property CustomHeaderButtons As New ButtonsPanelControl.BaseButtonCollection
         Public Property CustomHeaderButtonsLocation As GroupElementLocation
         Public Property GroupStyle As GroupStyle
         Public Property ContentImage As Image
-        Public Property CaptionLocation As Locations
-        Public Property BorderStyle As BorderStyles
 
         Public Property ShowCaption As Boolean
             Get
@@ -335,23 +302,12 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Public Property LineAlignment As Alignment
-        Public Property LineOrientation As Orientation = Orientation.Horizontal
-        Public Property LineThickness As Integer = 1
-        Public Property LineColor As Color = SystemColors.ControlDark
-        Public Property AutoSizeMode As Boolean
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             MyBase.OnPaint(e)
             Dim r = DisplayRectangle
-            Using pen As New Pen(LineColor, LineThickness)
-                If LineOrientation = Orientation.Horizontal Then
-                    Dim y = If(LineAlignment = Alignment.Near, r.Top, If(LineAlignment = Alignment.Far, r.Bottom - LineThickness, r.Top + r.Height \ 2))
-                    e.Graphics.DrawLine(pen, r.Left, y, r.Right, y)
-                Else
-                    Dim x = If(LineAlignment = Alignment.Near, r.Left, If(LineAlignment = Alignment.Far, r.Right - LineThickness, r.Left + r.Width \ 2))
-                    e.Graphics.DrawLine(pen, x, r.Top, x, r.Bottom)
-                End If
-            End Using
+            Dim y = If(LineAlignment = Alignment.Near, r.Top, If(LineAlignment = Alignment.Far, r.Bottom - 1, r.Top + r.Height \ 2))
+            e.Graphics.DrawLine(SystemPens.ControlDark, r.Left, y, r.Right, y)
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
@@ -363,17 +319,12 @@ Namespace DevExpress.XtraEditors
 
     Public Class SplitterControl
         Inherits Splitter
-
-        Public ReadOnly Property Appearance As New AppearanceObject
-        Public ReadOnly Property LookAndFeel As New LookAndFeel.UserLookAndFeel
     End Class
 
     ''' <summary>One side of a SplitContainerControl.</summary>
     Public Class SplitGroupPanel
         Inherits Panel
         Implements ISupportInitialize
-
-        Public Property ShowCaption As Boolean
 
         <Browsable(True)>
         Public Overrides Property Text As String
@@ -392,12 +343,6 @@ Namespace DevExpress.XtraEditors
         End Sub
     End Class
 
-    Public Enum SplitFixedPanel
-        None = 0
-        Panel1 = 1
-        Panel2 = 2
-    End Enum
-
     ''' <summary>Two panels with a movable splitter between them (side by side when Horizontal).</summary>
     Public Class SplitContainerControl
         Inherits Control
@@ -406,7 +351,6 @@ Namespace DevExpress.XtraEditors
         Private ReadOnly _splitter As Splitter
         Private _horizontal As Boolean = True
         Private _position As Integer = 100
-        Private _collapsedPanel As SplitFixedPanel
 
         Public Sub New()
             Panel1 = New SplitGroupPanel
@@ -417,17 +361,13 @@ Namespace DevExpress.XtraEditors
             Controls.Add(Panel1)
             AddHandler _splitter.SplitterMoved, Sub()
                                                      _position = If(_horizontal, Panel1.Width, Panel1.Height)
-                                                     RaiseEvent SplitterPositionChanged(Me, EventArgs.Empty)
                                                  End Sub
             ApplyLayout()
         End Sub
 
-        Public Event SplitterPositionChanged As EventHandler
 
         Public ReadOnly Property Panel1 As SplitGroupPanel
         Public ReadOnly Property Panel2 As SplitGroupPanel
-        Public Property FixedPanel As SplitFixedPanel = SplitFixedPanel.Panel1
-        Public ReadOnly Property LookAndFeel As New LookAndFeel.UserLookAndFeel
 
         Public Property Horizontal As Boolean
             Get
@@ -445,16 +385,6 @@ Namespace DevExpress.XtraEditors
             End Get
             Set(value As Integer)
                 _position = value
-                ApplyLayout()
-            End Set
-        End Property
-
-        Public Property PanelVisibility As SplitFixedPanel
-            Get
-                Return _collapsedPanel
-            End Get
-            Set(value As SplitFixedPanel)
-                _collapsedPanel = value
                 ApplyLayout()
             End Set
         End Property
@@ -482,8 +412,6 @@ Namespace DevExpress.XtraEditors
         Private _borderStyle As BorderStyles
         Private _filling As Boolean
 
-        Public Event CheckMemberChanged As EventHandler
-
         Public Sub New()
             CheckOnClick = True
             IntegralHeight = False
@@ -503,12 +431,6 @@ Namespace DevExpress.XtraEditors
                 Return MyBase.Items.Count
             End Get
         End Property
-
-        Public ReadOnly Property Appearance As New AppearanceObject
-        Public ReadOnly Property LookAndFeel As New LookAndFeel.UserLookAndFeel
-        Public Property CheckMember As String = ""
-        Public Property ValueMember As String = ""
-        Public Property DisplayMember2 As String = ""
 
         Public Shadows Property BorderStyle As BorderStyles
             Get
@@ -542,11 +464,6 @@ Namespace DevExpress.XtraEditors
             MyBase.OnItemCheck(ice)
             Dim it = TryCast(MyBase.Items(ice.Index), CheckedListBoxItem)
             If it IsNot Nothing Then it.CheckState = ice.NewValue
-            If Not _filling Then BeginInvokeIfCreated(Sub() RaiseEvent CheckMemberChanged(Me, EventArgs.Empty))
-        End Sub
-
-        Private Sub BeginInvokeIfCreated(a As Action)
-            If IsHandleCreated Then BeginInvoke(a) Else a()
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
@@ -582,34 +499,14 @@ Namespace DevExpress.XtraEditors
             Return Count - 1
         End Function
 
-        Public Function Add(value As Object) As Integer
-            Return Add(New CheckedListBoxItem(value))
-        End Function
-
-        Public Function Add(value As Object, description As String) As Integer
-            Return Add(New CheckedListBoxItem(value, description))
-        End Function
-
         Public Function Add(value As Object, description As String, checkState As CheckState, enabled As Boolean) As Integer
             Return Add(New CheckedListBoxItem(value, description, checkState, enabled))
-        End Function
-
-        Public Function Add(value As Object, checkState As CheckState) As Integer
-            Return Add(New CheckedListBoxItem(value, Nothing, checkState))
         End Function
 
         Public Sub AddRange(items As CheckedListBoxItem())
             For Each i In items
                 Add(i)
             Next
-        End Sub
-
-        Public Sub Clear()
-            _owner.BaseItems.Clear()
-        End Sub
-
-        Public Sub RemoveAt(index As Integer)
-            _owner.BaseItems.RemoveAt(index)
         End Sub
 
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
@@ -659,7 +556,7 @@ Namespace DevExpress.XtraEditors
         End Function
 
         ''' <summary>The template's lines: each innermost element is a cell (empty ones too); a line ends where a block holding other blocks closes.</summary>
-        Public Function GetLines() As List(Of List(Of String))
+        Friend Function GetLines() As List(Of List(Of String))
             Dim filled = Regex.Replace(If(HtmlTemplate.Template, ""), "\$\{(\w+)\}", Function(m) FieldValue(m.Groups(1).Value))
             Dim lines As New List(Of List(Of String))
             Dim current As New List(Of String)
@@ -686,10 +583,6 @@ Namespace DevExpress.XtraEditors
             Next
             If current.Count > 0 Then lines.Add(current)
             Return lines
-        End Function
-
-        Public Function GetText() As String
-            Return String.Join(Environment.NewLine, GetLines().Select(Function(l) String.Join("  ", l)))
         End Function
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
@@ -744,21 +637,9 @@ Namespace DevExpress.XtraEditors
             End If
         End Sub
 
-        Public Function PreferredWidth() As Integer
+        Friend Function PreferredWidth() As Integer
             Return TextRenderer.MeasureText(Caption, Font).Width + If(Glyph IsNot Nothing, 20, 0) + 10
         End Function
-    End Class
-
-    ''' <summary>Error icons beside controls, as WinForms' ErrorProvider.</summary>
-    Public Class DXErrorProvider
-        Inherits ErrorProvider
-
-        Public Sub New()
-        End Sub
-
-        Public Sub New(container As IContainer)
-            MyBase.New(container)
-        End Sub
     End Class
 
 End Namespace
@@ -817,7 +698,7 @@ Namespace DevExpress.XtraEditors.ButtonsPanelControl
         End Property
 
         Public Property Checked As Boolean
-        Public Property UseCaption As Boolean = True
+        Friend Property UseCaption As Boolean = True
         Public Property ToolTip As String = ""
         Public Property Tag As Object
         Public Property GroupIndex As Integer = -1
@@ -880,7 +761,7 @@ Namespace DevExpress.XtraEditors.ButtonsPanelControl
     Public Class BaseButtonCollection
         Inherits ObjectModel.Collection(Of ButtonPanel.IBaseButton)
 
-        Public Event CollectionChanged As EventHandler
+        Friend Event CollectionChanged As EventHandler
 
         Public Sub AddRange(buttons As ButtonPanel.IBaseButton())
             For Each b In buttons

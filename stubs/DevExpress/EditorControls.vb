@@ -71,12 +71,6 @@ Namespace DevExpress.XtraEditors.Controls
         Squeeze = 5
     End Enum
 
-    Public Enum BestFitMode
-        None = 0
-        BestFit = 1
-        BestFitResizePopup = 2
-    End Enum
-
     Public Class EditorButtonImageOptions
         Inherits ImageOptions
     End Class
@@ -108,24 +102,57 @@ Namespace DevExpress.XtraEditors.Controls
             Me.SuperTip = superTip
         End Sub
 
+        Private _kind As ButtonPredefines
+        Private _enabled As Boolean = True
+        Private _visible As Boolean = True
+
+        ''' <summary>Raised when Kind, Enabled or Visible change, so the editor redraws its buttons.</summary>
+        Friend Event Changed As EventHandler
+
         Public Property Kind As ButtonPredefines
+            Get
+                Return _kind
+            End Get
+            Set(value As ButtonPredefines)
+                _kind = value
+                RaiseEvent Changed(Me, EventArgs.Empty)
+            End Set
+        End Property
+
+        Public Property Enabled As Boolean
+            Get
+                Return _enabled
+            End Get
+            Set(value As Boolean)
+                _enabled = value
+                RaiseEvent Changed(Me, EventArgs.Empty)
+            End Set
+        End Property
+
+        Public Property Visible As Boolean
+            Get
+                Return _visible
+            End Get
+            Set(value As Boolean)
+                _visible = value
+                RaiseEvent Changed(Me, EventArgs.Empty)
+            End Set
+        End Property
+
         Public Property Caption As String = ""
         Public Property Width As Integer = -1
-        Public Property Enabled As Boolean = True
-        Public Property Visible As Boolean = True
-        Public Property IsLeft As Boolean
+        Friend Property IsLeft As Boolean
         Public Property ImageOptions As New EditorButtonImageOptions
-        Public Property Shortcut As KeyShortcut = KeyShortcut.Empty
+        Friend Property Shortcut As KeyShortcut = KeyShortcut.Empty
         Public Property ToolTip As String = ""
         Public Property Tag As Object
         Public Property SuperTip As SuperToolTip
-        Public ReadOnly Property Appearance As New AppearanceObject
 
         ''' <summary>Position in the editor's Buttons collection.</summary>
         Public Property Index As Integer = -1
 
         ''' <summary>The text the button shows for its kind.</summary>
-        Public Function GetDisplayText() As String
+        Friend Function GetDisplayText() As String
             If Not String.IsNullOrEmpty(Caption) Then Return Caption
             Select Case Kind
                 Case ButtonPredefines.Combo, ButtonPredefines.Down, ButtonPredefines.DropDown : Return "▾"
@@ -144,7 +171,7 @@ Namespace DevExpress.XtraEditors.Controls
         End Function
 
         ''' <summary>True when the button's image shows something (not missing, not one flat colour).</summary>
-        Public Function HasVisibleImage() As Boolean
+        Friend Function HasVisibleImage() As Boolean
             Dim bmp = TryCast(ImageOptions.Image, Bitmap)
             If bmp Is Nothing Then Return ImageOptions.Image IsNot Nothing
             Try
@@ -165,7 +192,7 @@ Namespace DevExpress.XtraEditors.Controls
     Public Class EditorButtonCollection
         Inherits Collection(Of EditorButton)
 
-        Public Event CollectionChanged As EventHandler
+        Friend Event CollectionChanged As EventHandler
 
         Public Sub AddRange(buttons As EditorButton())
             For Each b In buttons
@@ -175,22 +202,33 @@ Namespace DevExpress.XtraEditors.Controls
 
         Protected Overrides Sub InsertItem(index As Integer, item As EditorButton)
             MyBase.InsertItem(index, item)
+            AddHandler item.Changed, AddressOf ButtonChanged
             Renumber()
         End Sub
 
         Protected Overrides Sub RemoveItem(index As Integer)
+            RemoveHandler Items(index).Changed, AddressOf ButtonChanged
             MyBase.RemoveItem(index)
             Renumber()
         End Sub
 
         Protected Overrides Sub ClearItems()
+            For Each b In Items
+                RemoveHandler b.Changed, AddressOf ButtonChanged
+            Next
             MyBase.ClearItems()
             Renumber()
         End Sub
 
         Protected Overrides Sub SetItem(index As Integer, item As EditorButton)
+            RemoveHandler Items(index).Changed, AddressOf ButtonChanged
             MyBase.SetItem(index, item)
+            AddHandler item.Changed, AddressOf ButtonChanged
             Renumber()
+        End Sub
+
+        Private Sub ButtonChanged(sender As Object, e As EventArgs)
+            RaiseEvent CollectionChanged(Me, EventArgs.Empty)
         End Sub
 
         Private Sub Renumber()
@@ -280,12 +318,6 @@ Namespace DevExpress.XtraEditors.Controls
                 Add(c)
             Next
         End Sub
-
-        Public Overloads ReadOnly Property Item(fieldName As String) As LookUpColumnInfo
-            Get
-                Return Me.FirstOrDefault(Function(c) String.Equals(c.FieldName, fieldName, StringComparison.OrdinalIgnoreCase))
-            End Get
-        End Property
     End Class
 
     ''' <summary>An item with a value and the text shown for it.</summary>
@@ -340,24 +372,14 @@ Namespace DevExpress.XtraEditors.Controls
     End Class
 
     Public Class RadioGroupItem
-        Public Sub New()
-        End Sub
-
-        Public Sub New(value As Object, description As String)
-            Me.Value = value
-            Me.Description = description
-        End Sub
-
         Public Property Value As Object
         Public Property Description As String = ""
-        Public Property Enabled As Boolean = True
-        Public Property Tag As Object
     End Class
 
     Public Class RadioGroupItemCollection
         Inherits Collection(Of RadioGroupItem)
 
-        Public Event CollectionChanged As EventHandler
+        Friend Event CollectionChanged As EventHandler
 
         Public Sub AddRange(items As RadioGroupItem())
             For Each i In items
@@ -385,7 +407,7 @@ Namespace DevExpress.XtraEditors.Controls
     Public Class ComboBoxItemCollection
         Inherits Collection(Of Object)
 
-        Public Event CollectionChanged As EventHandler
+        Friend Event CollectionChanged As EventHandler
 
         Public Sub AddRange(items As Object())
             For Each i In items
@@ -413,19 +435,5 @@ Namespace DevExpress.XtraEditors.Controls
             RaiseEvent CollectionChanged(Me, EventArgs.Empty)
         End Sub
     End Class
-
-    Public Class ChangingEventArgs
-        Inherits ComponentModel.CancelEventArgs
-
-        Public Sub New(oldValue As Object, newValue As Object)
-            Me.OldValue = oldValue
-            Me.NewValue = newValue
-        End Sub
-
-        Public ReadOnly Property OldValue As Object
-        Public Property NewValue As Object
-    End Class
-
-    Public Delegate Sub ChangingEventHandler(sender As Object, e As ChangingEventArgs)
 
 End Namespace

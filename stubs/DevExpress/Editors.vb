@@ -50,11 +50,8 @@ Namespace DevExpress.XtraEditors
 
         Private _properties As RepositoryItem
         Private _editValue As Object
-        Private _oldEditValue As Object
 
         Public Event EditValueChanged As EventHandler
-        Public Event EditValueChanging As ChangingEventHandler
-        Public Event Modified As EventHandler
 
         Public Sub New()
             SetStyle(ControlStyles.Selectable, False)
@@ -81,7 +78,6 @@ Namespace DevExpress.XtraEditors
         Friend Sub AssignProperties(item As RepositoryItem)
             If _properties IsNot Nothing Then RemoveHandler _properties.PropertiesChanged, AddressOf PropertiesChangedHandler
             _properties = item
-            If item.OwnerEdit Is Nothing Then item.OwnerEdit = Me
             AddHandler item.PropertiesChanged, AddressOf PropertiesChangedHandler
             ApplyProperties()
         End Sub
@@ -94,12 +90,6 @@ Namespace DevExpress.XtraEditors
         Protected Overridable Sub ApplyProperties()
         End Sub
 
-        Public Overridable ReadOnly Property EditorTypeName As String
-            Get
-                Return Properties.EditorTypeName
-            End Get
-        End Property
-
         <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
         Public Property EditValue As Object
             Get
@@ -110,28 +100,13 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
-        Public ReadOnly Property OldEditValue As Object
-            Get
-                Return _oldEditValue
-            End Get
-        End Property
-
         ''' <summary>Sets the value; updateDisplay False when the value came from the text being typed.</summary>
         Protected Sub SetEditValue(value As Object, refreshText As Boolean)
             If Object.Equals(value, _editValue) Then
                 If refreshText Then UpdateDisplay()
                 Return
             End If
-            Dim args As New ChangingEventArgs(_editValue, value)
-            RaiseEvent EditValueChanging(Me, args)
-            Properties.RaiseEditValueChanging(Me, args)
-            If args.Cancel Then
-                UpdateDisplay()
-                Return
-            End If
-            _oldEditValue = _editValue
-            _editValue = args.NewValue
-            IsModified = True
+            _editValue = value
             If refreshText Then UpdateDisplay()
             OnEditValueChanged()
         End Sub
@@ -139,33 +114,39 @@ Namespace DevExpress.XtraEditors
         Protected Overridable Sub OnEditValueChanged()
             RaiseEvent EditValueChanged(Me, EventArgs.Empty)
             Properties.RaiseEditValueChanged(Me, EventArgs.Empty)
-            RaiseEvent Modified(Me, EventArgs.Empty)
         End Sub
 
         ''' <summary>Shows EditValue on the WinForms parts.</summary>
         Protected Overridable Sub UpdateDisplay()
         End Sub
 
-        Public Overridable Function GetDisplayText(value As Object) As String
+        Friend Overridable Function GetDisplayText(value As Object) As String
             Return Properties.GetDisplayText(value)
         End Function
 
-        Public Property IsModified As Boolean
         Public Property EnterMoveNextControl As Boolean
         Public Property MenuManager As Object
-        Public Property SuperTip As SuperToolTip
-        Public Property ToolTip As String = ""
-        Public ReadOnly Property LookAndFeel As New LookAndFeel.UserLookAndFeel
-        Public Property StyleController As Object
 
-        Public Property [ReadOnly] As Boolean
+        Private Shared ReadOnly Tips As New ToolTip
+        Private _toolTip As String = ""
+
+        ''' <summary>The hint shown while the mouse rests on the editor.</summary>
+        Public Property ToolTip As String
             Get
-                Return Properties.ReadOnly
+                Return _toolTip
             End Get
-            Set(value As Boolean)
-                Properties.ReadOnly = value
+            Set(value As String)
+                _toolTip = If(value, "")
+                If InnerControl IsNot Nothing Then Tips.SetToolTip(InnerControl, _toolTip)
+                Tips.SetToolTip(Me, _toolTip)
             End Set
         End Property
+
+        ''' <summary>TabStop False keeps the editor's box out of the tab order.</summary>
+        Protected Overrides Sub OnTabStopChanged(e As EventArgs)
+            MyBase.OnTabStopChanged(e)
+            If InnerControl IsNot Nothing Then InnerControl.TabStop = TabStop
+        End Sub
 
         ''' <summary>The WinForms control that takes the focus and the keys.</summary>
         Protected Overridable ReadOnly Property InnerControl As Control
@@ -190,7 +171,8 @@ Namespace DevExpress.XtraEditors
             If e.Handled Then Return
             ProcessEditorKey(e)
             If e.Handled Then Return
-            If EnterMoveNextControl AndAlso e.KeyCode = Keys.Enter AndAlso e.Modifiers = Keys.None Then
+            Dim multiline = TypeOf sender Is TextBoxBase AndAlso CType(sender, TextBoxBase).Multiline
+            If EnterMoveNextControl AndAlso Not multiline AndAlso e.KeyCode = Keys.Enter AndAlso e.Modifiers = Keys.None Then
                 Dim root As Control = If(CType(FindForm(), Control), TopLevelControl)
                 If root IsNot Nothing Then root.SelectNextControl(CType(sender, Control), True, True, True, True)
                 e.Handled = True
@@ -217,14 +199,6 @@ Namespace DevExpress.XtraEditors
         Public Overridable Sub SelectAll()
         End Sub
 
-        Public Sub Reset()
-            EditValue = Nothing
-        End Sub
-
-        Public Overridable Function DoValidate() As Boolean
-            Return True
-        End Function
-
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 
@@ -245,9 +219,10 @@ Namespace DevExpress.XtraEditors
         Protected ReadOnly TextBox As TextBox
         Private _updating As Boolean
         Private _promptShown As Boolean
+        Private _prompting As Boolean
 
         Public Sub New()
-            TextBox = New TextBox With {.Dock = DockStyle.Fill, .BorderStyle = BorderStyle.FixedSingle}
+            TextBox = New TextBox With {.BorderStyle = BorderStyle.FixedSingle}
             Controls.Add(TextBox)
             HookInner(TextBox)
             AddHandler TextBox.TextChanged, AddressOf InnerTextChanged
@@ -281,10 +256,8 @@ Namespace DevExpress.XtraEditors
             TextBox.CharacterCasing = p.CharacterCasing
             TextBox.BorderStyle = If(p.BorderStyle = BorderStyles.NoBorder, BorderStyle.None, BorderStyle.FixedSingle)
             TextBox.TextAlign = p.Appearance.GetTextAlignment()
-            If p.PasswordChar <> Nothing Then TextBox.PasswordChar = p.PasswordChar
             TextBox.Font = If(p.Appearance.Options.UseFont AndAlso p.Appearance.Font IsNot Nothing, p.Appearance.Font, Font)
             ApplyColors()
-            TextBox.Enabled = p.Enabled
             ShowNullPrompt()
         End Sub
 
@@ -340,7 +313,7 @@ Namespace DevExpress.XtraEditors
             End If
         End Sub
 
-        Public Overrides Function GetDisplayText(value As Object) As String
+        Friend Overrides Function GetDisplayText(value As Object) As String
             If TypeOf value Is String Then Return CStr(value)
             Return MyBase.GetDisplayText(value)
         End Function
@@ -357,8 +330,9 @@ Namespace DevExpress.XtraEditors
         End Function
 
         Private Sub InnerTextChanged(sender As Object, e As EventArgs)
-            If Not _updating AndAlso Not _promptShown Then SetEditValue(ParseText(TextBox.Text), False)
-            If Not _promptShown OrElse _updating Then OnTextChanged(e)
+            If _prompting Then Return
+            If Not _updating Then SetEditValue(ParseText(TextBox.Text), False)
+            OnTextChanged(e)
         End Sub
 
         Private Sub InnerKeyPress(sender As Object, e As KeyPressEventArgs)
@@ -367,7 +341,36 @@ Namespace DevExpress.XtraEditors
                 Dim nf = Globalization.CultureInfo.CurrentCulture.NumberFormat
                 If Not Char.IsDigit(e.KeyChar) AndAlso Not nf.NumberDecimalSeparator.Contains(e.KeyChar) AndAlso
                    Not nf.NumberGroupSeparator.Contains(e.KeyChar) AndAlso e.KeyChar <> "-"c Then e.Handled = True
+            ElseIf Properties.Mask.MaskType = Mask.MaskType.Simple AndAlso Properties.Mask.EditMask <> "" Then
+                e.Handled = True
+                TypeSimpleMask(e.KeyChar)
             End If
+        End Sub
+
+        ''' <summary>Types a character through a simple mask ("00/00/0000"): 0 and 9 take digits, L and ? letters, the rest are literals put in as the caret passes them.</summary>
+        Private Sub TypeSimpleMask(c As Char)
+            Dim m = Properties.Mask.EditMask
+            Dim dtf = Globalization.CultureInfo.CurrentCulture.DateTimeFormat
+            Dim pos = TextBox.SelectionStart
+            Dim insert = ""
+            Do While pos < m.Length AndAlso "09#L?Aa&C".IndexOf(m(pos)) < 0
+                Dim literal = If(m(pos) = "/"c, dtf.DateSeparator, If(m(pos) = ":"c, dtf.TimeSeparator, m(pos).ToString))
+                If literal.Contains(c) OrElse Char.IsPunctuation(c) Then
+                    TextBox.SelectedText = insert & literal
+                    Return
+                End If
+                insert &= literal
+                pos += 1
+            Loop
+            If pos >= m.Length Then Return
+            Dim fits = True
+            Select Case m(pos)
+                Case "0"c, "9"c, "#"c : fits = Char.IsDigit(c)
+                Case "L"c, "?"c : fits = Char.IsLetter(c)
+                Case "A"c, "a"c : fits = Char.IsLetterOrDigit(c)
+            End Select
+            If Not fits Then Return
+            TextBox.SelectedText = insert & c
         End Sub
 
         Private Sub InnerEnter(sender As Object, e As EventArgs)
@@ -385,17 +388,17 @@ Namespace DevExpress.XtraEditors
             Dim prompt = Properties.NullValuePrompt
             If prompt = "" OrElse TextBox.Text <> "" OrElse (TextBox.Focused AndAlso Not Properties.ShowNullValuePromptWhenFocused) Then Return
             _promptShown = True
-            _updating = True
+            _prompting = True
             TextBox.ForeColor = Properties.NullValuePromptForeColor
             TextBox.Text = prompt
-            _updating = False
+            _prompting = False
         End Sub
 
         Private Sub HideNullPrompt()
             If Not _promptShown Then Return
-            _updating = True
+            _prompting = True
             TextBox.Text = ""
-            _updating = False
+            _prompting = False
             _promptShown = False
             ApplyColors()
         End Sub
@@ -404,53 +407,26 @@ Namespace DevExpress.XtraEditors
             TextBox.SelectAll()
         End Sub
 
-        Public Property SelectionStart As Integer
-            Get
-                Return TextBox.SelectionStart
-            End Get
-            Set(value As Integer)
-                TextBox.SelectionStart = value
-            End Set
-        End Property
-
-        Public Property SelectionLength As Integer
-            Get
-                Return TextBox.SelectionLength
-            End Get
-            Set(value As Integer)
-                TextBox.SelectionLength = value
-            End Set
-        End Property
-
-        Public Property SelectedText As String
-            Get
-                Return TextBox.SelectedText
-            End Get
-            Set(value As String)
-                TextBox.SelectedText = value
-            End Set
-        End Property
-
-        Public Sub DeselectAll()
-            TextBox.DeselectAll()
-        End Sub
-
-        Public Sub ScrollToCaret()
-            TextBox.ScrollToCaret()
-        End Sub
-
         Protected Overrides Sub OnFontChanged(e As EventArgs)
             MyBase.OnFontChanged(e)
             ApplyProperties()
         End Sub
 
-        ''' <summary>Keeps a one-line box in the middle of a taller editor.</summary>
+        ''' <summary>Puts the box between the buttons, a one-line box in the middle of a taller editor.</summary>
         Protected Overrides Sub OnLayout(levent As LayoutEventArgs)
-            If TextBox IsNot Nothing AndAlso Not TextBox.Multiline Then
-                Dim pad = Math.Max(0, (Height - TextBox.PreferredHeight - 4) \ 2)
-                If Padding.Top <> pad Then Padding = New Padding(0, pad, 0, pad)
-            End If
             MyBase.OnLayout(levent)
+            If TextBox Is Nothing Then Return
+            Dim l = 0, r = Width
+            For Each c As Control In Controls
+                If c Is TextBox OrElse Not c.Visible Then Continue For
+                If c.Dock = DockStyle.Left Then l = Math.Max(l, c.Right)
+                If c.Dock = DockStyle.Right Then r = Math.Min(r, c.Left)
+            Next
+            If TextBox.Multiline Then
+                TextBox.SetBounds(l, 0, Math.Max(0, r - l), Height)
+            Else
+                TextBox.SetBounds(l, Math.Max(0, (Height - TextBox.Height) \ 2), Math.Max(0, r - l), TextBox.Height)
+            End If
         End Sub
 
         Protected Overrides Sub OnForeColorChanged(e As EventArgs)
@@ -491,11 +467,6 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
-        Public ReadOnly Property Lines As String()
-            Get
-                Return TextBox.Lines
-            End Get
-        End Property
     End Class
 
     ''' <summary>A text editor with the buttons of Properties.Buttons beside it; a press raises ButtonClick with the button.</summary>
@@ -504,10 +475,8 @@ Namespace DevExpress.XtraEditors
 
         Private ReadOnly _rightPanel As FlowLayoutPanel
         Private ReadOnly _leftPanel As FlowLayoutPanel
-        Private _shownButtons As EditorButtonCollection
 
         Public Event ButtonClick As ButtonPressedEventHandler
-        Public Event ButtonPressed As ButtonPressedEventHandler
 
         Public Sub New()
             _rightPanel = New FlowLayoutPanel With {.Dock = DockStyle.Right, .AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink, .WrapContents = False, .Margin = Padding.Empty, .Padding = Padding.Empty}
@@ -549,33 +518,34 @@ Namespace DevExpress.XtraEditors
             BuildButtons()
         End Sub
 
+        ''' <summary>Shows one small button per visible editor button; existing buttons are updated in place (a button may be changed from its own click).</summary>
         Private Sub BuildButtons()
-            _rightPanel.SuspendLayout()
-            _leftPanel.SuspendLayout()
-            For Each c As Control In _rightPanel.Controls.Cast(Of Control).Concat(_leftPanel.Controls.Cast(Of Control)).ToList
-                c.Dispose()
-            Next
-            _rightPanel.Controls.Clear()
-            _leftPanel.Controls.Clear()
             Dim list As IEnumerable(Of EditorButton) = Properties.Buttons
             If Properties.Buttons.Count = 0 Then list = DefaultButtons()
-            For Each eb In list
-                If Not eb.Visible Then Continue For
-                Dim b As New CaptionButton With {.Tag = eb, .TabStop = False, .Margin = Padding.Empty, .Padding = Padding.Empty,
-                    .Enabled = eb.Enabled AndAlso Properties.Enabled, .Height = ButtonHeight()}
+            Dim shown = _rightPanel.Controls.Cast(Of Control).Concat(_leftPanel.Controls.Cast(Of Control)).Cast(Of CaptionButton).ToList
+            If Not shown.Select(Function(b) b.Tag).SequenceEqual(list) Then
+                For Each c In shown
+                    c.Parent.Controls.Remove(c)
+                    If IsHandleCreated Then BeginInvoke(New Action(AddressOf c.Dispose)) Else c.Dispose()
+                Next
+                shown.Clear()
+                For Each eb In list
+                    Dim b As New CaptionButton With {.Tag = eb, .TabStop = False, .Margin = Padding.Empty, .Padding = Padding.Empty, .Height = ButtonHeight()}
+                    AddHandler b.Click, Sub(s, e) PerformClick(CType(CType(s, Control).Tag, EditorButton))
+                    If eb.IsLeft Then _leftPanel.Controls.Add(b) Else _rightPanel.Controls.Add(b)
+                    shown.Add(b)
+                Next
+            End If
+            For Each b In shown
+                Dim eb = CType(b.Tag, EditorButton)
                 Dim img = eb.ImageOptions.Image
-                If img IsNot Nothing AndAlso eb.HasVisibleImage() AndAlso (eb.Kind = ButtonPredefines.Glyph OrElse eb.Caption <> "") Then b.Glyph = img
+                b.Glyph = If(img IsNot Nothing AndAlso eb.HasVisibleImage() AndAlso (eb.Kind = ButtonPredefines.Glyph OrElse eb.Caption <> ""), img, Nothing)
                 b.Caption = If(b.Glyph Is Nothing AndAlso eb.Caption = "" AndAlso IsDropDownButton(eb), "▾", eb.GetDisplayText())
-                Dim w = eb.Width
-                If w <= 0 Then w = Math.Max(20, b.PreferredWidth())
-                b.Width = w
-                If eb.ToolTip <> "" Then b.AccessibleDescription = eb.ToolTip
-                AddHandler b.Click, Sub(s, e) PerformClick(CType(CType(s, Control).Tag, EditorButton))
-                If eb.IsLeft Then _leftPanel.Controls.Add(b) Else _rightPanel.Controls.Add(b)
+                b.Width = If(eb.Width > 0, eb.Width, Math.Max(20, b.PreferredWidth()))
+                b.Enabled = eb.Enabled
+                b.Visible = eb.Visible
+                b.Invalidate()
             Next
-            _leftPanel.ResumeLayout()
-            _rightPanel.ResumeLayout()
-            _shownButtons = Properties.Buttons
         End Sub
 
         Protected Overrides Sub OnSizeChanged(e As EventArgs)
@@ -587,7 +557,7 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Private Function ButtonHeight() As Integer
-            Return Math.Max(18, Math.Min(Height, TextBox.PreferredHeight + 4))
+            Return Math.Max(18, Height)
         End Function
 
         ''' <summary>Presses the button: raises ButtonPressed and ButtonClick (the editor's and its item's).</summary>
@@ -595,7 +565,6 @@ Namespace DevExpress.XtraEditors
             If button Is Nothing OrElse Not Enabled Then Return
             If TextBox.CanFocus AndAlso Not TextBox.Focused Then TextBox.Focus()
             Dim args As New ButtonPressedEventArgs(button)
-            RaiseEvent ButtonPressed(Me, args)
             RaiseEvent ButtonClick(Me, args)
             Properties.RaiseButtonClick(Me, args)
         End Sub
@@ -618,9 +587,6 @@ Namespace DevExpress.XtraEditors
 
         Private _dropDown As ToolStripDropDown
 
-        Public Event QueryPopUp As CancelEventHandler
-        Public Event Popup As EventHandler
-        Public Event Closed As EventHandler
 
         Protected Overrides Function CreateRepositoryItem() As RepositoryItem
             Return New RepositoryItemPopupBase
@@ -646,17 +612,14 @@ Namespace DevExpress.XtraEditors
             Return Nothing
         End Function
 
-        Public ReadOnly Property IsPopupOpen As Boolean
+        Friend ReadOnly Property IsPopupOpen As Boolean
             Get
                 Return _dropDown IsNot Nothing AndAlso _dropDown.Visible
             End Get
         End Property
 
-        Public Sub ShowPopup()
+        Friend Sub ShowPopup()
             If Properties.ReadOnly OrElse Not Enabled OrElse IsPopupOpen Then Return
-            Dim q As New CancelEventArgs
-            RaiseEvent QueryPopUp(Me, q)
-            If q.Cancel Then Return
             Dim content = CreatePopupControl()
             If content Is Nothing Then Return
             ClosePopup()
@@ -665,24 +628,22 @@ Namespace DevExpress.XtraEditors
             Dim host As New ToolStripControlHost(content) With {.Margin = Padding.Empty, .Padding = Padding.Empty, .AutoSize = False, .Font = Font}
             host.Size = content.Size
             _dropDown.Items.Add(host)
-            AddHandler _dropDown.Closed, Sub(s, e)
-                                             RaiseEvent Closed(Me, EventArgs.Empty)
-                                         End Sub
+            Dim dd = _dropDown
+            AddHandler dd.Closed, Sub()
+                                      If _dropDown IsNot dd Then Return
+                                      _dropDown = Nothing
+                                      If TextBox.CanFocus Then TextBox.Focus()
+                                  End Sub
             _dropDown.Show(Me, New Point(0, Height))
             content.Focus()
-            RaiseEvent Popup(Me, EventArgs.Empty)
         End Sub
 
-        Public Sub ClosePopup()
+        Friend Sub ClosePopup()
             If _dropDown Is Nothing Then Return
             Dim d = _dropDown
             _dropDown = Nothing
             d.Close()
             If TextBox.CanFocus Then TextBox.Focus()
-        End Sub
-
-        Public Sub CancelPopup()
-            ClosePopup()
         End Sub
 
         ''' <summary>A Combo or DropDown button; with none, a first Glyph button opens the drop-down.</summary>
@@ -693,7 +654,7 @@ Namespace DevExpress.XtraEditors
         End Function
 
         Public Overrides Sub PerformClick(button As EditorButton)
-            If button IsNot Nothing AndAlso IsDropDownButton(button) AndAlso Properties.ShowDropDown AndAlso CreatesPopup() Then
+            If button IsNot Nothing AndAlso IsDropDownButton(button) AndAlso CreatesPopup() Then
                 If IsPopupOpen Then ClosePopup() Else ShowPopup()
                 Return
             End If
@@ -719,6 +680,8 @@ Namespace DevExpress.XtraEditors
     Public Class LookUpEdit
         Inherits PopupBaseEdit
 
+        Private _list As ListView
+
         Protected Overrides Function CreateRepositoryItem() As RepositoryItem
             Return New RepositoryItemLookUpEdit
         End Function
@@ -738,25 +701,8 @@ Namespace DevExpress.XtraEditors
             If TextBox IsNot Nothing Then UpdateDisplay()
         End Sub
 
-        Public Overrides Function GetDisplayText(value As Object) As String
+        Friend Overrides Function GetDisplayText(value As Object) As String
             Return Properties.GetDisplayText(value)
-        End Function
-
-        Public ReadOnly Property ItemIndex As Integer
-            Get
-                Dim rows = Properties.GetRows()
-                Dim r = Properties.GetRowByKeyValue(EditValue)
-                If rows Is Nothing OrElse r Is Nothing Then Return -1
-                Return rows.IndexOf(r)
-            End Get
-        End Property
-
-        Public Function GetSelectedDataRow() As Object
-            Return Properties.GetRowByKeyValue(EditValue)
-        End Function
-
-        Public Function GetColumnValue(fieldName As String) As Object
-            Return Properties.GetRowField(GetSelectedDataRow(), fieldName)
         End Function
 
         Private Function VisibleColumns() As List(Of LookUpColumnInfo)
@@ -773,7 +719,7 @@ Namespace DevExpress.XtraEditors
             If rows Is Nothing Then Return Nothing
             Dim cols = VisibleColumns()
             Dim lv As New ListView With {.Font = Font, .View = View.Details, .FullRowSelect = True, .MultiSelect = False, .HideSelection = False,
-                .HeaderStyle = If(Properties.ShowHeader, ColumnHeaderStyle.Nonclickable, ColumnHeaderStyle.None), .GridLines = Properties.ShowLines}
+                .HeaderStyle = If(Properties.ShowHeader, ColumnHeaderStyle.Nonclickable, ColumnHeaderStyle.None), .GridLines = True}
             Dim totalWeight = Math.Max(1, cols.Sum(Function(c) Math.Max(c.Width, 1)))
             Dim listWidth = Math.Max(Width, 150)
             Dim shownRows = Math.Min(Math.Max(rows.Count, 1), 12)
@@ -789,6 +735,7 @@ Namespace DevExpress.XtraEditors
                 If r Is current Then it.Selected = True : it.Focused = True
             Next
             lv.Size = New Size(listWidth, shownRows * (lv.Font.Height + 8) + If(Properties.ShowHeader, lv.Font.Height + 14, 6))
+            _list = lv
             AddHandler lv.ItemActivate, Sub() PickRow(lv)
             AddHandler lv.MouseClick, Sub() PickRow(lv)
             AddHandler lv.KeyDown, Sub(s, e)
@@ -805,9 +752,20 @@ Namespace DevExpress.XtraEditors
             EditValue = Properties.GetKeyValue(row)
         End Sub
 
+        ''' <summary>A typed character opens the list on the first row whose text starts with it.</summary>
         Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
             MyBase.OnKeyPress(e)
-            If Not e.Handled AndAlso Not Char.IsControl(e.KeyChar) AndAlso Not Properties.ReadOnly Then ShowPopup()
+            If e.Handled OrElse Char.IsControl(e.KeyChar) OrElse Properties.ReadOnly Then Return
+            ShowPopup()
+            If _list Is Nothing Then Return
+            For Each it As ListViewItem In _list.Items
+                If it.SubItems.Cast(Of ListViewItem.ListViewSubItem).Any(Function(si) si.Text.StartsWith(e.KeyChar.ToString, StringComparison.CurrentCultureIgnoreCase)) Then
+                    it.Selected = True
+                    it.Focused = True
+                    it.EnsureVisible()
+                    Exit For
+                End If
+            Next
         End Sub
 
         Protected Overrides Sub ProcessEditorKey(e As KeyEventArgs)
@@ -822,7 +780,6 @@ Namespace DevExpress.XtraEditors
         Inherits PopupBaseEdit
 
         Public Event SelectedIndexChanged As EventHandler
-        Public Event SelectedValueChanged As EventHandler
         Private _lastIndex As Integer = -1
 
         Protected Overrides Function CreateRepositoryItem() As RepositoryItem
@@ -870,7 +827,6 @@ Namespace DevExpress.XtraEditors
             If i <> _lastIndex Then
                 _lastIndex = i
                 RaiseEvent SelectedIndexChanged(Me, EventArgs.Empty)
-                RaiseEvent SelectedValueChanged(Me, EventArgs.Empty)
             End If
         End Sub
 
@@ -881,7 +837,7 @@ Namespace DevExpress.XtraEditors
                 lb.Items.Add(If(it, ""))
             Next
             lb.SelectedIndex = SelectedIndex
-            lb.Size = New Size(Math.Max(Width, 80), Math.Min(Properties.Items.Count, Math.Max(Properties.DropDownRows, 7)) * (lb.Font.Height + 6) + 6)
+            lb.Size = New Size(Math.Max(Width, 80), Math.Min(Properties.Items.Count, 7) * (lb.Font.Height + 6) + 6)
             AddHandler lb.MouseClick, Sub() PickItem(lb)
             AddHandler lb.KeyDown, Sub(s, e)
                                        If e.KeyCode = Keys.Enter Then PickItem(lb) : e.Handled = True
@@ -921,7 +877,7 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
-        Public Overrides Function GetDisplayText(value As Object) As String
+        Friend Overrides Function GetDisplayText(value As Object) As String
             If TypeOf value Is String Then
                 Dim d As Date
                 If Date.TryParse(CStr(value), d) Then Return d.ToString(Properties.GetDateFormat())
@@ -1044,15 +1000,6 @@ Namespace DevExpress.XtraEditors
             Return EditValue
         End Function
 
-        Public Property Value As Decimal
-            Get
-                If EditValue Is Nothing OrElse IsDBNull(EditValue) Then Return 0D
-                Return CDec(EditValue)
-            End Get
-            Set(value As Decimal)
-                EditValue = value
-            End Set
-        End Property
     End Class
 
     ''' <summary>A check box editor; EditValue is Properties.ValueChecked / ValueUnchecked.</summary>
@@ -1063,7 +1010,6 @@ Namespace DevExpress.XtraEditors
         Private _updating As Boolean
 
         Public Event CheckedChanged As EventHandler
-        Public Event CheckStateChanged As EventHandler
 
         Public Sub New()
             _box = New CheckBox With {.Dock = DockStyle.Fill, .AutoSize = False}
@@ -1096,7 +1042,6 @@ Namespace DevExpress.XtraEditors
             _box.AutoCheck = Not Properties.ReadOnly
             _box.CheckAlign = If(Properties.GlyphAlignment = HorzAlignment.Far, ContentAlignment.MiddleRight, ContentAlignment.MiddleLeft)
             _box.TextAlign = If(Properties.GlyphAlignment = HorzAlignment.Far, ContentAlignment.MiddleRight, ContentAlignment.MiddleLeft)
-            _box.Enabled = Properties.Enabled
             Properties.Appearance.ApplyTo(_box)
         End Sub
 
@@ -1134,14 +1079,12 @@ Namespace DevExpress.XtraEditors
             _box.Checked = c
             _updating = False
             RaiseEvent CheckedChanged(Me, EventArgs.Empty)
-            RaiseEvent CheckStateChanged(Me, EventArgs.Empty)
         End Sub
 
         Private Sub BoxChanged(sender As Object, e As EventArgs)
             If _updating Then Return
             SetEditValue(If(_box.Checked, Properties.ValueChecked, Properties.ValueUnchecked), False)
             RaiseEvent CheckedChanged(Me, EventArgs.Empty)
-            RaiseEvent CheckStateChanged(Me, EventArgs.Empty)
         End Sub
 
         Protected Overrides ReadOnly Property DefaultSize As Size
@@ -1250,7 +1193,7 @@ Namespace DevExpress.XtraEditors
             _panel.Controls.Clear()
             For i = 0 To Properties.Items.Count - 1
                 Dim it = Properties.Items(i)
-                Dim rb As New RadioButton With {.Text = it.Description, .AutoSize = True, .Tag = i, .Enabled = it.Enabled AndAlso Not Properties.ReadOnly, .Checked = i = _selectedIndex}
+                Dim rb As New RadioButton With {.Text = it.Description, .AutoSize = True, .Tag = i, .Enabled = Not Properties.ReadOnly, .Checked = i = _selectedIndex}
                 HookInner(rb)
                 AddHandler rb.CheckedChanged, Sub(s, e)
                                                   Dim r = CType(s, RadioButton)

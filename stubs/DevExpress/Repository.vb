@@ -18,32 +18,25 @@ Namespace DevExpress.XtraEditors.Repository
         Implements ISupportInitialize
 
         Private _readOnly As Boolean
-        Private _enabled As Boolean = True
 
         ''' <summary>Raised when a setting that the editor shows changes.</summary>
-        Public Event PropertiesChanged As EventHandler
+        Friend Event PropertiesChanged As EventHandler
         Public Event EditValueChanged As EventHandler
-        Public Event EditValueChanging As ChangingEventHandler
 
         Public Sub New()
             AddHandler Appearance.Changed, Sub() OnPropertiesChanged()
         End Sub
 
         Public Property Name As String = ""
-        Public Property Tag As Object
         Public Property AutoHeight As Boolean = True
         Public Property AllowFocused As Boolean = True
         Public Property BorderStyle As BorderStyles
         Public Property NullText As String = ""
         Public Property AllowGlyphSkinning As DefaultBoolean
         Public ReadOnly Property Appearance As New AppearanceObject
-        Public ReadOnly Property AppearanceReadOnly As New AppearanceObject
-        Public ReadOnly Property AppearanceFocused As New AppearanceObject
-        Public ReadOnly Property AppearanceDisabled As New AppearanceObject
         Public ReadOnly Property DisplayFormat As New FormatInfo
         Public ReadOnly Property EditFormat As New FormatInfo
         Public ReadOnly Property ContextImageOptions As New ImageOptions
-        Public ReadOnly Property LookAndFeel As New LookAndFeel.UserLookAndFeel
 
         Public Property [ReadOnly] As Boolean
             Get
@@ -55,25 +48,6 @@ Namespace DevExpress.XtraEditors.Repository
             End Set
         End Property
 
-        Public Property Enabled As Boolean
-            Get
-                Return _enabled
-            End Get
-            Set(value As Boolean)
-                _enabled = value
-                OnPropertiesChanged()
-            End Set
-        End Property
-
-        ''' <summary>The editor this item belongs to, when it is an editor's Properties.</summary>
-        Public Property OwnerEdit As BaseEdit
-
-        Public Overridable ReadOnly Property EditorTypeName As String
-            Get
-                Return "TextEdit"
-            End Get
-        End Property
-
         ''' <summary>A new editor control bound to this item (its buttons, items, data source and events are this item's).</summary>
         Public Overridable Function CreateEditor() As BaseEdit
             Dim ed As New TextEdit
@@ -82,7 +56,7 @@ Namespace DevExpress.XtraEditors.Repository
         End Function
 
         ''' <summary>The text a cell shows for a value.</summary>
-        Public Overridable Function GetDisplayText(editValue As Object) As String
+        Friend Overridable Function GetDisplayText(editValue As Object) As String
             If editValue Is Nothing OrElse IsDBNull(editValue) Then Return NullText
             Return DisplayFormat.GetDisplayText(editValue)
         End Function
@@ -95,10 +69,6 @@ Namespace DevExpress.XtraEditors.Repository
             RaiseEvent EditValueChanged(sender, e)
         End Sub
 
-        Friend Sub RaiseEditValueChanging(sender As Object, e As ChangingEventArgs)
-            RaiseEvent EditValueChanging(sender, e)
-        End Sub
-
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 
@@ -106,12 +76,6 @@ Namespace DevExpress.XtraEditors.Repository
             OnPropertiesChanged()
         End Sub
 
-        Public Sub BeginUpdate()
-        End Sub
-
-        Public Sub EndUpdate()
-            OnPropertiesChanged()
-        End Sub
     End Class
 
     Public Class MaskProperties
@@ -119,7 +83,6 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property EditMask As String = ""
         Public Property UseMaskAsDisplayFormat As Boolean
         Public Property BeepOnError As Boolean
-        Public Property IgnoreMaskBlank As Boolean = True
     End Class
 
     ''' <summary>Mask settings by name ("mask", "MaskManagerType", ...).</summary>
@@ -130,20 +93,20 @@ Namespace DevExpress.XtraEditors.Repository
             _values(name) = value
         End Sub
 
-        Public Function [Get](name As String) As Object
+        Friend Function [Get](name As String) As Object
             Dim v As Object = Nothing
             _values.TryGetValue(name, v)
             Return v
         End Function
 
-        Public ReadOnly Property MaskExpression As String
+        Friend ReadOnly Property MaskExpression As String
             Get
                 Return If(TryCast([Get]("mask"), String), "")
             End Get
         End Property
 
         ''' <summary>True when the mask is a numeric one ("n2", "n5", a NumericMaskManager).</summary>
-        Public ReadOnly Property IsNumeric As Boolean
+        Friend ReadOnly Property IsNumeric As Boolean
             Get
                 Dim t = TryCast([Get]("MaskManagerType"), Type)
                 If t IsNot Nothing AndAlso t.Name.StartsWith("Numeric") Then Return True
@@ -167,7 +130,6 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property NullValuePromptShowForEmptyValue As Boolean
         Public Property ShowNullValuePromptWhenFocused As Boolean
         Public Property NullValuePromptForeColor As Color = SystemColors.GrayText
-        Public Property PasswordChar As Char
 
         Public Property MaxLength As Integer
             Get
@@ -205,7 +167,7 @@ Namespace DevExpress.XtraEditors.Repository
             Return ed
         End Function
 
-        Public Overrides Function GetDisplayText(editValue As Object) As String
+        Friend Overrides Function GetDisplayText(editValue As Object) As String
             If editValue Is Nothing OrElse IsDBNull(editValue) Then Return NullText
             If DisplayFormat.FormatString = "" AndAlso (UseMaskAsDisplayFormat OrElse Mask.UseMaskAsDisplayFormat) AndAlso MaskSettings.IsNumeric AndAlso TypeOf editValue Is IFormattable Then
                 Return CType(editValue, IFormattable).ToString(MaskSettings.MaskExpression, Globalization.CultureInfo.CurrentCulture)
@@ -217,8 +179,6 @@ Namespace DevExpress.XtraEditors.Repository
     Public Class RepositoryItemMemoEdit
         Inherits RepositoryItemTextEdit
 
-        Public Property WordWrap As Boolean = True
-        Public Property ScrollBars As ScrollBars = ScrollBars.Vertical
 
         Public Overrides Function CreateEditor() As BaseEdit
             Dim ed As New MemoEdit
@@ -233,7 +193,6 @@ Namespace DevExpress.XtraEditors.Repository
         Private _textEditStyle As TextEditStyles
 
         Public Event ButtonClick As ButtonPressedEventHandler
-        Public Event ButtonPressed As ButtonPressedEventHandler
 
         Public Sub New()
             AddHandler Buttons.CollectionChanged, Sub() OnPropertiesChanged()
@@ -258,7 +217,6 @@ Namespace DevExpress.XtraEditors.Repository
         End Function
 
         Friend Sub RaiseButtonClick(sender As Object, e As ButtonPressedEventArgs)
-            RaiseEvent ButtonPressed(sender, e)
             RaiseEvent ButtonClick(sender, e)
         End Sub
     End Class
@@ -266,9 +224,6 @@ Namespace DevExpress.XtraEditors.Repository
     Public Class RepositoryItemPopupBase
         Inherits RepositoryItemButtonEdit
 
-        Public Property ShowDropDown As Boolean = True
-        Public Property PopupSizeable As Boolean = True
-        Public Property PopupFormMinSize As Size
     End Class
 
     Public Class RepositoryItemComboBox
@@ -279,8 +234,6 @@ Namespace DevExpress.XtraEditors.Repository
         End Sub
 
         Public ReadOnly Property Items As New ComboBoxItemCollection
-        Public Property DropDownRows As Integer = 7
-        Public Property Sorted As Boolean
 
         Public Overrides Function CreateEditor() As BaseEdit
             Dim ed As New ComboBoxEdit
@@ -299,11 +252,6 @@ Namespace DevExpress.XtraEditors.Repository
 
         Public ReadOnly Property Columns As New LookUpColumnInfoCollection
         Public Property ShowHeader As Boolean = True
-        Public Property ShowFooter As Boolean = True
-        Public Property ShowLines As Boolean = True
-        Public Property DropDownRows As Integer = 7
-        Public Property BestFitMode As BestFitMode
-        Public Property SearchMode As Integer
 
         Public Property DataSource As Object
             Get
@@ -342,18 +290,18 @@ Namespace DevExpress.XtraEditors.Repository
         End Function
 
         ''' <summary>The rows of the data source.</summary>
-        Public Function GetRows() As IList
+        Friend Function GetRows() As IList
             If _dataSource Is Nothing Then Return New ArrayList
             Return TryCast(ListBindingHelper.GetList(_dataSource), IList)
         End Function
 
-        Public Function GetItemProperties() As PropertyDescriptorCollection
+        Friend Function GetItemProperties() As PropertyDescriptorCollection
             If _dataSource Is Nothing Then Return New PropertyDescriptorCollection(Nothing)
             Return ListBindingHelper.GetListItemProperties(_dataSource)
         End Function
 
         ''' <summary>A field of a row, by name.</summary>
-        Public Function GetRowField(row As Object, field As String) As Object
+        Friend Function GetRowField(row As Object, field As String) As Object
             If row Is Nothing OrElse String.IsNullOrEmpty(field) Then Return row
             Dim pd = GetItemProperties().Find(field, True)
             If pd Is Nothing Then Return Nothing
@@ -361,7 +309,7 @@ Namespace DevExpress.XtraEditors.Repository
         End Function
 
         ''' <summary>The row whose ValueMember equals the value, or Nothing.</summary>
-        Public Function GetRowByKeyValue(value As Object) As Object
+        Friend Function GetRowByKeyValue(value As Object) As Object
             If value Is Nothing OrElse IsDBNull(value) Then Return Nothing
             Dim rows = GetRows()
             If rows Is Nothing Then Return Nothing
@@ -371,19 +319,14 @@ Namespace DevExpress.XtraEditors.Repository
             Return Nothing
         End Function
 
-        Public Function GetKeyValue(row As Object) As Object
+        Friend Function GetKeyValue(row As Object) As Object
             Return GetRowField(row, _valueMember)
         End Function
 
-        Public Function GetDisplayValueByKeyValue(value As Object) As Object
-            Dim r = GetRowByKeyValue(value)
-            If r Is Nothing Then Return Nothing
-            Return GetRowField(r, If(_displayMember <> "", _displayMember, _valueMember))
-        End Function
-
-        Public Overrides Function GetDisplayText(editValue As Object) As String
+        Friend Overrides Function GetDisplayText(editValue As Object) As String
             If editValue Is Nothing OrElse IsDBNull(editValue) Then Return ""
-            Dim d = GetDisplayValueByKeyValue(editValue)
+            Dim r = GetRowByKeyValue(editValue)
+            Dim d = If(r Is Nothing, Nothing, GetRowField(r, If(_displayMember <> "", _displayMember, _valueMember)))
             If d Is Nothing Then Return If(GetRows() Is Nothing OrElse GetRows().Count = 0 OrElse _valueMember = "", editValue.ToString, "")
             Return d.ToString
         End Function
@@ -398,8 +341,6 @@ Namespace DevExpress.XtraEditors.Repository
 
     Public Class RepositoryItemCalcEdit
         Inherits RepositoryItemPopupBase
-
-        Public Property Precision As Integer = 6
 
         Public Overrides Function CreateEditor() As BaseEdit
             Dim ed As New CalcEdit
@@ -419,11 +360,9 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property CalendarTimeEditing As DefaultBoolean
         Public Property VistaDisplayMode As DefaultBoolean
         Public Property CalendarView As CalendarView
-        Public Property MinValue As Date = Date.MinValue
-        Public Property MaxValue As Date = Date.MinValue
 
         ''' <summary>The .NET format the date shows with.</summary>
-        Public Function GetDateFormat() As String
+        Friend Function GetDateFormat() As String
             If DisplayFormat.FormatString <> "" Then Return DisplayFormat.FormatString
             Dim m = MaskSettings.MaskExpression
             If m <> "" Then Return m
@@ -431,7 +370,7 @@ Namespace DevExpress.XtraEditors.Repository
             Return "d"
         End Function
 
-        Public Overrides Function GetDisplayText(editValue As Object) As String
+        Friend Overrides Function GetDisplayText(editValue As Object) As String
             If editValue Is Nothing OrElse IsDBNull(editValue) Then Return NullText
             If TypeOf editValue Is Date Then Return CDate(editValue).ToString(GetDateFormat())
             Return editValue.ToString
@@ -455,10 +394,8 @@ Namespace DevExpress.XtraEditors.Repository
 
         Public Property GlyphAlignment As HorzAlignment
         Public Property NullStyle As StyleIndeterminate
-        Public Property AllowGrayed As Boolean
-        Public Property ValueChecked As Object = True
-        Public Property ValueUnchecked As Object = False
-        Public Property ValueGrayed As Object
+        Friend Property ValueChecked As Object = True
+        Friend Property ValueUnchecked As Object = False
         Public ReadOnly Property CheckBoxOptions As New CheckBoxOptions
 
         Public Property Caption As String
@@ -477,7 +414,7 @@ Namespace DevExpress.XtraEditors.Repository
             Return ed
         End Function
 
-        Public Overrides Function GetDisplayText(editValue As Object) As String
+        Friend Overrides Function GetDisplayText(editValue As Object) As String
             Return If(IsChecked(editValue), "☑", "☐")
         End Function
 
@@ -498,15 +435,12 @@ Namespace DevExpress.XtraEditors.Repository
     Public Class RepositoryItemToggleSwitch
         Inherits RepositoryItemCheckEdit
 
-        Public Property OnText As String = ""
-        Public Property OffText As String = ""
     End Class
 
     Public Class RepositoryItemPictureEdit
         Inherits RepositoryItem
 
         Public Property SizeMode As PictureSizeMode
-        Public Property ShowMenu As Boolean = True
 
         Public Overrides Function CreateEditor() As BaseEdit
             Dim ed As New PictureEdit
@@ -514,7 +448,7 @@ Namespace DevExpress.XtraEditors.Repository
             Return ed
         End Function
 
-        Public Overrides Function GetDisplayText(editValue As Object) As String
+        Friend Overrides Function GetDisplayText(editValue As Object) As String
             Return ""
         End Function
     End Class
@@ -527,7 +461,6 @@ Namespace DevExpress.XtraEditors.Repository
         End Sub
 
         Public ReadOnly Property Items As New RadioGroupItemCollection
-        Public Property Columns As Integer
 
         Public Overrides Function CreateEditor() As BaseEdit
             Dim ed As New RadioGroup

@@ -51,14 +51,6 @@ Namespace DevExpress.Utils
         AfterText = 2
     End Enum
 
-    Public Enum Locations
-        [Default] = 0
-        Top = 1
-        Bottom = 2
-        Left = 3
-        Right = 4
-    End Enum
-
     ''' <summary>Which of an appearance's values are set.</summary>
     Public Class AppearanceOptions
         Public Property UseFont As Boolean
@@ -66,20 +58,12 @@ Namespace DevExpress.Utils
         Public Property UseBackColor As Boolean
         Public Property UseTextOptions As Boolean
         Public Property UseImage As Boolean
-        Public Property UseBorderColor As Boolean
     End Class
 
     Public Class TextOptions
         Public Property HAlignment As HorzAlignment
         Public Property VAlignment As VertAlignment
-        Public Property WordWrap As WordWrap
     End Class
-
-    Public Enum WordWrap
-        [Default] = 0
-        Wrap = 1
-        NoWrap = 2
-    End Enum
 
     ''' <summary>Colours and font of a control part; a control reads the values whose Use flag is set.</summary>
     Public Class AppearanceObject
@@ -126,18 +110,17 @@ Namespace DevExpress.Utils
         End Property
 
         Public Property BackColor2 As Color
-        Public Property BorderColor As Color
-        Public Property Image As Image
+
 
         ''' <summary>Puts the set values on a WinForms control.</summary>
-        Public Sub ApplyTo(c As Control)
+        Friend Sub ApplyTo(c As Control)
             If c Is Nothing Then Return
             If Options.UseFont AndAlso _font IsNot Nothing Then c.Font = _font
             If Options.UseForeColor AndAlso Not _foreColor.IsEmpty Then c.ForeColor = _foreColor
             If Options.UseBackColor AndAlso Not _backColor.IsEmpty Then c.BackColor = _backColor
         End Sub
 
-        Public Function GetTextAlignment() As HorizontalAlignment
+        Friend Function GetTextAlignment() As HorizontalAlignment
             Select Case TextOptions.HAlignment
                 Case HorzAlignment.Center : Return HorizontalAlignment.Center
                 Case HorzAlignment.Far : Return HorizontalAlignment.Right
@@ -155,7 +138,7 @@ Namespace DevExpress.Utils
         Public Property FormatType As FormatType
         Public Property FormatString As String = ""
 
-        Public Function GetDisplayText(value As Object) As String
+        Friend Function GetDisplayText(value As Object) As String
             If value Is Nothing OrElse IsDBNull(value) Then Return ""
             If FormatString <> "" AndAlso TypeOf value Is IFormattable Then
                 Try
@@ -179,7 +162,7 @@ Namespace DevExpress.Utils
 
         Public ReadOnly Property Key As Keys
 
-        Public ReadOnly Property IsExist As Boolean
+        Friend ReadOnly Property IsExist As Boolean
             Get
                 Return Key <> Keys.None
             End Get
@@ -218,7 +201,6 @@ Namespace DevExpress.Utils
         Public Property AllowGlyphSkinning As DefaultBoolean
         Public Property AllowChangeAnimation As DefaultBoolean
         Public Property ImageToTextAlignment As XtraEditors.ImageAlignToText
-        Public Property Location As XtraEditors.ImageLocation
     End Class
 
     Public MustInherit Class BaseToolTipItem
@@ -275,8 +257,6 @@ Namespace DevExpress.Utils.MVVM
             container.Add(Me)
         End Sub
 
-        Public Property ContainerControl As ContainerControl
-        Public Property ViewModelType As Type
     End Class
 
 End Namespace
@@ -295,13 +275,6 @@ Namespace DevExpress.LookAndFeel
         Public Property UseDefaultLookAndFeel As Boolean = True
         Public Property Style As LookAndFeelStyle = LookAndFeelStyle.Skin
         Public Property SkinName As String = ""
-        Public Property UseWindowsXPTheme As Boolean
-
-        Public Sub SetSkinStyle(skinName As String)
-            Me.SkinName = skinName
-        End Sub
-
-        Public Shared ReadOnly Property [Default] As New UserLookAndFeel
     End Class
 
     ''' <summary>The skin's named colours, as plain system colours.</summary>
@@ -310,18 +283,10 @@ Namespace DevExpress.LookAndFeel
             Public Shared ReadOnly Property Critical As Color = Color.Firebrick
             Public Shared ReadOnly Property Warning As Color = Color.DarkOrange
             Public Shared ReadOnly Property Question As Color = Color.RoyalBlue
-            Public Shared ReadOnly Property Information As Color = Color.SeaGreen
-            Public Shared ReadOnly Property DisabledText As Color = SystemColors.GrayText
-            Public Shared ReadOnly Property ControlText As Color = SystemColors.ControlText
-            Public Shared ReadOnly Property WindowText As Color = SystemColors.WindowText
         End Class
 
         Public NotInheritable Class FillColors
-            Public Shared ReadOnly Property Critical As Color = Color.MistyRose
-            Public Shared ReadOnly Property Warning As Color = Color.LightGoldenrodYellow
             Public Shared ReadOnly Property Question As Color = Color.LightSteelBlue
-            Public Shared ReadOnly Property Success As Color = Color.Honeydew
-            Public Shared ReadOnly Property Primary As Color = Color.LightBlue
         End Class
     End Class
 

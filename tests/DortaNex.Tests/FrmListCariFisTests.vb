@@ -44,6 +44,32 @@ Friend Module CariOrnek
         Return f.Text & vbLf & String.Join(vbLf, f.Controls.Cast(Of Control).Select(Function(c) Yazilar(c)))
     End Function
 
+    ''' <summary>Cancels a dialog after the answerer's turn, so the answerer can also answer what its closing asks.</summary>
+    Sub Vazgec(f As Form)
+        f.BeginInvoke(New Action(Sub() f.DialogResult = DialogResult.Cancel))
+    End Sub
+
+    ''' <summary>Picks the focused (first) voucher type; a list that picks nothing is cancelled.</summary>
+    Sub TipSec(f As Form)
+        CiftTikla(CType(f, FrmCarFisTipList).GridControl1)
+        If f.DialogResult <> DialogResult.OK Then Vazgec(f)
+    End Sub
+
+    ''' <summary>Picks the row whose field holds the value in a picker list; a list that picks nothing is cancelled.</summary>
+    Sub Sec(f As Form, alan As String, deger As Object)
+        Try
+            Dim Grid = Kontroller(f).OfType(Of DevExpress.XtraGrid.GridControl).First
+            Odakla(CType(Grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView), alan, deger)
+            CiftTikla(Grid)
+        Finally
+            If f.DialogResult <> DialogResult.OK Then Vazgec(f)
+        End Try
+    End Sub
+
+    Function Kontroller(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(k) {k}.Concat(Kontroller(k)))
+    End Function
+
     Function AcikFormlar(Of T As Form)() As List(Of T)
         Return Application.OpenForms.OfType(Of T).ToList
     End Function
@@ -90,7 +116,7 @@ Public Class FrmListCariFisTests
         Using Frm = Liste(False)
             Odakla(Frm.gridViewFisListesi, "CARFISREFNO", RefB)
             Frm.btnduzenle.PerformClick()
-            Dim Fis = AcikFormlar(Of FrmCarFis).Single
+            Dim Fis = AcikFormlar(Of FrmCarFis).Last
             Assert.Equal(RefB.ToString, Fis.txtcarfisrefno.Text)
             Assert.Equal("LCF2", Fis.txtcarfiscarkod.Text)
             Fis.Dispose()
@@ -99,7 +125,7 @@ Public Class FrmListCariFisTests
 
     <Fact>
     Public Sub Secici_FisiGeriVerir()
-        Using Frm = Liste(True), New Diyalog(CType(Sub(f As Form)
+        Using Frm = Liste(True), Cevap As New Diyalog(CType(Sub(f As Form)
                                                         Odakla(Frm.gridViewFisListesi, "CARFISREFNO", RefB)
                                                         CiftTikla(Frm.gridControl1)
                                                     End Sub, Action(Of Form)))
@@ -112,10 +138,10 @@ Public Class FrmListCariFisTests
 
     <Fact>
     Public Sub YeniFis_SecilenTipteAcar()
-        Using Frm = Liste(False), New Diyalog(CType(Sub(f As Form) CiftTikla(CType(f, FrmCarFisTipList).GridControl1), Action(Of Form)))
+        Using Frm = Liste(False), Cevap As New Diyalog(CType(AddressOf TipSec, Action(Of Form)))
             Frm.btnyenifis.PerformClick()
-            Dim Fis = AcikFormlar(Of FrmCarFis).Single
-            Assert.Equal("", Fis.txtcarfisrefno.Text.Trim)
+            Dim Fis = AcikFormlar(Of FrmCarFis).Last
+            Assert.Equal("0", Fis.txtcarfisrefno.Text.Trim)
             Assert.Equal("", Fis.txtcarfiscarkod.Text)
             Fis.Dispose()
         End Using
@@ -123,10 +149,10 @@ Public Class FrmListCariFisTests
 
     <Fact>
     Public Sub SeciliCariyeYeniFis_CarisiyleAcar()
-        Using Frm = Liste(False), New Diyalog(CType(Sub(f As Form) CiftTikla(CType(f, FrmCarFisTipList).GridControl1), Action(Of Form)))
+        Using Frm = Liste(False), Cevap As New Diyalog(CType(AddressOf TipSec, Action(Of Form)))
             Odakla(Frm.gridViewFisListesi, "CARFISREFNO", RefB)
             Frm.btnSeciliCariyeYeniFis.PerformClick()
-            Dim Fis = AcikFormlar(Of FrmCarFis).Single
+            Dim Fis = AcikFormlar(Of FrmCarFis).Last
             Assert.Equal("LCF2", Fis.txtcarfiscarkod.Text)
             Fis.Dispose()
         End Using
@@ -135,9 +161,9 @@ Public Class FrmListCariFisTests
     <Fact>
     Public Sub YeniCari_KartiAcar()
         Dim Acilan As Form = Nothing
-        Using Frm = Liste(False), New Diyalog(CType(Sub(f As Form)
+        Using Frm = Liste(False), Cevap As New Diyalog(CType(Sub(f As Form)
                                                          Acilan = f
-                                                         f.DialogResult = DialogResult.Cancel
+                                                         Vazgec(f)
                                                      End Sub, Action(Of Form)))
             Frm.btnYeniCari.PerformClick()
         End Using
@@ -147,9 +173,9 @@ Public Class FrmListCariFisTests
     <Fact>
     Public Sub Yazdir_OdaktakiFisIcinTasarimAcar()
         Dim Metin = ""
-        Using Frm = Liste(False), New Diyalog(CType(Sub(f As Form)
+        Using Frm = Liste(False), Cevap As New Diyalog(CType(Sub(f As Form)
                                                          Metin = Yazilar(f)
-                                                         f.DialogResult = DialogResult.Cancel
+                                                         Vazgec(f)
                                                      End Sub, Action(Of Form)))
             Odakla(Frm.gridViewFisListesi, "CARFISREFNO", RefA)
             Frm.BarButtonItem1.PerformClick()

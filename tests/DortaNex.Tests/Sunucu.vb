@@ -24,6 +24,7 @@ Public Class Sunucu
         Dinleyici.Stop()
         Dim Veri = Path.Combine(Path.GetTempPath(), "dortanex-test-" & Guid.NewGuid.ToString("N"))
         Dim Dll = Path.Combine(Kok, "stubs", "SqlServer", "bin", "Debug", "net10.0", "SqlServer.dll")
+        If Not File.Exists(Dll) Then Throw New FileNotFoundException("Önce 'dotnet build DortaNex.sln' ile SQL Server stand-in'i derleyiniz.", Dll)
         Islem = Process.Start(New ProcessStartInfo("dotnet", $"""{Dll}"" --port {Port} --data ""{Veri}"" --scripts ""{Path.Combine(Kok, "src", "Database")}""") With {.UseShellExecute = False})
         Baglanti = $"Data Source=127.0.0.1,{Port};Initial Catalog=DNSIRKET;User ID=sa;Password=dortanex;Pooling=false"
         For Deneme = 1 To 300

@@ -19,10 +19,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Property ViewCaption As String = ""
         Public Property ViewCaptionHeight As Integer = -1
 
-        Public Event DoubleClick As EventHandler
-        Public Event Click As EventHandler
         Public Event KeyDown As KeyEventHandler
-        Public Event KeyPress As KeyPressEventHandler
 
         Public Property GridControl As GridControl
             Get
@@ -51,24 +48,10 @@ Namespace DevExpress.XtraGrid.Views.Base
             If _initCount = 0 AndAlso _gridControl IsNot Nothing AndAlso _gridControl.MainView Is Me Then Attach()
         End Sub
 
-        Public Sub BeginUpdate()
-            BeginInit()
-        End Sub
-
-        Public Sub EndUpdate()
-            EndInit()
-        End Sub
-
         Public Function Focus() As Boolean
             If _gridControl Is Nothing Then Return False
             Return _gridControl.Focus()
         End Function
-
-        Public ReadOnly Property IsFocusedView As Boolean
-            Get
-                Return _gridControl IsNot Nothing AndAlso _gridControl.MainView Is Me
-            End Get
-        End Property
 
         ''' <summary>Binds the view to its control's drawing surface and data (called when it becomes the MainView).</summary>
         Friend Overridable Sub Attach()
@@ -81,9 +64,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Sub
 
         Public Overridable Sub RefreshData()
-        End Sub
-
-        Public Overridable Sub LayoutChanged()
         End Sub
 
         Public Overridable Sub SaveLayoutToStream(stream As Stream)
@@ -105,20 +85,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Using
         End Sub
 
-        Protected Sub RaiseDoubleClick(e As EventArgs)
-            RaiseEvent DoubleClick(Me, e)
-        End Sub
-
-        Protected Sub RaiseClick(e As EventArgs)
-            RaiseEvent Click(Me, e)
-        End Sub
-
         Protected Sub RaiseKeyDown(e As KeyEventArgs)
             RaiseEvent KeyDown(Me, e)
-        End Sub
-
-        Protected Sub RaiseKeyPress(e As KeyPressEventArgs)
-            RaiseEvent KeyPress(Me, e)
         End Sub
     End Class
 
@@ -137,9 +105,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public MustOverride ReadOnly Property VisibleColumns As List(Of GridColumn)
         Friend MustOverride Sub OnColumnChanged(column As GridColumn, layout As Boolean)
         Friend MustOverride Sub OnSortChanged()
-        Friend MustOverride Function GetSortOrder(column As GridColumn) As DevExpress.Data.ColumnSortOrder
-        Friend MustOverride Sub SetSortOrder(column As GridColumn, order As DevExpress.Data.ColumnSortOrder)
-        Friend MustOverride Sub BestFitColumn(column As GridColumn)
     End Class
 
     Public Class CellValueChangedEventArgs
@@ -172,7 +137,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public ReadOnly Property Value As Object
         Public Property DisplayText As String
         Public ReadOnly Property ListSourceRowIndex As Integer
-        Public ReadOnly Property IsForGroupRow As Boolean
     End Class
 
     Public Delegate Sub CustomColumnDisplayTextEventHandler(sender As Object, e As CustomColumnDisplayTextEventArgs)
@@ -238,14 +202,12 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private ReadOnly _defaultDraw As Action
 
         Public Sub New(graphics As Graphics, bounds As Rectangle, appearance As AppearanceObject, defaultDraw As Action)
-            Me.Graphics = graphics
             Me.Bounds = bounds
             Me.Appearance = appearance
             Cache = New DevExpress.XtraGrid.Drawing.GraphicsCache(graphics)
             _defaultDraw = defaultDraw
         End Sub
 
-        Public ReadOnly Property Graphics As Graphics
         Public ReadOnly Property Cache As DevExpress.XtraGrid.Drawing.GraphicsCache
         Public ReadOnly Property Bounds As Rectangle
         Public ReadOnly Property Appearance As AppearanceObject
@@ -284,26 +246,14 @@ Namespace DevExpress.XtraGrid.Drawing
 
     ''' <summary>Drawing helpers over the Graphics of a custom-draw event.</summary>
     Public Class GraphicsCache
-        Public Sub New(graphics As Graphics)
-            Me.Graphics = graphics
-        End Sub
+        Private ReadOnly _graphics As Graphics
 
-        Public ReadOnly Property Graphics As Graphics
+        Public Sub New(graphics As Graphics)
+            _graphics = graphics
+        End Sub
 
         Public Sub DrawImage(image As Image, location As Point)
-            If image IsNot Nothing Then Graphics.DrawImage(image, New Rectangle(location, image.Size))
-        End Sub
-
-        Public Sub DrawImage(image As Image, bounds As Rectangle)
-            If image IsNot Nothing Then Graphics.DrawImage(image, bounds)
-        End Sub
-
-        Public Sub DrawString(text As String, font As Font, brush As Brush, bounds As Rectangle)
-            Graphics.DrawString(text, font, brush, bounds)
-        End Sub
-
-        Public Sub FillRectangle(brush As Brush, bounds As Rectangle)
-            Graphics.FillRectangle(brush, bounds)
+            If image IsNot Nothing Then _graphics.DrawImage(image, New Rectangle(location, image.Size))
         End Sub
     End Class
 
@@ -311,8 +261,6 @@ Namespace DevExpress.XtraGrid.Drawing
     Public Class IndicatorObjectInfoArgs
         Public Property DisplayText As String
         Public Property IsRowIndicator As Boolean = True
-        Public Property ImageIndex As Integer = -1
-        Public Property Bounds As Rectangle
     End Class
 
 End Namespace

@@ -9,35 +9,21 @@ Namespace DevExpress.XtraGrid.Columns
 
     Public Enum AutoFilterCondition
         [Default] = 0
-        [Like] = 1
-        Equals = 2
-        Contains = 3
-        BeginsWith = 4
-    End Enum
-
-    Public Enum FixedStyle
-        None = 0
-        Left = 1
-        Right = 2
+        Equals = 1
     End Enum
 
     Public Class OptionsColumn
         Public Property ShowInCustomizationForm As Boolean = True
         Public Property AllowFocus As Boolean = True
         Public Property AllowEdit As Boolean = True
-        Public Property [ReadOnly] As Boolean
         Public Property ShowCaption As Boolean = True
         Public Property AllowMove As Boolean = True
-        Public Property AllowSize As Boolean = True
-        Public Property AllowSort As DefaultBoolean = DefaultBoolean.Default
         Public Property AllowMerge As DefaultBoolean = DefaultBoolean.Default
-        Public Property FixedWidth As Boolean
     End Class
 
     Public Class OptionsColumnFilter
         Public Property AllowFilter As Boolean = True
         Public Property AllowAutoFilter As Boolean = True
-        Public Property AutoFilterCondition As AutoFilterCondition
     End Class
 
     ''' <summary>A column of a grid view: shows the data field FieldName under Caption, in VisibleIndex order.</summary>
@@ -54,16 +40,10 @@ Namespace DevExpress.XtraGrid.Columns
         Public Property Name As String = ""
         Public Property Tag As Object
         Public Property ShowUnboundExpressionMenu As Boolean
-        Public Property UnboundType As DevExpress.Data.UnboundColumnType
-        Public Property UnboundExpression As String = ""
-        Public Property Fixed As FixedStyle
-        Public Property ToolTip As String = ""
         Public ReadOnly Property DisplayFormat As New FormatInfo
         Public ReadOnly Property GroupFormat As New FormatInfo
         Public ReadOnly Property OptionsColumn As New OptionsColumn
         Public ReadOnly Property OptionsFilter As New OptionsColumnFilter
-        Public ReadOnly Property AppearanceCell As New AppearanceObject
-        Public ReadOnly Property AppearanceHeader As New AppearanceObject
         Public ReadOnly Property Summary As New GridColumnSummaryItemCollection(Me)
 
         ''' <summary>The view the column belongs to.</summary>
@@ -142,35 +122,6 @@ Namespace DevExpress.XtraGrid.Columns
             End Set
         End Property
 
-        Public Property SortOrder As DevExpress.Data.ColumnSortOrder
-            Get
-                If View Is Nothing Then Return DevExpress.Data.ColumnSortOrder.None
-                Return View.GetSortOrder(Me)
-            End Get
-            Set(value As DevExpress.Data.ColumnSortOrder)
-                If View IsNot Nothing Then View.SetSortOrder(Me, value)
-            End Set
-        End Property
-
-        ''' <summary>The first summary item, made on first use.</summary>
-        Public ReadOnly Property SummaryItem As GridColumnSummaryItem
-            Get
-                If Summary.Count = 0 Then Summary.Add(New GridColumnSummaryItem(DevExpress.Data.SummaryItemType.None, FieldName, ""))
-                Return Summary(0)
-            End Get
-        End Property
-
-        Public ReadOnly Property AbsoluteIndex As Integer
-            Get
-                If View Is Nothing Then Return -1
-                Return View.Columns.IndexOf(Me)
-            End Get
-        End Property
-
-        Public Sub BestFit()
-            If View IsNot Nothing Then View.BestFitColumn(Me)
-        End Sub
-
         Friend Sub Changed(layout As Boolean)
             If View IsNot Nothing Then View.OnColumnChanged(Me, layout)
         End Sub
@@ -192,18 +143,14 @@ Namespace DevExpress.XtraGrid.Columns
 
         Default Public Overloads ReadOnly Property Item(fieldName As String) As GridColumn
             Get
-                Return ColumnByFieldName(fieldName)
+                For Each c In Me
+                    If String.Equals(c.FieldName, fieldName, StringComparison.OrdinalIgnoreCase) Then Return c
+                Next
+                Return Nothing
             End Get
         End Property
 
-        Public Function ColumnByFieldName(fieldName As String) As GridColumn
-            For Each c In Me
-                If String.Equals(c.FieldName, fieldName, StringComparison.OrdinalIgnoreCase) Then Return c
-            Next
-            Return Nothing
-        End Function
-
-        Public Function ColumnByName(name As String) As GridColumn
+        Friend Function ColumnByName(name As String) As GridColumn
             For Each c In Me
                 If c.Name = name Then Return c
             Next
@@ -216,22 +163,10 @@ Namespace DevExpress.XtraGrid.Columns
             Next
         End Sub
 
-        Public Overloads Function Add() As GridColumn
-            Dim c As New GridColumn
-            Add(c)
-            Return c
-        End Function
-
-        Public Function AddField(fieldName As String) As GridColumn
-            Dim c As New GridColumn With {.FieldName = fieldName, .Name = "col" & fieldName}
-            Add(c)
-            Return c
-        End Function
-
+        ''' <summary>Adds a shown column for a field.</summary>
         Public Function AddVisible(fieldName As String, caption As String) As GridColumn
-            Dim c = AddField(fieldName)
-            c.Caption = caption
-            c.Visible = True
+            Dim c As New GridColumn With {.FieldName = fieldName, .Name = "col" & fieldName, .Caption = caption, .Visible = True}
+            Add(c)
             Return c
         End Function
 
@@ -308,12 +243,6 @@ Namespace DevExpress.XtraGrid.Columns
                 Add(CType(i, GridColumnSummaryItem))
             Next
         End Sub
-
-        Public Overloads Function Add(summaryType As DevExpress.Data.SummaryItemType, fieldName As String, displayFormat As String) As GridColumnSummaryItem
-            Dim i As New GridColumnSummaryItem(summaryType, fieldName, displayFormat)
-            Add(i)
-            Return i
-        End Function
 
         Protected Overrides Sub InsertItem(index As Integer, item As GridColumnSummaryItem)
             MyBase.InsertItem(index, item)

@@ -15,8 +15,6 @@ Namespace DevExpress.XtraGrid
         Implements ISupportInitialize
 
         Public Const InvalidRowHandle As Integer = Integer.MinValue
-        Public Const NewItemRowHandle As Integer = Integer.MinValue + 1
-        Public Const AutoFilterRowHandle As Integer = Integer.MinValue + 2
 
         Private _dataSource As Object
         Private _mainView As BaseView
@@ -44,8 +42,6 @@ Namespace DevExpress.XtraGrid
         Public ReadOnly Property RepositoryItems As New List(Of RepositoryItem)
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
         Public Property MenuManager As Object
-        Public Property UseEmbeddedNavigator As Boolean
-        Public Property DataMember As String = ""
 
         Public Property DataSource As Object
             Get
@@ -78,18 +74,6 @@ Namespace DevExpress.XtraGrid
             End Set
         End Property
 
-        Public ReadOnly Property FocusedView As BaseView
-            Get
-                Return _mainView
-            End Get
-        End Property
-
-        Public ReadOnly Property DefaultView As BaseView
-            Get
-                Return _mainView
-            End Get
-        End Property
-
         Friend ReadOnly Property IsInitializing As Boolean
             Get
                 Return _initializing
@@ -103,10 +87,6 @@ Namespace DevExpress.XtraGrid
         Public Sub EndInit() Implements ISupportInitialize.EndInit
             _initializing = False
             If _mainView IsNot Nothing Then _mainView.Attach()
-        End Sub
-
-        Public Sub RefreshDataSource()
-            If _mainView IsNot Nothing Then _mainView.RefreshData()
         End Sub
 
         Public Shadows Function Focus() As Boolean
@@ -133,10 +113,6 @@ Namespace DevExpress.XtraGrid
 
         Friend Sub RaiseDoubleClick()
             OnDoubleClick(EventArgs.Empty)
-        End Sub
-
-        Friend Sub RaiseClick()
-            OnClick(EventArgs.Empty)
         End Sub
     End Class
 
@@ -258,29 +234,22 @@ Namespace DevExpress.XtraGrid
 
     ''' <summary>A summary of a column: its kind, the field it reads and the format of its text.</summary>
     Public Class GridSummaryItem
-        Public Sub New()
-        End Sub
-
         Public Sub New(summaryType As DevExpress.Data.SummaryItemType, fieldName As String, displayFormat As String)
             Me.SummaryType = summaryType
             Me.FieldName = fieldName
             Me.DisplayFormat = displayFormat
         End Sub
 
-        Public Property SummaryType As DevExpress.Data.SummaryItemType = DevExpress.Data.SummaryItemType.None
-        Public Property FieldName As String = ""
-        Public Property DisplayFormat As String = ""
-        Public Property Tag As Object
-
-        ''' <summary>The value worked out when the footer was last drawn.</summary>
-        Public Property SummaryValue As Object
+        Public Property SummaryType As DevExpress.Data.SummaryItemType
+        Public Property FieldName As String
+        Public Property DisplayFormat As String
 
         ''' <summary>The text of a summary value, by DisplayFormat ("{0:n2}" style, or a plain .NET format).</summary>
-        Public Function GetDisplayText(value As Object) As String
+        Friend Function GetDisplayText(value As Object) As String
             If value Is Nothing OrElse IsDBNull(value) Then Return ""
             Dim f = DisplayFormat
             If String.IsNullOrEmpty(f) Then
-                If TypeOf value Is Decimal OrElse TypeOf value Is Double OrElse TypeOf value Is Single Then Return CType(value, IFormattable).ToString("n2", Nothing)
+                If TypeOf value Is Decimal Then Return CDec(value).ToString("n2")
                 Return value.ToString
             End If
             Try
@@ -290,24 +259,13 @@ Namespace DevExpress.XtraGrid
             End Try
             Return f
         End Function
-
-        Public Overrides Function ToString() As String
-            Return GetDisplayText(SummaryValue)
-        End Function
     End Class
 
     Public Class GridColumnSummaryItem
         Inherits GridSummaryItem
 
-        Public Sub New()
-        End Sub
-
         Public Sub New(summaryType As DevExpress.Data.SummaryItemType, fieldName As String, displayFormat As String)
             MyBase.New(summaryType, fieldName, displayFormat)
-        End Sub
-
-        Public Sub New(summaryType As DevExpress.Data.SummaryItemType)
-            MyBase.New(summaryType, "", "")
         End Sub
     End Class
 

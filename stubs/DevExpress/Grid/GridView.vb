@@ -9,7 +9,6 @@ Imports DevExpress.XtraEditors.Repository
 Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraGrid.Drawing
 Imports DevExpress.XtraGrid.Views.Base
-Imports DevExpress.XtraGrid.Views.Grid.ViewInfo
 
 Namespace DevExpress.XtraGrid.Views.Grid
 
@@ -45,7 +44,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private _editorModified As Boolean
         Private _settingEditor As Boolean
         Private _textItem As RepositoryItem
-        Private ReadOnly _renderers As New Dictionary(Of RepositoryItem, BaseEdit)
         Private ReadOnly _filterBoxes As New List(Of TextBox)
         Private _findBox As TextBox
         Private _findVisible As Boolean
@@ -68,19 +66,15 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public ReadOnly Property OptionsBehavior As New GridOptionsBehavior
         Public ReadOnly Property OptionsSelection As New GridOptionsSelection
         Public ReadOnly Property OptionsCustomization As New GridOptionsCustomization
-        Public ReadOnly Property OptionsFilter As New GridOptionsFilter
         Public ReadOnly Property OptionsMenu As New GridOptionsMenu
         Public ReadOnly Property OptionsNavigation As New GridOptionsNavigation
-        Public ReadOnly Property OptionsFind As New GridOptionsFind
         Public ReadOnly Property Appearance As New GridViewAppearances
         Public Property IndicatorWidth As Integer = -1
         Public Property RowHeight As Integer = -1
         Public Property ColumnPanelRowHeight As Integer = -1
-        Public Property FooterPanelHeight As Integer = -1
         Public Property FocusRectStyle As DrawFocusRectStyle = DrawFocusRectStyle.CellFocus
         Public Property BorderStyle As DevExpress.XtraEditors.Controls.BorderStyles
         Public Property CustomizationFormBounds As Rectangle
-        Public Property GroupPanelText As String = ""
 
 #End Region
 
@@ -99,9 +93,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Event RowDeleted As DevExpress.Data.RowDeletedEventHandler
         Public Event SelectionChanged As DevExpress.Data.SelectionChangedEventHandler
         Public Event InitNewRow As InitNewRowEventHandler
-        Public Event ShowingEditor As CancelEventHandler
-        Public Event ShownEditor As EventHandler
-        Public Event HiddenEditor As EventHandler
 
 #End Region
 
@@ -117,13 +108,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 AddHandler s.CellFormatting, AddressOf Surface_CellFormatting
                 AddHandler s.CellPainting, AddressOf Surface_CellPainting
                 AddHandler s.CurrentCellChanged, AddressOf Surface_CurrentCellChanged
-                AddHandler s.SelectionChanged, AddressOf Surface_SelectionChanged
                 AddHandler s.CellClick, AddressOf Surface_CellClick
                 AddHandler s.ColumnHeaderMouseClick, AddressOf Surface_ColumnHeaderMouseClick
                 AddHandler s.ColumnWidthChanged, AddressOf Surface_ColumnWidthChanged
                 AddHandler s.Scroll, AddressOf Surface_Scroll
-                AddHandler s.Click, AddressOf Surface_Click
-                AddHandler s.Paint, AddressOf Surface_Paint
                 AddHandler s.RowPostPaint, AddressOf Surface_RowPostPaint
                 AddHandler s.Resize, AddressOf Surface_Scroll
                 AddHandler GridControl.FooterPanel.Paint, AddressOf Footer_Paint
@@ -144,13 +132,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
             RemoveHandler s.CellFormatting, AddressOf Surface_CellFormatting
             RemoveHandler s.CellPainting, AddressOf Surface_CellPainting
             RemoveHandler s.CurrentCellChanged, AddressOf Surface_CurrentCellChanged
-            RemoveHandler s.SelectionChanged, AddressOf Surface_SelectionChanged
             RemoveHandler s.CellClick, AddressOf Surface_CellClick
             RemoveHandler s.ColumnHeaderMouseClick, AddressOf Surface_ColumnHeaderMouseClick
             RemoveHandler s.ColumnWidthChanged, AddressOf Surface_ColumnWidthChanged
             RemoveHandler s.Scroll, AddressOf Surface_Scroll
-            RemoveHandler s.Click, AddressOf Surface_Click
-            RemoveHandler s.Paint, AddressOf Surface_Paint
             RemoveHandler s.RowPostPaint, AddressOf Surface_RowPostPaint
             RemoveHandler s.Resize, AddressOf Surface_Scroll
             RemoveHandler GridControl.FooterPanel.Paint, AddressOf Footer_Paint
@@ -177,11 +162,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim src = _boundSource
             Dim sort = ""
             If TypeOf src Is BindingSource Then src = CType(src, BindingSource).List
-            If TypeOf src Is DataSet Then
-                Dim ds = CType(src, DataSet)
-                Dim member = GridControl.DataMember
-                src = If(member <> "" AndAlso ds.Tables.Contains(member), ds.Tables(member), If(ds.Tables.Count > 0, ds.Tables(0), Nothing))
-            End If
             If TypeOf src Is DataTable Then
                 _table = CType(src, DataTable)
                 _sourceList = _table.DefaultView
@@ -267,7 +247,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
 
         ''' <summary>Makes one column per field of the data (used when the designer gave the view none).</summary>
-        Public Sub PopulateColumns()
+        Private Sub PopulateColumns()
             Dim fields As New List(Of String)
             If _table IsNot Nothing Then
                 For Each c As DataColumn In _table.Columns
@@ -333,7 +313,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                         dc.Width = Math.Max(c.Width, 5)
                     End If
                     If IsNumericColumn(c) Then dc.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-                    Dim ha = If(c.AppearanceHeader.Options.UseTextOptions, c.AppearanceHeader.TextOptions.HAlignment, If(Appearance.HeaderPanel.Options.UseTextOptions, Appearance.HeaderPanel.TextOptions.HAlignment, HorzAlignment.Default))
+                    Dim ha = If(Appearance.HeaderPanel.Options.UseTextOptions, Appearance.HeaderPanel.TextOptions.HAlignment, HorzAlignment.Default)
                     dc.HeaderCell.Style.Alignment = ToContentAlignment(ha, DataGridViewContentAlignment.MiddleLeft)
                     If c Is _sortColumn Then dc.HeaderCell.SortGlyphDirection = If(_sortOrder = DevExpress.Data.ColumnSortOrder.Descending, SortOrder.Descending, SortOrder.Ascending)
                     cols.Add(dc)
@@ -358,12 +338,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Set1(s.RowHeadersVisible, OptionsView.ShowIndicator, Sub(x) s.RowHeadersVisible = x)
             Dim iw = If(IndicatorWidth > 4, IndicatorWidth, 24)
             If s.RowHeadersWidth <> iw Then s.RowHeadersWidth = iw
-            Set1(s.ColumnHeadersVisible, OptionsView.ShowColumnHeaders, Sub(x) s.ColumnHeadersVisible = x)
             Dim hh = If(ColumnPanelRowHeight > 4, ColumnPanelRowHeight, 24)
             If s.ColumnHeadersHeight <> hh Then s.ColumnHeadersHeight = hh
             Dim rh = If(RowHeight > 4, RowHeight, 22)
             If s.RowTemplate.Height <> rh Then s.RowTemplate.Height = rh
-            Set1(s.MultiSelect, OptionsSelection.MultiSelect, Sub(x) s.MultiSelect = x)
             If s.EnableHeadersVisualStyles Then s.EnableHeadersVisualStyles = False
             Dim hp = Appearance.HeaderPanel
             If hp.Options.UseFont AndAlso hp.Font IsNot Nothing AndAlso s.ColumnHeadersDefaultCellStyle.Font IsNot hp.Font Then s.ColumnHeadersDefaultCellStyle.Font = hp.Font
@@ -375,11 +353,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim h = OptionsView.ShowHorizontalLines <> DefaultBoolean.False
             Dim border = If(v AndAlso h, DataGridViewCellBorderStyle.Single, If(v, DataGridViewCellBorderStyle.SingleVertical, If(h, DataGridViewCellBorderStyle.SingleHorizontal, DataGridViewCellBorderStyle.None)))
             If s.CellBorderStyle <> border Then s.CellBorderStyle = border
-            Dim fh = If(FooterPanelHeight > 4, FooterPanelHeight, 24)
-            If g.FooterPanel.Height <> fh Then g.FooterPanel.Height = fh
             Set1(g.FooterPanel.Visible, OptionsView.ShowFooter, Sub(x) g.FooterPanel.Visible = x)
             Set1(g.FilterPanel.Visible, OptionsView.ShowAutoFilterRow, Sub(x) g.FilterPanel.Visible = x)
-            Set1(g.FindPanel.Visible, _findVisible OrElse OptionsFind.AlwaysVisible, Sub(x) g.FindPanel.Visible = x)
+            Set1(g.FindPanel.Visible, _findVisible, Sub(x) g.FindPanel.Visible = x)
             If g.FindPanel.Visible AndAlso _findBox Is Nothing Then BuildFindPanel()
             Dim autoFill = OptionsView.ColumnAutoWidth
             For i = 0 To Math.Min(_shown.Count, s.ColumnCount) - 1
@@ -398,22 +374,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If current <> wanted Then apply(wanted)
         End Sub
 
-        Public Overrides Sub LayoutChanged()
-            RebuildColumns()
-        End Sub
-
         Public Overrides Sub RefreshData()
             If _surface Is Nothing Then Return
             SyncRows()
-        End Sub
-
-        Public Sub RefreshRow(rowHandle As Integer)
-            Dim i = IndexOfHandle(rowHandle)
-            If _surface IsNot Nothing AndAlso i >= 0 AndAlso i < _surface.RowCount Then _surface.InvalidateRow(i)
-        End Sub
-
-        Public Sub Invalidate()
-            InvalidateAll()
         End Sub
 
 #End Region
@@ -518,44 +481,18 @@ Namespace DevExpress.XtraGrid.Views.Grid
                                   If(ap.Options.UseForeColor AndAlso Not ap.ForeColor.IsEmpty, ap.ForeColor, SystemColors.ControlText), TextFormatFlags.VerticalCenter Or TextFormatFlags.Left Or TextFormatFlags.SingleLine)
         End Sub
 
-        Public ReadOnly Property DataSource As Object
-            Get
-                Return If(GridControl Is Nothing, Nothing, GridControl.DataSource)
-            End Get
-        End Property
-
-        Public Function IsValidRowHandle(rowHandle As Integer) As Boolean
+        Private Function IsValidRowHandle(rowHandle As Integer) As Boolean
             Return rowHandle >= 0 AndAlso rowHandle < DataRowCount
         End Function
 
-        Public Function IsDataRow(rowHandle As Integer) As Boolean
-            Return IsValidRowHandle(rowHandle)
-        End Function
-
-        Public Function IsGroupRow(rowHandle As Integer) As Boolean
+        Private Function IsGroupRow(rowHandle As Integer) As Boolean
             Return rowHandle < 0 AndAlso _indexOf IsNot Nothing AndAlso _indexOf.ContainsKey(rowHandle)
         End Function
 
-        Public Function IsNewItemRow(rowHandle As Integer) As Boolean
-            Return rowHandle = GridControl.NewItemRowHandle
-        End Function
-
-        Public Function GetVisibleIndex(rowHandle As Integer) As Integer
-            Return rowHandle
-        End Function
-
-        Public Function GetVisibleRowHandle(visibleIndex As Integer) As Integer
-            Return visibleIndex
-        End Function
-
         ''' <summary>The row object at a handle: a DataRowView for table data, else the list item.</summary>
-        Public Function GetRow(rowHandle As Integer) As Object
+        Private Function GetRow(rowHandle As Integer) As Object
             If Not IsValidRowHandle(rowHandle) Then Return Nothing
             Return Rows(rowHandle)
-        End Function
-
-        Public Function GetFocusedRow() As Object
-            Return GetRow(_focusedRow)
         End Function
 
         Public Function GetDataRow(rowHandle As Integer) As DataRow
@@ -597,10 +534,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return GetRowCellValue(_focusedRow, column)
         End Function
 
-        Public Function GetFocusedValue() As Object
-            Return GetRowCellValue(_focusedRow, _focusedColumn)
-        End Function
-
         Public Function GetRowCellDisplayText(rowHandle As Integer, column As GridColumn) As String
             If column Is Nothing OrElse Not IsValidRowHandle(rowHandle) Then Return ""
             Return GetDisplayText(rowHandle, column)
@@ -608,18 +541,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Public Function GetRowCellDisplayText(rowHandle As Integer, fieldName As String) As String
             Return GetRowCellDisplayText(rowHandle, Columns(fieldName))
-        End Function
-
-        Public Function GetFocusedRowCellDisplayText(column As GridColumn) As String
-            Return GetRowCellDisplayText(_focusedRow, column)
-        End Function
-
-        Public Function GetFocusedRowCellDisplayText(fieldName As String) As String
-            Return GetRowCellDisplayText(_focusedRow, fieldName)
-        End Function
-
-        Public Function GetFocusedDisplayText() As String
-            Return GetRowCellDisplayText(_focusedRow, _focusedColumn)
         End Function
 
         ''' <summary>Position of a shown row in the source list (the table's rows in their own order).</summary>
@@ -659,11 +580,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return GetValue(_sourceList(listSourceRowIndex), fieldName)
         End Function
 
-        Public Function GetListSourceRowCellValue(listSourceRowIndex As Integer, column As GridColumn) As Object
-            If column Is Nothing Then Return Nothing
-            Return GetListSourceRowCellValue(listSourceRowIndex, column.FieldName)
-        End Function
-
         Public Sub SetRowCellValue(rowHandle As Integer, fieldName As String, value As Object)
             SetValue(rowHandle, Columns(fieldName), fieldName, value)
         End Sub
@@ -681,10 +597,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             SetRowCellValue(_focusedRow, column, value)
         End Sub
 
-        Public Sub SetFocusedValue(value As Object)
-            SetRowCellValue(_focusedRow, _focusedColumn, value)
-        End Sub
-
         ''' <summary>Writes a value into the data row (converted to the field's type) and raises CellValueChanged.</summary>
         Private Sub SetValue(rowHandle As Integer, column As GridColumn, fieldName As String, value As Object)
             Dim row = GetRow(rowHandle)
@@ -699,7 +611,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 If p Is Nothing OrElse p.IsReadOnly Then Return
                 Dim v = ToFieldType(value, p.PropertyType)
                 p.SetValue(row, If(IsDBNull(v), Nothing, v))
-                RefreshRow(rowHandle)
+                Dim ri = IndexOfHandle(rowHandle)
+                If _surface IsNot Nothing AndAlso ri >= 0 AndAlso ri < _surface.RowCount Then _surface.InvalidateRow(ri)
             End If
             ' The handle may have moved if the data is sorted on this field.
             Dim nowHandle = rowHandle
@@ -797,10 +710,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return CloseEditor()
         End Function
 
-        Public Sub CancelUpdateCurrentRow()
-            HideEditor()
-        End Sub
-
 #End Region
 
 #Region "Focus and selection"
@@ -844,7 +753,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If Not fromSurface Then SyncCurrentCell()
             If prevRow <> rowHandle Then
                 RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prevRow, rowHandle))
-                If Not OptionsSelection.MultiSelect Then RaiseEvent SelectionChanged(Me, New DevExpress.Data.SelectionChangedEventArgs(CollectionChangeAction.Refresh, rowHandle))
+                RaiseEvent SelectionChanged(Me, New DevExpress.Data.SelectionChangedEventArgs(CollectionChangeAction.Refresh, rowHandle))
             End If
             Dim obj = GetRow(rowHandle)
             If prevRow <> rowHandle OrElse obj IsNot _focusedObject Then
@@ -889,47 +798,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
             SetFocus(h, col, True, _focusedRow)
         End Sub
 
-        Private Sub Surface_SelectionChanged(sender As Object, e As EventArgs)
-            If _sync > 0 OrElse Not OptionsSelection.MultiSelect Then Return
-            RaiseEvent SelectionChanged(Me, New DevExpress.Data.SelectionChangedEventArgs(CollectionChangeAction.Refresh, _focusedRow))
-        End Sub
-
         Public Function GetSelectedRows() As Integer()
-            If OptionsSelection.MultiSelect AndAlso _surface IsNot Nothing Then
-                Dim sel = _surface.SelectedRows.Cast(Of DataGridViewRow)().Select(Function(r) HandleAt(r.Index)).Where(Function(h) h >= 0).OrderBy(Function(i) i).ToArray()
-                If sel.Length > 0 Then Return sel
-            End If
             If IsValidRowHandle(_focusedRow) Then Return New Integer() {_focusedRow}
             Return New Integer() {}
         End Function
-
-        Public ReadOnly Property SelectedRowsCount As Integer
-            Get
-                Return GetSelectedRows().Length
-            End Get
-        End Property
-
-        Public Sub SelectRow(rowHandle As Integer)
-            Dim i = IndexOfHandle(rowHandle)
-            If _surface IsNot Nothing AndAlso i >= 0 AndAlso i < _surface.RowCount Then _surface.Rows(i).Selected = True
-        End Sub
-
-        Public Sub UnselectRow(rowHandle As Integer)
-            Dim i = IndexOfHandle(rowHandle)
-            If _surface IsNot Nothing AndAlso i >= 0 AndAlso i < _surface.RowCount Then _surface.Rows(i).Selected = False
-        End Sub
-
-        Public Function IsRowSelected(rowHandle As Integer) As Boolean
-            Return GetSelectedRows().Contains(rowHandle)
-        End Function
-
-        Public Sub ClearSelection()
-            If _surface IsNot Nothing Then _surface.ClearSelection()
-        End Sub
-
-        Public Sub SelectAll()
-            If _surface IsNot Nothing AndAlso OptionsSelection.MultiSelect Then _surface.SelectAll()
-        End Sub
 
         Public Sub MoveFirst()
             FocusedRowHandle = 0
@@ -947,11 +819,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If _focusedRow > 0 Then FocusedRowHandle = _focusedRow - 1
         End Sub
 
-        Public Sub MoveBy(delta As Integer)
+        Private Sub MoveBy(delta As Integer)
             FocusedRowHandle = Math.Max(0, Math.Min(DataRowCount - 1, _focusedRow + delta))
         End Sub
 
-        Public Sub MakeRowVisible(rowHandle As Integer)
+        Private Sub MakeRowVisible(rowHandle As Integer)
             Dim i = IndexOfHandle(rowHandle)
             If _surface Is Nothing OrElse i < 0 OrElse i >= _surface.RowCount Then Return
             If Not _surface.Rows(i).Displayed Then
@@ -978,32 +850,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             SetFocus(row, focusable(i), False, _focusedRow)
             MakeRowVisible(row)
         End Sub
-
-        Public Function CalcHitInfo(pt As Point) As GridHitInfo
-            Dim info As New GridHitInfo With {.HitPoint = pt}
-            If _surface Is Nothing Then Return info
-            Dim p = _surface.PointToClient(GridControl.PointToScreen(pt))
-            If Not _surface.ClientRectangle.Contains(p) Then
-                If GridControl.FooterPanel.Visible AndAlso GridControl.FooterPanel.Bounds.Contains(pt) Then info.HitTest = GridHitTest.Footer
-                Return info
-            End If
-            Dim ht = _surface.HitTest(p.X, p.Y)
-            Select Case ht.Type
-                Case DataGridViewHitTestType.Cell
-                    info.HitTest = GridHitTest.RowCell
-                    info.RowHandle = HandleAt(ht.RowIndex)
-                    info.Column = _shown(ht.ColumnIndex)
-                Case DataGridViewHitTestType.RowHeader
-                    info.HitTest = GridHitTest.RowIndicator
-                    info.RowHandle = HandleAt(ht.RowIndex)
-                Case DataGridViewHitTestType.ColumnHeader
-                    info.HitTest = GridHitTest.Column
-                    info.Column = If(ht.ColumnIndex >= 0 AndAlso ht.ColumnIndex < _shown.Count, _shown(ht.ColumnIndex), Nothing)
-                Case Else
-                    info.HitTest = GridHitTest.EmptyRow
-            End Select
-            Return info
-        End Function
 
 #End Region
 
@@ -1069,37 +915,13 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return value.ToString
         End Function
 
-        ''' <summary>What the column's editor would show for a value (one hidden editor per repository item).</summary>
-        Private Function EditorText(item As RepositoryItem, value As Object) As String
-            Dim ed As BaseEdit = Nothing
-            If Not _renderers.TryGetValue(item, ed) Then
-                ed = item.CreateEditor()
-                _renderers(item) = ed
-            End If
-            If ed Is Nothing Then Return FormatValue(value, New FormatInfo)
-            Try
-                ed.EditValue = value
-                Return ed.Text
-            Catch ex As Exception
-                Return FormatValue(value, New FormatInfo)
-            End Try
+        ''' <summary>What the column's editor shows for a value.</summary>
+        Private Shared Function EditorText(item As RepositoryItem, value As Object) As String
+            Return item.GetDisplayText(value)
         End Function
 
-        Private Function EditorChecked(item As RepositoryItem, value As Object) As CheckState
-            Dim ed As BaseEdit = Nothing
-            If Not _renderers.TryGetValue(item, ed) Then
-                ed = item.CreateEditor()
-                _renderers(item) = ed
-            End If
-            Try
-                ed.EditValue = value
-                Dim c As Object = CType(ed, Object).CheckState
-                Return CType(c, CheckState)
-            Catch ex As Exception
-                If value Is Nothing OrElse IsDBNull(value) Then Return CheckState.Unchecked
-                Dim s = value.ToString
-                Return If(s = "1" OrElse s.Equals("True", StringComparison.OrdinalIgnoreCase), CheckState.Checked, CheckState.Unchecked)
-            End Try
+        Private Shared Function EditorChecked(item As RepositoryItem, value As Object) As CheckState
+            Return If(CType(item, RepositoryItemCheckEdit).IsChecked(value), CheckState.Checked, CheckState.Unchecked)
         End Function
 
         Private Sub Surface_CellValueNeeded(sender As Object, e As DataGridViewCellValueEventArgs)
@@ -1116,7 +938,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             ApplyAppearance(st, Appearance.Row)
             If OptionsView.EnableAppearanceEvenRow AndAlso h Mod 2 = 0 Then ApplyAppearance(st, Appearance.EvenRow)
             If OptionsView.EnableAppearanceOddRow AndAlso h Mod 2 = 1 Then ApplyAppearance(st, Appearance.OddRow)
-            ApplyAppearance(st, col.AppearanceCell)
             If RowStyleEvent IsNot Nothing Then
                 Dim ra As New RowStyleEventArgs(h, New AppearanceObject)
                 RaiseEvent RowStyle(Me, ra)
@@ -1164,7 +985,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
 
         Private Sub PaintIndicator(e As DataGridViewCellPaintingEventArgs)
-            Dim info As New IndicatorObjectInfoArgs With {.IsRowIndicator = True, .Bounds = e.CellBounds}
+            Dim info As New IndicatorObjectInfoArgs With {.IsRowIndicator = True}
             Dim ap As New AppearanceObject
             Dim args As New RowIndicatorCustomDrawEventArgs(e.Graphics, e.CellBounds, ap, Nothing, HandleAt(e.RowIndex), info)
             RaiseEvent CustomDrawRowIndicator(Me, args)
@@ -1240,10 +1061,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End If
         End Sub
 
-        Private Sub Surface_Paint(sender As Object, e As PaintEventArgs)
-            If ViewCaption <> "" AndAlso OptionsView.ShowViewCaption Then Return
-        End Sub
-
         Private Sub Surface_Scroll(sender As Object, e As EventArgs)
             LayoutFilterRow()
             PlaceEditor()
@@ -1268,7 +1085,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private Sub Surface_ColumnHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs)
             If e.Button <> MouseButtons.Left OrElse e.ColumnIndex < 0 OrElse e.ColumnIndex >= _shown.Count Then Return
             Dim col = _shown(e.ColumnIndex)
-            If Not OptionsCustomization.AllowSort OrElse col.OptionsColumn.AllowSort = DefaultBoolean.False Then Return
+            If Not OptionsCustomization.AllowSort Then Return
             SetSortOrder(col, If(col Is _sortColumn AndAlso _sortOrder = DevExpress.Data.ColumnSortOrder.Ascending, DevExpress.Data.ColumnSortOrder.Descending, DevExpress.Data.ColumnSortOrder.Ascending))
         End Sub
 
@@ -1279,7 +1096,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
 
         ''' <summary>Widens a column to its caption and the text of its rows.</summary>
-        Friend Overrides Sub BestFitColumn(column As GridColumn)
+        Private Sub BestFitColumn(column As GridColumn)
             Dim font = If(_surface Is Nothing, Control.DefaultFont, _surface.Font)
             Dim hfont = If(Appearance.HeaderPanel.Options.UseFont AndAlso Appearance.HeaderPanel.Font IsNot Nothing, Appearance.HeaderPanel.Font, font)
             Dim w = TextRenderer.MeasureText(column.GetCaption(), hfont).Width + 20
@@ -1293,32 +1110,17 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
 #Region "Footer"
 
-        ''' <summary>Works out a summary item over the shown rows and keeps the result in SummaryValue.</summary>
-        Public Function GetSummaryValue(item As GridSummaryItem, column As GridColumn) As Object
-            Dim field = If(item.FieldName <> "", item.FieldName, column.FieldName)
+        ''' <summary>Works out a summary item (count or sum) over the shown rows.</summary>
+        Private Function GetSummaryValue(item As GridSummaryItem, column As GridColumn) As Object
             Dim n = DataRowCount
-            Dim result As Object = Nothing
-            Select Case item.SummaryType
-                Case DevExpress.Data.SummaryItemType.Count
-                    result = n
-                Case DevExpress.Data.SummaryItemType.Sum, DevExpress.Data.SummaryItemType.Average
-                    Dim sum As Decimal = 0, cnt = 0
-                    For h = 0 To n - 1
-                        Dim d As Decimal
-                        If TryDecimal(GetRowCellValue(h, field), d) Then sum += d : cnt += 1
-                    Next
-                    result = If(item.SummaryType = DevExpress.Data.SummaryItemType.Sum, sum, If(cnt = 0, 0D, sum / cnt))
-                Case DevExpress.Data.SummaryItemType.Min, DevExpress.Data.SummaryItemType.Max
-                    Dim best As IComparable = Nothing
-                    For h = 0 To n - 1
-                        Dim v = TryCast(GetRowCellValue(h, field), IComparable)
-                        If v Is Nothing Then Continue For
-                        If best Is Nothing OrElse (item.SummaryType = DevExpress.Data.SummaryItemType.Min AndAlso v.CompareTo(best) < 0) OrElse (item.SummaryType = DevExpress.Data.SummaryItemType.Max AndAlso v.CompareTo(best) > 0) Then best = v
-                    Next
-                    result = best
-            End Select
-            item.SummaryValue = result
-            Return result
+            If item.SummaryType = DevExpress.Data.SummaryItemType.Count Then Return n
+            Dim field = If(item.FieldName <> "", item.FieldName, column.FieldName)
+            Dim sum As Decimal = 0
+            For h = 0 To n - 1
+                Dim d As Decimal
+                If TryDecimal(GetRowCellValue(h, field), d) Then sum += d
+            Next
+            Return sum
         End Function
 
         Private Shared Function TryDecimal(v As Object, ByRef d As Decimal) As Boolean
@@ -1333,10 +1135,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Function
 
         ''' <summary>The footer text of a column: its summary items' texts.</summary>
-        Public Function GetColumnSummaryText(column As GridColumn) As String
+        Private Function GetColumnSummaryText(column As GridColumn) As String
             Dim parts As New List(Of String)
             For Each item In column.Summary
-                If item.SummaryType = DevExpress.Data.SummaryItemType.None OrElse item.SummaryType = DevExpress.Data.SummaryItemType.Custom Then Continue For
                 parts.Add(item.GetDisplayText(GetSummaryValue(item, column)))
             Next
             Return String.Join("  ", parts)
@@ -1345,9 +1146,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private Sub Footer_Paint(sender As Object, e As PaintEventArgs)
             If _surface Is Nothing Then Return
             Dim footer = GridControl.FooterPanel
-            Dim ap = Appearance.FooterPanel
-            Dim font = If(ap.Options.UseFont AndAlso ap.Font IsNot Nothing, ap.Font, _surface.Font)
-            Dim fore = If(ap.Options.UseForeColor AndAlso Not ap.ForeColor.IsEmpty, ap.ForeColor, SystemColors.ControlText)
+            Dim font = _surface.Font
+            Dim fore = SystemColors.ControlText
             For i = 0 To Math.Min(_shown.Count, _surface.ColumnCount) - 1
                 Dim col = _shown(i)
                 If col.Summary.Count = 0 Then Continue For
@@ -1366,11 +1166,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
 #Region "Sort and filter"
 
-        Friend Overrides Function GetSortOrder(column As GridColumn) As DevExpress.Data.ColumnSortOrder
+        Private Function GetSortOrder(column As GridColumn) As DevExpress.Data.ColumnSortOrder
             Return If(column Is _sortColumn, _sortOrder, DevExpress.Data.ColumnSortOrder.None)
         End Function
 
-        Friend Overrides Sub SetSortOrder(column As GridColumn, order As DevExpress.Data.ColumnSortOrder)
+        Private Sub SetSortOrder(column As GridColumn, order As DevExpress.Data.ColumnSortOrder)
             If order = DevExpress.Data.ColumnSortOrder.None Then
                 If column IsNot _sortColumn Then Return
                 _sortColumn = Nothing
@@ -1467,8 +1267,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Select Case condition
                     Case AutoFilterCondition.Equals
                         _autoFilters(column) = "Convert(" & f & ", 'System.String') = '" & s.Replace("'", "''") & "'"
-                    Case AutoFilterCondition.Contains
-                        _autoFilters(column) = "Convert(" & f & ", 'System.String') LIKE '%" & LikeText(s) & "%'"
                     Case Else
                         _autoFilters(column) = "Convert(" & f & ", 'System.String') LIKE '" & LikeText(s) & "%'"
                 End Select
@@ -1482,12 +1280,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             ApplyFilter()
         End Sub
 
-        Public Function GetAutoFilterValue(column As GridColumn) As Object
-            Dim s As String = Nothing
-            If column IsNot Nothing AndAlso _autoFilterTexts.TryGetValue(column, s) Then Return s
-            Return Nothing
-        End Function
-
         Public Sub ClearColumnsFilter()
             _autoFilters.Clear()
             _autoFilterTexts.Clear()
@@ -1499,7 +1291,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             ApplyFilter()
         End Sub
 
-        Public Sub ApplyFindFilter(text As String)
+        Private Sub ApplyFindFilter(text As String)
             _findText = If(text, "")
             If _findBox IsNot Nothing AndAlso _findBox.Text <> _findText Then
                 _sync += 1
@@ -1513,23 +1305,17 @@ Namespace DevExpress.XtraGrid.Views.Grid
             ApplyFindFilter("")
         End Sub
 
-        Public Sub ShowFindPanel()
+        Private Sub ShowFindPanel()
             _findVisible = True
             SyncOptions()
             If _findBox IsNot Nothing Then _findBox.Focus()
         End Sub
 
-        Public Sub HideFindPanel()
+        Private Sub HideFindPanel()
             _findVisible = False
             ClearFindFilter()
             SyncOptions()
         End Sub
-
-        Public ReadOnly Property FindFilterText As String
-            Get
-                Return _findText
-            End Get
-        End Property
 
         ''' <summary>The filter in force: the designer's/caller's filter, the auto filter row and the find panel, joined by AND.</summary>
         Public Property ActiveFilterString As String
@@ -1540,12 +1326,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 _baseFilter = If(value, "")
                 ApplyFilter()
             End Set
-        End Property
-
-        Public ReadOnly Property ActiveFilterEnabled As Boolean
-            Get
-                Return BuildFilter() <> ""
-            End Get
         End Property
 
         Private Function BuildFilter() As String
@@ -1591,7 +1371,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 If _autoFilterTexts.ContainsKey(col) Then b.Text = _autoFilterTexts(col)
                 b.Enabled = col.OptionsFilter.AllowAutoFilter AndAlso col.OptionsFilter.AllowFilter
                 AddHandler b.TextChanged, Sub()
-                                              If _sync = 0 Then SetAutoFilterValue(col, b.Text, col.OptionsFilter.AutoFilterCondition)
+                                              If _sync = 0 Then SetAutoFilterValue(col, b.Text, AutoFilterCondition.Default)
                                           End Sub
                 _filterBoxes.Add(b)
                 panel.Controls.Add(b)
@@ -1629,30 +1409,22 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         ''' <summary>True when the view, the column and its editor allow editing.</summary>
         Private Function CanEdit(column As GridColumn) As Boolean
-            If column Is Nothing OrElse Not OptionsBehavior.Editable OrElse OptionsBehavior.ReadOnly Then Return False
-            Return column.OptionsColumn.AllowEdit AndAlso Not column.OptionsColumn.ReadOnly AndAlso column.OptionsColumn.AllowFocus
+            If column Is Nothing OrElse Not OptionsBehavior.Editable Then Return False
+            Return column.OptionsColumn.AllowEdit AndAlso column.OptionsColumn.AllowFocus
         End Function
 
+        ''' <summary>The open cell editor, or Nothing.</summary>
         Public ReadOnly Property ActiveEditor As BaseEdit
             Get
                 Return _editor
             End Get
         End Property
 
-        Public ReadOnly Property IsEditing As Boolean
-            Get
-                Return _editor IsNot Nothing
-            End Get
-        End Property
-
         ''' <summary>The value in the open cell editor (Nothing when no editor is open).</summary>
-        Public Property EditingValue As Object
+        Public ReadOnly Property EditingValue As Object
             Get
                 Return If(_editor Is Nothing, Nothing, _editor.EditValue)
             End Get
-            Set(value As Object)
-                If _editor IsNot Nothing Then _editor.EditValue = value
-            End Set
         End Property
 
         Public Sub ShowEditor()
@@ -1667,9 +1439,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If Not IsValidRowHandle(h) OrElse Not CanEdit(col) Then Return
             Dim ci = _shown.IndexOf(col)
             If ci < 0 OrElse IndexOfHandle(h) < 0 OrElse IndexOfHandle(h) >= _surface.RowCount Then Return
-            Dim cancel As New CancelEventArgs
-            RaiseEvent ShowingEditor(Me, cancel)
-            If cancel.Cancel Then Return
             MakeRowVisible(h)
             Dim item = col.ColumnEdit
             If item Is Nothing Then
@@ -1700,7 +1469,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     tb.SelectionStart = tb.TextLength
                 End If
             End If
-            RaiseEvent ShownEditor(Me, EventArgs.Empty)
         End Sub
 
         Private Shared Function FindTextBox(c As Control) As TextBoxBase
@@ -1755,6 +1523,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return True
         End Function
 
+        ''' <summary>Closes the cell editor without writing its value.</summary>
         Public Sub HideEditor()
             Dim ed = _editor
             If ed Is Nothing Then Return
@@ -1769,7 +1538,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 If ri >= 0 AndAlso ri < _surface.RowCount Then _surface.InvalidateRow(ri)
             End If
             ed.Dispose()
-            RaiseEvent HiddenEditor(Me, EventArgs.Empty)
         End Sub
 
         Private Sub Surface_CellClick(sender As Object, e As DataGridViewCellEventArgs)
@@ -1780,15 +1548,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Dim ce = TryCast(_editor, CheckEdit)
                 If ce IsNot Nothing AndAlso IsCheckItem(_focusedColumn.ColumnEdit) Then ce.Checked = Not ce.Checked
             End If
-            RaiseClick(EventArgs.Empty)
-        End Sub
-
-        Private Sub Surface_Click(sender As Object, e As EventArgs)
-            GridControl.RaiseClick()
         End Sub
 
         Friend Sub OnSurfaceDoubleClick(e As EventArgs)
-            RaiseDoubleClick(e)
             GridControl.RaiseDoubleClick()
         End Sub
 
@@ -1844,7 +1606,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Function
 
         Friend Sub ProcessGridChar(e As KeyPressEventArgs)
-            RaiseKeyPress(e)
             If e.Handled OrElse _editor IsNot Nothing OrElse Char.IsControl(e.KeyChar) OrElse Not CanEdit(_focusedColumn) Then Return
             OpenEditor(e.KeyChar.ToString)
             e.Handled = True
@@ -1883,16 +1644,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If owner IsNot Nothing Then f.Show(owner) Else f.Show()
         End Sub
 
-        Public Sub HideCustomization()
-            If _customization IsNot Nothing Then _customization.Close()
-        End Sub
-
-        Public ReadOnly Property CustomizationForm As Form
-            Get
-                Return _customization
-            End Get
-        End Property
-
         ''' <summary>Writes the columns' order, visibility, width and sort as XML.</summary>
         Public Overrides Sub SaveLayoutToStream(stream As Stream)
             Dim settings As New XmlWriterSettings With {.Indent = True}
@@ -1924,7 +1675,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Try
                 For Each n As XmlElement In doc.SelectNodes("/GridLayout/Column")
                     Dim c = Columns.ColumnByName(n.GetAttribute("Name"))
-                    If c Is Nothing OrElse n.GetAttribute("Name") = "" Then c = Columns.ColumnByFieldName(n.GetAttribute("FieldName"))
+                    If c Is Nothing OrElse n.GetAttribute("Name") = "" Then c = Columns(n.GetAttribute("FieldName"))
                     If c Is Nothing Then Continue For
                     Dim w, vi As Integer
                     If Integer.TryParse(n.GetAttribute("Width"), NumberStyles.Integer, CultureInfo.InvariantCulture, w) Then c.Width = w

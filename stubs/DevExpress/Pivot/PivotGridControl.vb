@@ -12,14 +12,6 @@ Namespace DevExpress.XtraPivotGrid
         DataArea = 3
     End Enum
 
-    Public Enum PivotSummaryType
-        Count = 0
-        Sum = 1
-        Min = 2
-        Max = 3
-        Average = 4
-    End Enum
-
     ''' <summary>A field of the pivot: the data field FieldName placed in an area; data fields are summed.</summary>
     Public Class PivotGridField
         Inherits Component
@@ -31,10 +23,6 @@ Namespace DevExpress.XtraPivotGrid
         Public Property Caption As String = ""
         Public Property FieldName As String = ""
         Public Property Area As PivotArea = PivotArea.FilterArea
-        Public Property SummaryType As PivotSummaryType = PivotSummaryType.Sum
-        Public Property Tag As Object
-        Public ReadOnly Property CellFormat As New DevExpress.Utils.FormatInfo
-        Public ReadOnly Property ValueFormat As New DevExpress.Utils.FormatInfo
 
         ''' <summary>Place within the area; -1 hides the field.</summary>
         Public Property AreaIndex As Integer
@@ -47,7 +35,7 @@ Namespace DevExpress.XtraPivotGrid
             End Set
         End Property
 
-        Public Property Visible As Boolean
+        Friend Property Visible As Boolean
             Get
                 Return _visible
             End Get
@@ -74,24 +62,6 @@ Namespace DevExpress.XtraPivotGrid
             _owner = owner
         End Sub
 
-        Default Public Overloads ReadOnly Property Item(fieldName As String) As PivotGridField
-            Get
-                Return Me.FirstOrDefault(Function(f) String.Equals(f.FieldName, fieldName, StringComparison.OrdinalIgnoreCase))
-            End Get
-        End Property
-
-        Public Sub AddRange(fields As PivotGridField())
-            For Each f In fields
-                Add(f)
-            Next
-        End Sub
-
-        Public Overloads Function Add(fieldName As String, area As PivotArea) As PivotGridField
-            Dim f As New PivotGridField With {.FieldName = fieldName, .Area = area}
-            Add(f)
-            Return f
-        End Function
-
         Protected Overrides Sub InsertItem(index As Integer, item As PivotGridField)
             MyBase.InsertItem(index, item)
             _owner.RefreshData()
@@ -114,6 +84,7 @@ Namespace DevExpress.XtraPivotGrid
 
         Private _dataSource As Object
         Private _initializing As Boolean
+        Private ReadOnly _countColumns As New HashSet(Of String)
         Private ReadOnly _strip As New FlowLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True, .WrapContents = True, .Padding = New Padding(2)}
         Private ReadOnly _table As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False,
             .AllowUserToDeleteRows = False, .RowHeadersVisible = False, .BackgroundColor = SystemColors.Window,
@@ -125,22 +96,13 @@ Namespace DevExpress.XtraPivotGrid
             Controls.Add(_strip)
             AddHandler _table.CellFormatting, Sub(s, e)
                                                   If TypeOf e.Value Is Decimal Then
-                                                      e.Value = CDec(e.Value).ToString("n2")
+                                                      e.Value = CDec(e.Value).ToString(If(_countColumns.Contains(_table.Columns(e.ColumnIndex).DataPropertyName), "n0", "n2"))
                                                       e.FormattingApplied = True
                                                   End If
                                               End Sub
         End Sub
 
         Public ReadOnly Property Fields As PivotGridFieldCollection
-        Public Property DataMember As String = ""
-        Public Property MenuManager As Object
-
-        ''' <summary>The pivoted table as last shown.</summary>
-        Public ReadOnly Property Result As DataTable
-            Get
-                Return TryCast(_table.DataSource, DataTable)
-            End Get
-        End Property
 
         Public Property DataSource As Object
             Get
@@ -161,21 +123,9 @@ Namespace DevExpress.XtraPivotGrid
             RefreshData()
         End Sub
 
-        Public Sub BeginUpdate()
-            BeginInit()
-        End Sub
-
-        Public Sub EndUpdate()
-            EndInit()
-        End Sub
-
         Private Function SourceRows() As List(Of Object)
             Dim src = _dataSource
             If TypeOf src Is BindingSource Then src = CType(src, BindingSource).List
-            If TypeOf src Is DataSet AndAlso CType(src, DataSet).Tables.Count > 0 Then
-                Dim ds = CType(src, DataSet)
-                src = If(DataMember <> "" AndAlso ds.Tables.Contains(DataMember), ds.Tables(DataMember), ds.Tables(0))
-            End If
             If TypeOf src Is DataTable Then src = CType(src, DataTable).DefaultView
             Dim list = TryCast(src, IList)
             If list Is Nothing Then Return New List(Of Object)
@@ -219,6 +169,7 @@ Namespace DevExpress.XtraPivotGrid
             If colFields.Count = 0 Then colKeys = New List(Of String) From {""}
             Dim measures = If(dataFields.Count = 0, New List(Of PivotGridField) From {Nothing}, dataFields)
             Dim cellCols As New List(Of Tuple(Of String, PivotGridField))
+            _countColumns.Clear()
             For Each k In colKeys
                 For Each m In measures
                     Dim name = If(k = "", "", k & " - ") & If(m Is Nothing, "Adet", m.GetCaption())
@@ -227,12 +178,15 @@ Namespace DevExpress.XtraPivotGrid
                         name &= " "
                     Loop
                     result.Columns.Add(name, GetType(Decimal))
+                    If m Is Nothing Then _countColumns.Add(name)
                     cellCols.Add(Tuple.Create(k, m))
                 Next
             Next
             If colFields.Count > 0 Then
                 For Each m In measures
-                    result.Columns.Add("Genel Toplam" & If(measures.Count > 1, " - " & If(m Is Nothing, "Adet", m.GetCaption()), ""), GetType(Decimal))
+                    Dim name = "Genel Toplam" & If(measures.Count > 1, " - " & If(m Is Nothing, "Adet", m.GetCaption()), "")
+                    result.Columns.Add(name, GetType(Decimal))
+                    If m Is Nothing Then _countColumns.Add(name)
                 Next
             End If
             Dim groups = rows.GroupBy(Function(r) String.Join(ChrW(1), rowFields.Select(Function(f) KeyText(ValueOf(r, f.FieldName))))).
@@ -293,23 +247,22 @@ Namespace DevExpress.XtraPivotGrid
                 Return 0
             End Function)
 
+        ''' <summary>The row count when no data field is set, else the sum of the data field.</summary>
         Private Shared Function Summarize(rows As List(Of Object), m As PivotGridField) As Decimal?
             If rows.Count = 0 Then Return Nothing
-            If m Is Nothing OrElse m.SummaryType = PivotSummaryType.Count Then Return rows.Count
-            Dim values As New List(Of Decimal)
+            If m Is Nothing Then Return rows.Count
+            Dim sum As Decimal = 0
+            Dim any = False
             For Each r In rows
                 Dim v = ValueOf(r, m.FieldName)
                 If v Is Nothing OrElse IsDBNull(v) Then Continue For
                 Dim d As Decimal
-                If Decimal.TryParse(Convert.ToString(v, CultureInfo.CurrentCulture), NumberStyles.Any, CultureInfo.CurrentCulture, d) Then values.Add(d)
+                If Decimal.TryParse(Convert.ToString(v, CultureInfo.CurrentCulture), NumberStyles.Any, CultureInfo.CurrentCulture, d) Then
+                    sum += d
+                    any = True
+                End If
             Next
-            If values.Count = 0 Then Return Nothing
-            Select Case m.SummaryType
-                Case PivotSummaryType.Min : Return values.Min()
-                Case PivotSummaryType.Max : Return values.Max()
-                Case PivotSummaryType.Average : Return values.Average()
-                Case Else : Return values.Sum()
-            End Select
+            Return If(any, sum, CType(Nothing, Decimal?))
         End Function
 
         ''' <summary>The field buttons by area; a button's menu moves the field to another area or hides it.</summary>
