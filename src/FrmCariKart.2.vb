@@ -231,7 +231,12 @@ Partial Public Class FrmCariKart
             Dim DigerDonem As New ObredexCommon.Obredex.Data.Eta.Repository.DigerDonem(Me.txtEFatDonemTip)
             Dim GonderiSekli As New ObredexCommon.Obredex.Data.Eta.Repository.GonderiSekliTipi(Me.txtGonderimSekli)
 
+            ' The callers fill the card before showing it, so the payment type they set is put
+            ' back after the list is refilled, and filling the lists is no change to the card.
+            Dim odemeSekli = txtodemesekli.Text
             OdemeGetir()
+            txtodemesekli.Text = odemeSekli
+            Bekle = False
 
         Catch ex As Exception
             Msg.Hata(ex)

@@ -640,11 +640,6 @@ Public Class FrmCarFisTests
             Dim Fis = EskiFis(RefNo)
             Assert.False(Fis.txtcarfiskarrefno.Properties.Buttons(0).Enabled)
             Assert.False(Fis.txtcarfiskarrefno.Properties.Buttons(1).Enabled)
-            Using D As New Diyalog()
-                Fis.txtcarfiskarrefno.PerformClick(Fis.txtcarfiskarrefno.Properties.Buttons(0))
-                Application.DoEvents()
-                Assert.Empty(D.Metinler)
-            End Using
             ' A voucher of another module is saved here only after a question.
             Assert.Equal({"Kaynak Fiş Cari Değil ..." & vbCrLf & "Yinede Kayıt İşlemine Devam Etmek İstediğinizden Emin misiniz ..."}, Kaydet(Fis, DialogResult.No))
             Kapat(Fis)

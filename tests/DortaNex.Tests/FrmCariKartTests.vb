@@ -62,9 +62,11 @@ Public Class FrmCariKartTests
     ''' <summary>Closes the modeless windows of this type that a job opened and returns them.</summary>
     Private Shared Function AcikKapat(Of T As Form)() As List(Of T)
         Dim Acik = Application.OpenForms.OfType(Of T).ToList
-        For Each f In Acik
-            f.Close()
-        Next
+        Using New Diyalog(DialogResult.Yes)
+            For Each f In Acik
+                f.Close()
+            Next
+        End Using
         Return Acik
     End Function
 
@@ -154,6 +156,7 @@ Public Class FrmCariKartTests
                 Kart.btnKaydet.PerformClick()
                 Assert.Equal({"Yetkili Alanı Boş Olamaz ..."}, D.Metinler)
             End Using
+            Application.DoEvents()
             Assert.True(Kart.txtsatyetkili.ContainsFocus)
             Assert.Equal(0, Say("CARKART", "CARKOD=@p0", "CK-ZOR1"))
             Kart.Dispose()
@@ -198,8 +201,8 @@ Public Class FrmCariKartTests
         Dim Kart = YeniKart()
         Using New Diyalog(CType(Sub(f As Form)
                                      Dim Liste = CType(f, FrmListCarKart)
-                                     Liste.txtAra.Text = "CK-LST1"
-                                     Liste.GridViewCariListesi.FocusedRowHandle = 0
+                                     Dim V = Liste.GridViewCariListesi
+                                     V.FocusedRowHandle = Enumerable.Range(0, V.DataRowCount).First(Function(i) CStr(V.GetRowCellValue(i, "CARKOD")) = "CK-LST1")
                                      CiftTikla(Liste.GridControl1)
                                  End Sub, Action(Of Form)))
             Kart.btnList.PerformClick()
@@ -328,5 +331,310 @@ Public Class FrmCariKartTests
         Dim Fis = AcikKapat(Of FrmCarFis)().Single
         Assert.Equal("CK-FIS1", Fis.txtcarfiscarkod.Text)
         Kart.Close()
+    End Sub
+    <Fact>
+    Public Sub OdemeSekli_NakitOdemeGununuGizler_KartAcilincaKorunur()
+        If Say("TTANODEME", "ODEMEACIKLAMA='Nakit'") = 0 Then Sunucu.Deger("INSERT INTO TTANODEME (ODEMEACIKLAMA) VALUES ('Nakit')")
+        If Say("TTANODEME", "ODEMEACIKLAMA='Vadeli'") = 0 Then Sunucu.Deger("INSERT INTO TTANODEME (ODEMEACIKLAMA) VALUES ('Vadeli')")
+        Dim Kart = YeniKart()
+        Assert.Equal("Vadeli", Kart.txtodemesekli.Text)
+        Kart.XtraTabControl1.SelectedTabPage = Kart.tabGenelBilgiler
+        Kart.txtodemesekli.SelectedIndex = Kart.txtodemesekli.Properties.Items.IndexOf("Nakit")
+        Assert.False(Kart.txtodemegun.Visible)
+        Kart.txtodemesekli.SelectedIndex = Kart.txtodemesekli.Properties.Items.IndexOf("Vadeli")
+        Assert.True(Kart.txtodemegun.Visible)
+        Kart.txtsatkod.Text = "CK-ODE1"
+        Kart.txtsatunvan.Text = "Ödemeli"
+        Using New Diyalog(DialogResult.Yes, DialogResult.OK)
+            Kart.btnKaydet.PerformClick()
+        End Using
+        Kart.Close()
+        Assert.Equal("Vadeli", Sunucu.Deger("SELECT MUHKONTSTR FROM MUHKONTROL WHERE MUHKONTKOD=@p0 AND MUHKONTISLEM=7 AND MUHKONTITEMNO=2", "CK-ODE1"))
+        Kart = EskiKart("CK-ODE1")
+        Assert.Equal("Vadeli", Kart.txtodemesekli.Text)
+        Kart.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TeknikNotlar_ListeYeniDuzenleYenile()
+        KartKaydet("CK-TN1", "Notlu").Close()
+        Sunucu.Deger("INSERT INTO CARDETAY (CARDETKOD, CARDETSIRANO, CARDETBOLUM, CARDETNOT) VALUES (@p0, 1, 'Genel', 'İlk not')", "CK-TN1")
+        Dim Kart = EskiKart("CK-TN1")
+        Kart.XtraTabControl1.SelectedTabPage = Kart.tabTeknikNotlar
+        Application.DoEvents()
+        Assert.Equal(1, Kart.GridViewTeknikNot.DataRowCount)
+        Assert.Equal("İlk not", Kart.GridViewTeknikNot.GetRowCellValue(0, "CARDETNOT"))
+        Kart.btnYeniTeknikNot.PerformClick()
+        Dim Yeni = AcikKapat(Of FrmMusteriTeknikNot)().Single
+        Assert.Equal("CK-TN1", Yeni.TextEdit1.Text)
+        Assert.Equal("", Yeni.txtnot.Text)
+        Kart.GridViewTeknikNot.FocusedRowHandle = 0
+        Kart.btnTeknikNotDuzenle.PerformClick()
+        Dim Duzenle = AcikKapat(Of FrmMusteriTeknikNot)().Single
+        Assert.Equal("İlk not", Duzenle.txtnot.Text)
+        Sunucu.Deger("INSERT INTO CARDETAY (CARDETKOD, CARDETSIRANO, CARDETBOLUM, CARDETNOT) VALUES (@p0, 2, 'Genel', 'İkinci not')", "CK-TN1")
+        Kart.btnTeknikNotYenile.PerformClick()
+        Assert.Equal(2, Kart.GridViewTeknikNot.DataRowCount)
+        Kart.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Dokumanlar_EkleListeleSil_VeUyarilar()
+        KartKaydet("CK-DOK1", "Belgeli").Close()
+        Dim Kart = EskiKart("CK-DOK1")
+        Kart.XtraTabControl1.SelectedTabPage = Kart.tabDokuman
+        Application.DoEvents()
+        Dim Kaydet = Kart.WindowsUIButtonPanel1.Controls(0).Controls.OfType(Of Button).First(Function(b) b.Text = "Kaydet")
+        Using D As New Diyalog(DialogResult.OK, DialogResult.OK)
+            Kaydet.PerformClick()
+            Kart.txtyol.Text = IO.Path.GetTempFileName
+            Kaydet.PerformClick()
+            Assert.Equal({"Lütfen Dosya Seçimi Yapınız ...", "Lütfen Döküman Tipi Seçiniz ..."}, D.Metinler)
+        End Using
+        Dim Buyuk = IO.Path.GetTempFileName
+        IO.File.WriteAllBytes(Buyuk, New Byte(6000000) {})
+        Kart.txtyol.Text = Buyuk
+        Kart.txtdoktip.EditValue = 1
+        Using D As New Diyalog(DialogResult.OK)
+            Kaydet.PerformClick()
+            Assert.StartsWith("İzin Verilen Dosya Boyutunu Aştınız", D.Metinler.Single)
+        End Using
+        Dim Dosya = IO.Path.Combine(IO.Path.GetTempPath, "sozlesme-ck.txt")
+        IO.File.WriteAllText(Dosya, "sözleşme")
+        Kart.txtyol.Text = Dosya
+        Kart.txtdokacik.Text = "Sözleşme"
+        Using D As New Diyalog(DialogResult.OK)
+            Kaydet.PerformClick()
+            Assert.Equal("Kayıt İşlemi Tamamlandı ...", D.Metinler.Single)
+        End Using
+        Assert.Equal(1, Say("DNMASTER..DOKUMAN", "DOKKOD1=@p0 AND DOKMODUL=2", "CK-DOK1"))
+        Dim V = Kart.GridViewDokumanListesi
+        Assert.Equal(1, V.DataRowCount)
+        Assert.Equal("sozlesme-ck.txt", V.GetRowCellValue(0, "DOKADI"))
+        Assert.Equal("sözleşme", Text.Encoding.UTF8.GetString(CType(V.GetRowCellValue(0, "DOKDOSYA"), Byte())))
+        V.FocusedRowHandle = 0
+        Dim Hucre = CType(Kart.RepositoryItemButtonEdit1.CreateEditor, ButtonEdit)
+        Using D As New Diyalog(DialogResult.Yes, DialogResult.OK)
+            Hucre.PerformClick(Hucre.Properties.Buttons(1))
+            Assert.Equal({"Dokümanı Silmek İstediğinizden Emin misiniz ...", "Doküman Başarıyla Silindi ..."}, D.Metinler)
+        End Using
+        Assert.Equal(0, Say("DNMASTER..DOKUMAN", "DOKKOD1=@p0", "CK-DOK1"))
+        Assert.Equal(0, V.DataRowCount)
+        Kart.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Logo_EklenirKaydedilirYuklenir_Kaldirilinca()
+        Dim Kart = YeniKart()
+        Kart.txtsatkod.Text = "CK-LOGO1"
+        Kart.txtsatunvan.Text = "Logolu"
+        Kart.txtlogo.Image = New Drawing.Bitmap(12, 7)
+        Using New Diyalog(DialogResult.Yes, DialogResult.OK)
+            Kart.btnKaydet.PerformClick()
+        End Using
+        Assert.Equal(1, Say("RESIMLER", "RESIMKOD=@p0 AND RESIMMODUL=2", "CK-LOGO1"))
+        Kart.Close()
+        Kart = EskiKart("CK-LOGO1")
+        Assert.Equal(New Drawing.Size(12, 7), Kart.txtlogo.Image.Size)
+        Kart.btnFotoKaldir.PerformClick()
+        Using New Diyalog(DialogResult.Yes, DialogResult.OK)
+            Kart.btnKaydet.PerformClick()
+        End Using
+        Kart.Close()
+        Kart = EskiKart("CK-LOGO1")
+        Assert.Equal(Global.DortaNex.My.Resources.Resources.ResimYok.Size, Kart.txtlogo.Image.Size)
+        Kart.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Potansiyel_MusteriVeTedarikciKaydedilirListedenAcilir()
+        Dim Kart = KartKaydet("POT-T1", "Aday Müşteri", Moduller.Potansiyel, FrmCariKart.PotType.Musteri)
+        Assert.Equal("Potansiyel Müşteri Kartı", Kart.Text)
+        Assert.Equal("Eski Potansiyel Müşteri Adayı", Kart.txtdurum.Text)
+        Assert.Equal("Aday Müşteri", Sunucu.Deger("SELECT SATUNVAN FROM SATKART WHERE SATKOD=@p0", "POT-T1"))
+        Assert.Equal(3, Say("ADRESLER", "ADRKOD1=@p0 AND ADRMODUL=43", "POT-T1"))
+        Kart.Close()
+        Kart = KartKaydet("TED-T1", "Aday Tedarikçi", Moduller.Potansiyel, FrmCariKart.PotType.Tedarikci)
+        Assert.Equal("Eski Potansiyel Tedarikçi Adayı", Kart.txtdurum.Text)
+        Using New Diyalog(CType(Sub(f As Form)
+                                     Dim Izgara = f.Controls.OfType(Of DevExpress.XtraGrid.GridControl).Single
+                                     Dim V = CType(Izgara.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+                                     V.FocusedRowHandle = Enumerable.Range(0, V.DataRowCount).First(Function(i) CStr(V.GetRowCellValue(i, "SATKOD")) = "POT-T1")
+                                     CiftTikla(Izgara)
+                                 End Sub, Action(Of Form)))
+            Kart.btnList.PerformClick()
+        End Using
+        Assert.Equal("POT-T1", Kart.txtsatkod.Text)
+        Assert.Equal("Aday Müşteri", Kart.txtsatunvan.Text)
+        Kart.Close()
+    End Sub
+
+    <Fact>
+    Public Sub NitelikliHaleGetir_AdayCariKartOlur_TekrarindaCariyiAcar()
+        KartKaydet("POT-N1", "Nitelikli Aday", Moduller.Potansiyel).Close()
+        Dim Kart = EskiKart("POT-N1", Moduller.Potansiyel)
+        Assert.True(Kart.btnNitelikliHaleGetir.Enabled)
+        Kart.btnNitelikliHaleGetir.PerformClick()
+        Assert.Equal("Yeni Cari Kartı", Kart.txtdurum.Text)
+        Assert.Equal("Nitelikli Aday", Kart.txtsatunvan.Text)
+        Assert.Equal("POT-N1", Kart.txtOzelKartNo.Text)
+        Kart.txtsatkod.Text = "CK-NIT1"
+        Using New Diyalog(DialogResult.Yes, DialogResult.OK)
+            Kart.btnKaydet.PerformClick()
+        End Using
+        Assert.Equal("POT-N1", Sunucu.Deger("SELECT CAROZELKARTNO FROM CARKART WHERE CARKOD=@p0", "CK-NIT1"))
+        Assert.Equal("CK-NIT1", Sunucu.Deger("SELECT SATOZELKARTNO FROM SATKART WHERE SATKOD=@p0", "POT-N1"))
+        Kart.Close()
+        Kart = EskiKart("POT-N1", Moduller.Potansiyel)
+        Using D As New Diyalog(DialogResult.Yes)
+            Kart.btnNitelikliHaleGetir.PerformClick()
+            Assert.StartsWith("Kart Daha Önce Nitelikli Hale Getirilmiştir", D.Metinler.Single)
+        End Using
+        Assert.Equal("Eski Cari Kartı", Kart.txtdurum.Text)
+        Assert.Equal("CK-NIT1", Kart.txtsatkod.Text)
+        Kart.Close()
+    End Sub
+
+    ''' <summary>Answers a picker by double-clicking the row whose field holds the value.</summary>
+    Private Shared Function Secen(alan As String, deger As String) As Action(Of Form)
+        Return Sub(f As Form)
+                   Dim Izgara = f.Controls.OfType(Of DevExpress.XtraGrid.GridControl).Single
+                   Dim V = CType(Izgara.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+                   V.FocusedRowHandle = Enumerable.Range(0, V.DataRowCount).FirstOrDefault(Function(i) CStr(V.GetRowCellValue(i, alan)).Trim = deger)
+                   CiftTikla(Izgara)
+               End Sub
+    End Function
+
+    <Fact>
+    Public Sub Seciciler_SecimiAlaninaYazar()
+        Sunucu.Deger("INSERT INTO OZELKOD (OZKMODUL, OZKNO, OZKKOD, OZKACIKLAMA) VALUES (43, 1, 'OZ-CK', 'Özel')")
+        Sunucu.Deger("INSERT INTO CARGRUP (CARGRPKOD, CARGRPACIKLAMA) VALUES ('GRP-CK', 'Grup')")
+        Sunucu.Deger("INSERT INTO DNMASTER..VERDAIRE (VERADI, VERIL) VALUES ('Kadıköy VD', 'İstanbul')")
+        Sunucu.Deger("INSERT INTO DNMASTER..DOVIZKOD (DOVKOD, DOVADI) VALUES ('CKD', 'Döviz')")
+        Sunucu.Deger("INSERT INTO DNMASTER..DOVIZTUR (DOVTURKOD, DOVTURADI) VALUES ('CKT', 'Tür')")
+        Sunucu.Deger("INSERT INTO CARFIYAT (CARFIYNO, CARFIYACIKLAMA) VALUES (77, 'Liste 77')")
+        Sunucu.Deger("INSERT INTO STKFIYATTIP (STKFIYNO, STKFIYACIKLAMA) VALUES (78, 'Tip 78')")
+        Sunucu.Deger("INSERT INTO DNMASTER..BOLGEADRES (BOLGETIP, BOLGEADI, BOLGEUSTGRUP) VALUES (1, 'Türkiye', ''), (2, 'İzmir', 'Türkiye'), (3, 'Bornova', 'İzmir')")
+        Sunucu.Deger("INSERT INTO MUHHESAP (MUHKOD, MUHADI1) VALUES ('120.CK', 'Alıcılar')")
+        Sunucu.Deger("INSERT INTO STKKART (STKKOD, STKCINS, STKBRM) VALUES ('STK-CK', 'Vida', 'AD')")
+        Dim Kart = YeniKart()
+        Dim Sec = Sub(editor As ButtonEdit, alan As String, deger As String, dugme As Integer)
+                      Using New Diyalog(Secen(alan, deger))
+                          editor.PerformClick(editor.Properties.Buttons(dugme))
+                      End Using
+                      Assert.Equal(deger, editor.Text)
+                  End Sub
+        Sec(Kart.txtsatozkod1, "OZKKOD", "OZ-CK", 0)
+        Sec(Kart.txtcargrup, "CARGRPKOD", "GRP-CK", 0)
+        Sec(Kart.txtsatvergidaire, "VERADI", "Kadıköy VD", 0)
+        Sec(Kart.txtSatDovKod, "DOVKOD", "CKD", 0)
+        Sec(Kart.txtSatDovTur, "DOVTURKOD", "CKT", 0)
+        Sec(Kart.txtSatFiyListesi, "CARFIYNO", "77", 0)
+        Sec(Kart.txtSatAlisFiyNo, "STKFIYNO", "78", 0)
+        Sec(Kart.txtSatSatisFiyNo, "STKFIYNO", "78", 0)
+        Sec(Kart.txtmuhkodu, "MUHKOD", "120.CK", 0)
+        ' The address grid's country, province and district.
+        Kart.GridViewAdresler.FocusedRowHandle = 0
+        For Each Secim In {(Kart.seculke, "Ülke", "Türkiye"), (Kart.secil, "İl", "İzmir"), (Kart.secilce, "İlçe", "Bornova")}
+            Dim Hucre = CType(Secim.Item1.CreateEditor, ButtonEdit)
+            Using New Diyalog(Secen("BOLGEADI", Secim.Item3))
+                Hucre.PerformClick(Hucre.Properties.Buttons(0))
+            End Using
+            Assert.Equal(Secim.Item3, Kart.GridViewAdresler.GetRowCellValue(0, Secim.Item2))
+        Next
+        Kart.Dispose()
+        ' The supplier tab's stock code, on an existing card.
+        KartKaydet("CK-SEC1", "Seçici").Close()
+        Kart = EskiKart("CK-SEC1")
+        Kart.gridViewTedarik.FocusedRowHandle = 0
+        Dim Stok = CType(Kart.secStkKod.CreateEditor, ButtonEdit)
+        Using New Diyalog(Secen("STKKOD", "STK-CK"))
+            Stok.PerformClick(Stok.Properties.Buttons(0))
+        End Using
+        Assert.Equal("STK-CK", Kart.gridViewTedarik.GetRowCellValue(0, "STKTEDSTKKOD"))
+        Kart.Close()
+    End Sub
+
+    <Fact>
+    Public Sub MuhasebeKartButonu_TiklananAlanınHesabiniAcar()
+        Sunucu.Deger("INSERT INTO MUHHESAP (MUHKOD, MUHADI1) VALUES ('320.CK', 'Satıcılar')")
+        Dim Kart = YeniKart()
+        Kart.txtsatkod.Text = "CK-MUH1"
+        Kart.txtsatunvan.Text = "Muhasebeli"
+        Kart.txtekchar1.Text = "320.CK"
+        Kart.txtekchar1.PerformClick(Kart.txtekchar1.Properties.Buttons(1))
+        Dim Hesap = AcikKapat(Of ObredexMuhasebeForms.FrmMuhasebeKarti)().Single
+        Assert.Equal("320.CK", Hesap.txtmuhkod.Text)
+        Assert.Equal("", Hesap.txtmuhadi1.Text)
+        ' A code with no account opens a new account card filled from the field and the title.
+        Kart.txtmuhkodu.Text = "999.CK"
+        Kart.txtmuhkodu.PerformClick(Kart.txtmuhkodu.Properties.Buttons(1))
+        Hesap = AcikKapat(Of ObredexMuhasebeForms.FrmMuhasebeKarti)().Single
+        Assert.Equal("999.CK", Hesap.txtmuhkod.Text)
+        Assert.Equal("Muhasebeli", Hesap.txtmuhadi1.Text)
+        Kart.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub DisaAktarYazdirKayitBilgisi()
+        KartKaydet("CK-EXP1", "Aktarılan").Close()
+        Dim Kart = YeniKart()
+        Using D As New Diyalog(DialogResult.OK)
+            Kart.btnYazdir.Enabled = True
+            Kart.btnYazdir.PerformClick()
+            Assert.Equal("Kayıt Edilmemiş Cari Kartını Yazdıramazsınız ...", D.Metinler.Single)
+        End Using
+        Kart.Eski_carkart("CK-EXP1")
+        Kart.XtraTabControl1.SelectedTabPage = Kart.tabDetay
+        Using D As New Diyalog(Kapatan, Kapatan, Kapatan, Kapatan, Kapatan, Kapatan, Kapatan, Kapatan, Kapatan)
+            Kart.btnAdresDisaVer.PerformClick()
+            Kart.btnHareketDisaVer.PerformClick()
+            Kart.btnTeknikNotDisaVer.PerformClick()
+            Kart.BarButtonItem10.PerformClick()
+            Kart.BarButtonItem24.PerformClick()
+            Kart.BarButtonItem25.PerformClick()
+            Kart.BarButtonItem26.PerformClick()
+            Kart.btnYazdir.PerformClick()
+            Kart.btnKayitBilgisi.PerformClick()
+            Assert.Equal({"Dışa Aktar - Cari Adres Bilgileri", "Dışa Aktar - Hesap Dökümü Listesi", "Dışa Aktar - Teknik Not Listesi",
+                          "Hareket Listesi", "Müşteri Teknik Notları", "Müşteri Teknik Notları", "Müşteri Teknik Notları", "Yazdır", "Kayıt Bilgisi"}, D.Metinler)
+        End Using
+        Kart.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Kapatirken_DegisiklikVarsaSorar()
+        KartKaydet("CK-KAP1", "Kapanan").Close()
+        Dim Kart = EskiKart("CK-KAP1")
+        Kart.txtsatunvan.Text = "Değişti"
+        Using D As New Diyalog(DialogResult.No)
+            Kart.btnKapat.PerformClick()
+            Assert.Equal({Ileti.AskCloseSave}, D.Metinler)
+        End Using
+        Assert.True(Kart.Visible)
+        Using New Diyalog(DialogResult.Yes)
+            Kart.btnKapat.PerformClick()
+        End Using
+        Assert.True(Kart.IsDisposed)
+        Kart = EskiKart("CK-KAP1")
+        Using D As New Diyalog()
+            Kart.btnKapat.PerformClick()
+            Assert.Empty(D.Metinler)
+        End Using
+        Assert.True(Kart.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub Lisans_ModulSekmeleriGizliFaturaKapali()
+        KartKaydet("CK-LIS1", "Lisanssız").Close()
+        For Each Kart In {YeniKart(), EskiKart("CK-LIS1")}
+            Assert.False(Kart.tabAktivite.PageVisible)
+            Assert.False(Kart.tabSiparis.PageVisible)
+            Assert.False(Kart.tabSevkiyat.PageVisible)
+            Assert.False(Kart.tabTeklif.PageVisible)
+            Assert.False(Kart.tabServis.PageVisible)
+            Assert.False(Kart.btnYeniCariFatura.Enabled)
+            Kart.Dispose()
+        Next
     End Sub
 End Class

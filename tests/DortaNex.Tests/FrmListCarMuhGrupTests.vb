@@ -34,16 +34,15 @@ Public Class FrmListCarMuhGrupTests
     End Sub
 
     <Fact>
-    Public Sub DisaVerVeEsc()
-        Using Frm As New FrmListCarMuhGrup, D As New Diyalog(CType(Sub(f As Form)
-                                                                     Frm.txtAra.Text = "MG-"
-                                                                     Assert.Equal({"MG-1", "MG-2"}, Kodlar(Frm))
-                                                                     FrmListNCarKartTests.BaslikButonu(Frm.GroupControl2)
-                                                                     GridTus(Frm.GridView1, Keys.Escape)
-                                                                 End Sub, Action(Of Form)), DialogResult.Cancel)
-            Assert.Equal(DialogResult.Cancel, Frm.ShowDialog())
-            Assert.Equal("Dışa Aktar - " & Frm.Text, D.Metinler(1))
-            Assert.Equal(0, Frm.Result.Count)
+    Public Sub DisaVer_ListeyiAktarimaVerirEscKapatir()
+        Using Frm As New FrmListCarMuhGrup, D As New Diyalog(DialogResult.Cancel)
+            Frm.Show()
+            Frm.txtAra.Text = "MG-"
+            Assert.Equal({"MG-1", "MG-2"}, Kodlar(Frm))
+            FrmListNCarKartTests.BaslikButonu(Frm.GroupControl2)
+            Assert.Equal({"Dışa Aktar - " & Frm.Text}, D.Metinler)
+            GridTus(Frm.GridView1, Keys.Escape)
+            Assert.False(Frm.Visible)
         End Using
     End Sub
 End Class

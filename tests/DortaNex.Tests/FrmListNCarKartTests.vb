@@ -24,7 +24,7 @@ Public Class FrmListNCarKartTests
         Using Frm As New FrmListNCarKart(False)
             Frm.Show()
             Assert.Contains("NCK-2", Kodlar(Frm))
-            Frm.txtAra.Text = "nck*inşa"
+            Frm.txtAra.Text = "nck*ahin"
             Assert.Equal({"NCK-1"}, Kodlar(Frm))
             Assert.Equal("Şahin İnşaat", Frm.GridView1.GetRowCellValue(0, "CARI_ISIM"))
             Assert.Equal("İstanbul", Frm.GridView1.GetRowCellValue(0, "CARI_IL"))

@@ -53,13 +53,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private _indexOf As Dictionary(Of Integer, Integer)
         Private _groupTexts As Dictionary(Of Integer, String)
 
-        Public Sub New()
-        End Sub
-
-        Public Sub New(grid As GridControl)
-            GridControl = grid
-        End Sub
-
 #Region "Options and appearance"
 
         Public ReadOnly Property OptionsView As New GridOptionsView
@@ -282,7 +275,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 _sync += 1
                 Try
                     Dim dc = _surface.Columns(i)
-                    dc.HeaderText = column.GetCaption()
+                    dc.HeaderText = HeaderText(column)
                     If dc.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill Then dc.FillWeight = Math.Max(column.Width, 1) Else dc.Width = Math.Max(column.Width, 5)
                 Finally
                     _sync -= 1
@@ -291,6 +284,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 GridControl.FooterPanel.Invalidate()
             End If
         End Sub
+
+        Private Shared Function HeaderText(c As GridColumn) As String
+            Return If(c.OptionsColumn.ShowCaption, c.GetCaption(), "")
+        End Function
 
         ''' <summary>Makes the surface's columns from the visible columns, in VisibleIndex order.</summary>
         Private Sub RebuildColumns()
@@ -304,7 +301,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 _surface.Columns.Clear()
                 Dim cols As New List(Of DataGridViewColumn)
                 For Each c In _shown
-                    Dim dc As New DataGridViewTextBoxColumn With {.HeaderText = c.GetCaption(), .Tag = c, .ReadOnly = True,
+                    Dim dc As New DataGridViewTextBoxColumn With {.HeaderText = HeaderText(c), .Tag = c, .ReadOnly = True,
                         .SortMode = DataGridViewColumnSortMode.Programmatic, .MinimumWidth = 5}
                     If OptionsView.ColumnAutoWidth Then
                         dc.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
