@@ -155,7 +155,10 @@ Namespace DevExpress.XtraTab
             _syncing = True
             Try
                 SuspendLayout()
-                MyBase.TabPages.Clear()
+                ' One by one: Mono's Clear can repaint with the old selected index and no pages.
+                For Each p In current
+                    MyBase.TabPages.Remove(p)
+                Next
                 For Each p In wanted
                     MyBase.TabPages.Add(p)
                 Next

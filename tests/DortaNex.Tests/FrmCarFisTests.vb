@@ -202,6 +202,12 @@ Public Class FrmCarFisTests
         End Using
         Assert.Equal("CF-1", V.GetRowCellValue(1, "CARHARCARKOD"))
         Assert.Equal("Cfs Yek", V.GetRowCellValue(1, "CARHARCARUNVAN"))
+        ' The cell's button opens the account list too.
+        Using D As New Diyalog(Secen("CARKOD", "CF-1"))
+            HucreButon(Fis, 2, "CARHARCARKOD")
+            Assert.Single(D.Metinler)
+        End Using
+        Assert.Equal("CF-1|Cfs Yek", V.GetRowCellValue(2, "CARHARCARKOD") & "|" & V.GetRowCellValue(2, "CARHARCARUNVAN"))
         ' One side clears the other.
         Hucre(Fis, 0, "CARHARISTIPNO", 2)
         Hucre(Fis, 0, "CARHARALACAK", 40D)
@@ -505,6 +511,8 @@ Public Class FrmCarFisTests
     ' 7
     <Fact>
     Public Sub DetayMenu_YeniKartCariVeKarsiCariKartVeEkstreleri()
+        AcikKapat(Of FrmCariKart)()
+        AcikKapat(Of FrmRprCarEkstre)()
         Dim Fis = YeniFis(TipKarsi)
         Cari(Fis, "CF-A")
         Cari(Fis, "CF-B", True)

@@ -308,7 +308,7 @@ Public Class FrmCariKartTests
         V.FocusedRowHandle = 1
         Using D As New Diyalog(Kapatan)
             CiftTikla(Kart.GridControl5)
-            Assert.Single(D.Metinler)
+            Assert.StartsWith("Cari Fiş", D.Metinler.Single)
         End Using
         Kart.btnCariEkstre.PerformClick()
         Dim Ekstre = AcikKapat(Of FrmRprCarEkstre)().Single
@@ -456,13 +456,9 @@ Public Class FrmCariKartTests
         Kart.Close()
         Kart = KartKaydet("TED-T1", "Aday Tedarikçi", Moduller.Potansiyel, FrmCariKart.PotType.Tedarikci)
         Assert.Equal("Eski Potansiyel Tedarikçi Adayı", Kart.txtdurum.Text)
-        Using New Diyalog(CType(Sub(f As Form)
-                                     Dim Izgara = f.Controls.OfType(Of DevExpress.XtraGrid.GridControl).Single
-                                     Dim V = CType(Izgara.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
-                                     V.FocusedRowHandle = Enumerable.Range(0, V.DataRowCount).First(Function(i) CStr(V.GetRowCellValue(i, "SATKOD")) = "POT-T1")
-                                     CiftTikla(Izgara)
-                                 End Sub, Action(Of Form)))
+        Using D As New Diyalog(Secen("SATKOD", "POT-T1"))
             Kart.btnList.PerformClick()
+            Assert.Equal({"Potansiyel Tedarikçi Listesi"}, D.Metinler)
         End Using
         Assert.Equal("POT-T1", Kart.txtsatkod.Text)
         Assert.Equal("Aday Müşteri", Kart.txtsatunvan.Text)
@@ -498,7 +494,8 @@ Public Class FrmCariKartTests
     ''' <summary>Answers a picker by double-clicking the row whose field holds the value.</summary>
     Private Shared Function Secen(alan As String, deger As String) As Action(Of Form)
         Return Sub(f As Form)
-                   Dim Izgara = f.Controls.OfType(Of DevExpress.XtraGrid.GridControl).Single
+                   Dim Izgara = f.Controls.OfType(Of DevExpress.XtraGrid.GridControl).FirstOrDefault
+                   If Izgara Is Nothing Then f.DialogResult = DialogResult.Cancel : Return
                    Dim V = CType(Izgara.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
                    V.FocusedRowHandle = Enumerable.Range(0, V.DataRowCount).FirstOrDefault(Function(i) CStr(V.GetRowCellValue(i, alan)).Trim = deger)
                    CiftTikla(Izgara)
@@ -552,7 +549,9 @@ Public Class FrmCariKartTests
             Stok.PerformClick(Stok.Properties.Buttons(0))
         End Using
         Assert.Equal("STK-CK", Kart.gridViewTedarik.GetRowCellValue(0, "STKTEDSTKKOD"))
-        Kart.Close()
+        Using New Diyalog(DialogResult.Yes)
+            Kart.Close()
+        End Using
     End Sub
 
     <Fact>
@@ -579,11 +578,8 @@ Public Class FrmCariKartTests
     Public Sub DisaAktarYazdirKayitBilgisi()
         KartKaydet("CK-EXP1", "Aktarılan").Close()
         Dim Kart = YeniKart()
-        Using D As New Diyalog(DialogResult.OK)
-            Kart.btnYazdir.Enabled = True
-            Kart.btnYazdir.PerformClick()
-            Assert.Equal("Kayıt Edilmemiş Cari Kartını Yazdıramazsınız ...", D.Metinler.Single)
-        End Using
+        ' An unsaved card can't be printed: the button is off until the card is saved.
+        Assert.False(Kart.btnYazdir.Enabled)
         Kart.Eski_carkart("CK-EXP1")
         Kart.XtraTabControl1.SelectedTabPage = Kart.tabDetay
         Using D As New Diyalog(Kapatan, Kapatan, Kapatan, Kapatan, Kapatan, Kapatan, Kapatan, Kapatan, Kapatan)
@@ -636,5 +632,42 @@ Public Class FrmCariKartTests
             Assert.False(Kart.btnYeniCariFatura.Enabled)
             Kart.Dispose()
         Next
+    End Sub
+    <Fact>
+    Public Sub KodButonu_DesenYazilmazsaSonKaydedilenKoddanDevamEder()
+        KartKaydet("CKZ0041", "Son Kayıt").Close()
+        Dim Kart = YeniKart()
+        Kart.txtsatkod.PerformClick(Kart.txtsatkod.Properties.Buttons(1))
+        Assert.Equal("CKZ0042", Kart.txtsatkod.Text)
+        Kart.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub SonrakiKod_RakamlariTasiyarakArtirir_KullanilaniAtlar()
+        Assert.Equal("CR0100", CariKartGuvenligi.SonrakiKod("CR0099"))
+        Assert.Equal("A100", CariKartGuvenligi.SonrakiKod("A99"))
+        Assert.Throws(Of InvalidOperationException)(Function() CariKartGuvenligi.SonrakiKod("ABC"))
+        Dim Kullanilan As New HashSet(Of String) From {"K002", "K003"}
+        Assert.Equal("K004", CariKartGuvenligi.SonrakiBosKod("K001", AddressOf Kullanilan.Contains))
+    End Sub
+
+    <Fact>
+    Public Sub Zorunluluklar_AdresTekTamSatirYeter_NakitOdemeGunuIstemez()
+        Sunucu.Deger("INSERT INTO PARAMETRE (PARMODUL, PARADI, PARDEGER) VALUES (2, 'GAdresZorunlu', '1'), (2, 'GOdemeGunZorunlu', '1')")
+        Try
+            Dim Adresler As New DataTable
+            Adresler.Columns.Add("Adres 1")
+            Adresler.Rows.Add("")
+            Adresler.Rows.Add("")
+            Dim Alanlar As New Dictionary(Of String, String) From {{"txtsatkod", "K1"}, {"txtsatunvan", "Ünvan"}, {"txtodemesekli", "Vadeli"}, {"txtodemegun", "0"}}
+            Dim Eksik = CariKartZorunluluklari.KontrolEt(Moduller.Cari, Alanlar, Adresler)
+            Assert.Equal(("Adres 1", 0), (Eksik.Alan, Eksik.AdresSatiri))
+            Adresler.Rows(1)("Adres 1") = "Cadde 1"
+            Assert.Equal("txtodemegun", CariKartZorunluluklari.KontrolEt(Moduller.Cari, Alanlar, Adresler).Alan)
+            Alanlar("txtodemesekli") = "Nakit"
+            Assert.Null(CariKartZorunluluklari.KontrolEt(Moduller.Cari, Alanlar, Adresler))
+        Finally
+            Sunucu.Deger("DELETE FROM PARAMETRE WHERE PARMODUL=2 AND PARADI IN ('GAdresZorunlu', 'GOdemeGunZorunlu')")
+        End Try
     End Sub
 End Class

@@ -12,7 +12,7 @@ Public Class FrmTopluCariKartiTests
         Hazir = True
         sunucu.Deger("INSERT INTO CARKART (CARKOD, CARUNVAN, CARVERHESNO, CARCALFLAG) VALUES ('TOP-VAR', 'Top Kayıtlı Cari', '1234567890', 1)")
         sunucu.Deger("INSERT INTO CARKART (CARKOD, CARUNVAN, CARCALFLAG) VALUES ('TOP-HAR', 'Top Hareketli', 1)")
-        sunucu.Deger("INSERT INTO CARHAR (CARHARCARKOD) VALUES ('TOP-HAR')")
+        Fis(#3/1/2026#, "TOP-H", 2, Satir("TOP-HAR", 1, 10))
         sunucu.Deger("INSERT INTO OZELKOD (OZKMODUL, OZKNO, OZKKOD, OZKACIKLAMA) VALUES (2, 3, 'TOP-OZ3', 'Üçüncü')")
         sunucu.Deger("INSERT INTO DNMASTER..VERDAIRE (VERADI, VERIL) VALUES ('Top Konak', 'İzmir')")
         sunucu.Deger("INSERT INTO DNMASTER..BOLGEADRES (BOLGETIP, BOLGEADI, BOLGEUSTGRUP) VALUES (1, 'Topülke', '')")
@@ -202,9 +202,12 @@ Public Class FrmTopluCariKartiTests
         Using Frm = Yeni()
             Yaz(Frm, 0, "CARKOD", "TOP-KE")
             Yaz(Frm, 0, "CARUNVAN", "Top Kontrol")
-            Frm.GridViewTopluCariKarti.SetRowCellValue(1, "CARKOD", "TOP-VAR")
-            Frm.GridViewTopluCariKarti.SetRowCellValue(1, "CARUNVAN", "Top Kayıtlı Cari")
-            Frm.GridViewTopluCariKarti.FocusedRowHandle = 0
+            Using New Diyalog(DialogResult.Yes)
+                Yaz(Frm, 1, "CARKOD", "TOP-VAR")
+            End Using
+            For i = 0 To 1
+                Frm.GridViewTopluCariKarti.GetDataRow(i)("CARSTATE") = ""
+            Next
             Using D As New Diyalog()
                 Frm.btnKontrolEt.PerformClick()
                 Assert.Empty(D.Metinler)

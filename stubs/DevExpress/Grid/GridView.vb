@@ -251,6 +251,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     fields.Add(p.Name)
                 Next
             End If
+            If fields.Count = 0 Then Return
             BeginInit()
             Columns.Clear()
             For Each f In fields
@@ -1539,6 +1540,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Private Sub Surface_CellClick(sender As Object, e As DataGridViewCellEventArgs)
             If e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse e.ColumnIndex >= _shown.Count Then Return
+            ' The surface's current cell stands on the first column while the focused column is hidden: a click there focuses it.
+            If HandleAt(e.RowIndex) = _focusedRow AndAlso _shown(e.ColumnIndex) IsNot _focusedColumn Then SetFocus(_focusedRow, _shown(e.ColumnIndex), True, _focusedRow)
             If HandleAt(e.RowIndex) = _focusedRow AndAlso _shown(e.ColumnIndex) Is _focusedColumn AndAlso CanEdit(_focusedColumn) Then
                 ShowEditor()
                 ' A click on a check cell ticks it at once.
