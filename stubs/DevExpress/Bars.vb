@@ -38,13 +38,6 @@ Namespace DevExpress.XtraBars
         Standalone = 5
     End Enum
 
-    Public Enum BarButtonStyle
-        [Default] = 0
-        Check = 1
-        DropDown = 2
-        CheckDropDown = 3
-    End Enum
-
     Public Class BarShortcut
         Public Sub New()
             Me.New(Keys.None)
@@ -330,30 +323,7 @@ Namespace DevExpress.XtraBars
     End Class
 
     Public Class LinksInfo
-        Inherits Collection(Of LinkPersistInfo)
-
-        Friend Event CollectionChanged As EventHandler
-
-        Public Sub AddRange(links As LinkPersistInfo())
-            For Each l In links
-                Add(l)
-            Next
-        End Sub
-
-        Protected Overrides Sub InsertItem(index As Integer, item As LinkPersistInfo)
-            MyBase.InsertItem(index, item)
-            RaiseEvent CollectionChanged(Me, EventArgs.Empty)
-        End Sub
-
-        Protected Overrides Sub RemoveItem(index As Integer)
-            MyBase.RemoveItem(index)
-            RaiseEvent CollectionChanged(Me, EventArgs.Empty)
-        End Sub
-
-        Protected Overrides Sub ClearItems()
-            MyBase.ClearItems()
-            RaiseEvent CollectionChanged(Me, EventArgs.Empty)
-        End Sub
+        Inherits ItemCollection(Of LinkPersistInfo)
     End Class
 
     Public Class BarOptions
@@ -419,13 +389,7 @@ Namespace DevExpress.XtraBars
     End Class
 
     Public Class BarsCollection
-        Inherits Collection(Of Bar)
-
-        Public Sub AddRange(bars As Bar())
-            For Each b In bars
-                Add(b)
-            Next
-        End Sub
+        Inherits ItemCollection(Of Bar)
 
         Public Overloads ReadOnly Property Item(name As String) As Bar
             Get
@@ -435,13 +399,7 @@ Namespace DevExpress.XtraBars
     End Class
 
     Public Class BarItems
-        Inherits Collection(Of BarItem)
-
-        Public Sub AddRange(items As BarItem())
-            For Each i In items
-                Add(i)
-            Next
-        End Sub
+        Inherits ItemCollection(Of BarItem)
 
         Public Overloads ReadOnly Property Item(name As String) As BarItem
             Get
@@ -550,8 +508,6 @@ Namespace DevExpress.XtraBars
         Implements ISupportInitialize
 
         Private _form As Control
-        Private _initializing As Boolean
-        Private ReadOnly _popupMenus As New Dictionary(Of Control, PopupMenu)
 
         Public Event ItemClick As ItemClickEventHandler
 
@@ -658,20 +614,13 @@ Namespace DevExpress.XtraBars
 
         Public Sub SetPopupContextMenu(control As Control, menu As PopupMenu)
             If control Is Nothing Then Return
-            _popupMenus(control) = menu
-            If menu Is Nothing Then
-                control.ContextMenuStrip = Nothing
-            Else
-                control.ContextMenuStrip = menu.GetStrip()
-            End If
+            control.ContextMenuStrip = menu?.GetStrip()
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
-            _initializing = True
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
-            _initializing = False
             For Each it In Items
                 If it.Manager Is Nothing Then it.Manager = Me
             Next

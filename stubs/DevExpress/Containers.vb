@@ -410,7 +410,6 @@ Namespace DevExpress.XtraEditors
         Implements ISupportInitialize
 
         Private _borderStyle As BorderStyles
-        Private _filling As Boolean
 
         Public Sub New()
             CheckOnClick = True
@@ -443,9 +442,7 @@ Namespace DevExpress.XtraEditors
         End Property
 
         Friend Sub AddItem(item As CheckedListBoxItem)
-            _filling = True
             MyBase.Items.Add(item, item.CheckState)
-            _filling = False
         End Sub
 
         Public Sub CheckAll()
@@ -759,30 +756,7 @@ Namespace DevExpress.XtraEditors.ButtonsPanelControl
     End Class
 
     Public Class BaseButtonCollection
-        Inherits ObjectModel.Collection(Of ButtonPanel.IBaseButton)
-
-        Friend Event CollectionChanged As EventHandler
-
-        Public Sub AddRange(buttons As ButtonPanel.IBaseButton())
-            For Each b In buttons
-                Add(b)
-            Next
-        End Sub
-
-        Protected Overrides Sub InsertItem(index As Integer, item As ButtonPanel.IBaseButton)
-            MyBase.InsertItem(index, item)
-            RaiseEvent CollectionChanged(Me, EventArgs.Empty)
-        End Sub
-
-        Protected Overrides Sub RemoveItem(index As Integer)
-            MyBase.RemoveItem(index)
-            RaiseEvent CollectionChanged(Me, EventArgs.Empty)
-        End Sub
-
-        Protected Overrides Sub ClearItems()
-            MyBase.ClearItems()
-            RaiseEvent CollectionChanged(Me, EventArgs.Empty)
-        End Sub
+        Inherits NotifyingCollection(Of ButtonPanel.IBaseButton)
     End Class
 
 End Namespace

@@ -190,15 +190,9 @@ Namespace DevExpress.XtraEditors.Controls
     End Class
 
     Public Class EditorButtonCollection
-        Inherits Collection(Of EditorButton)
+        Inherits ItemCollection(Of EditorButton)
 
         Friend Event CollectionChanged As EventHandler
-
-        Public Sub AddRange(buttons As EditorButton())
-            For Each b In buttons
-                Add(b)
-            Next
-        End Sub
 
         Protected Overrides Sub InsertItem(index As Integer, item As EditorButton)
             MyBase.InsertItem(index, item)
@@ -311,13 +305,7 @@ Namespace DevExpress.XtraEditors.Controls
     End Class
 
     Public Class LookUpColumnInfoCollection
-        Inherits Collection(Of LookUpColumnInfo)
-
-        Public Sub AddRange(columns As LookUpColumnInfo())
-            For Each c In columns
-                Add(c)
-            Next
-        End Sub
+        Inherits ItemCollection(Of LookUpColumnInfo)
     End Class
 
     ''' <summary>An item with a value and the text shown for it.</summary>
@@ -377,63 +365,12 @@ Namespace DevExpress.XtraEditors.Controls
     End Class
 
     Public Class RadioGroupItemCollection
-        Inherits Collection(Of RadioGroupItem)
-
-        Friend Event CollectionChanged As EventHandler
-
-        Public Sub AddRange(items As RadioGroupItem())
-            For Each i In items
-                Add(i)
-            Next
-        End Sub
-
-        Protected Overrides Sub InsertItem(index As Integer, item As RadioGroupItem)
-            MyBase.InsertItem(index, item)
-            RaiseEvent CollectionChanged(Me, EventArgs.Empty)
-        End Sub
-
-        Protected Overrides Sub RemoveItem(index As Integer)
-            MyBase.RemoveItem(index)
-            RaiseEvent CollectionChanged(Me, EventArgs.Empty)
-        End Sub
-
-        Protected Overrides Sub ClearItems()
-            MyBase.ClearItems()
-            RaiseEvent CollectionChanged(Me, EventArgs.Empty)
-        End Sub
+        Inherits NotifyingCollection(Of RadioGroupItem)
     End Class
 
     ''' <summary>The items of a combo box editor.</summary>
     Public Class ComboBoxItemCollection
-        Inherits Collection(Of Object)
-
-        Friend Event CollectionChanged As EventHandler
-
-        Public Sub AddRange(items As Object())
-            For Each i In items
-                Add(i)
-            Next
-        End Sub
-
-        Protected Overrides Sub InsertItem(index As Integer, item As Object)
-            MyBase.InsertItem(index, item)
-            RaiseEvent CollectionChanged(Me, EventArgs.Empty)
-        End Sub
-
-        Protected Overrides Sub RemoveItem(index As Integer)
-            MyBase.RemoveItem(index)
-            RaiseEvent CollectionChanged(Me, EventArgs.Empty)
-        End Sub
-
-        Protected Overrides Sub ClearItems()
-            MyBase.ClearItems()
-            RaiseEvent CollectionChanged(Me, EventArgs.Empty)
-        End Sub
-
-        Protected Overrides Sub SetItem(index As Integer, item As Object)
-            MyBase.SetItem(index, item)
-            RaiseEvent CollectionChanged(Me, EventArgs.Empty)
-        End Sub
+        Inherits NotifyingCollection(Of Object)
     End Class
 
 End Namespace

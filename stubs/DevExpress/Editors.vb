@@ -23,19 +23,6 @@ Namespace DevExpress.XtraEditors
         MiddleCenter = 13
     End Enum
 
-    Public Enum ImageLocation
-        [Default] = 0
-        TopCenter = 1
-        TopLeft = 2
-        TopRight = 3
-        MiddleCenter = 4
-        MiddleLeft = 5
-        MiddleRight = 6
-        BottomCenter = 7
-        BottomLeft = 8
-        BottomRight = 9
-    End Enum
-
     Public Enum Alignment
         [Default] = 0
         Near = 1
@@ -921,7 +908,6 @@ Namespace DevExpress.XtraEditors
 
         Private _month As Date
         Private ReadOnly _selected As Date
-        Private ReadOnly _cells As New List(Of Rectangle)
         Private Const CellW As Integer = 30
         Private Const CellH As Integer = 20
 

@@ -50,9 +50,13 @@ Namespace DevExpress.XtraEditors.Repository
 
         ''' <summary>A new editor control bound to this item (its buttons, items, data source and events are this item's).</summary>
         Public Overridable Function CreateEditor() As BaseEdit
-            Dim ed As New TextEdit
-            ed.AssignProperties(Me)
-            Return ed
+            Return Bound(New TextEdit)
+        End Function
+
+        ''' <summary>Makes this item the settings of a new editor.</summary>
+        Protected Function Bound(editor As BaseEdit) As BaseEdit
+            editor.AssignProperties(Me)
+            Return editor
         End Function
 
         ''' <summary>The text a cell shows for a value.</summary>
@@ -161,12 +165,6 @@ Namespace DevExpress.XtraEditors.Repository
             End Set
         End Property
 
-        Public Overrides Function CreateEditor() As BaseEdit
-            Dim ed As New TextEdit
-            ed.AssignProperties(Me)
-            Return ed
-        End Function
-
         Friend Overrides Function GetDisplayText(editValue As Object) As String
             If editValue Is Nothing OrElse IsDBNull(editValue) Then Return NullText
             If DisplayFormat.FormatString = "" AndAlso (UseMaskAsDisplayFormat OrElse Mask.UseMaskAsDisplayFormat) AndAlso MaskSettings.IsNumeric AndAlso TypeOf editValue Is IFormattable Then
@@ -181,9 +179,7 @@ Namespace DevExpress.XtraEditors.Repository
 
 
         Public Overrides Function CreateEditor() As BaseEdit
-            Dim ed As New MemoEdit
-            ed.AssignProperties(Me)
-            Return ed
+            Return Bound(New MemoEdit)
         End Function
     End Class
 
@@ -211,9 +207,7 @@ Namespace DevExpress.XtraEditors.Repository
         End Property
 
         Public Overrides Function CreateEditor() As BaseEdit
-            Dim ed As New ButtonEdit
-            ed.AssignProperties(Me)
-            Return ed
+            Return Bound(New ButtonEdit)
         End Function
 
         Friend Sub RaiseButtonClick(sender As Object, e As ButtonPressedEventArgs)
@@ -236,9 +230,7 @@ Namespace DevExpress.XtraEditors.Repository
         Public ReadOnly Property Items As New ComboBoxItemCollection
 
         Public Overrides Function CreateEditor() As BaseEdit
-            Dim ed As New ComboBoxEdit
-            ed.AssignProperties(Me)
-            Return ed
+            Return Bound(New ComboBoxEdit)
         End Function
     End Class
 
@@ -284,9 +276,7 @@ Namespace DevExpress.XtraEditors.Repository
         End Property
 
         Public Overrides Function CreateEditor() As BaseEdit
-            Dim ed As New LookUpEdit
-            ed.AssignProperties(Me)
-            Return ed
+            Return Bound(New LookUpEdit)
         End Function
 
         ''' <summary>The rows of the data source.</summary>
@@ -343,9 +333,7 @@ Namespace DevExpress.XtraEditors.Repository
         Inherits RepositoryItemPopupBase
 
         Public Overrides Function CreateEditor() As BaseEdit
-            Dim ed As New CalcEdit
-            ed.AssignProperties(Me)
-            Return ed
+            Return Bound(New CalcEdit)
         End Function
     End Class
 
@@ -377,9 +365,7 @@ Namespace DevExpress.XtraEditors.Repository
         End Function
 
         Public Overrides Function CreateEditor() As BaseEdit
-            Dim ed As New DateEdit
-            ed.AssignProperties(Me)
-            Return ed
+            Return Bound(New DateEdit)
         End Function
     End Class
 
@@ -409,9 +395,7 @@ Namespace DevExpress.XtraEditors.Repository
         End Property
 
         Public Overrides Function CreateEditor() As BaseEdit
-            Dim ed As New CheckEdit
-            ed.AssignProperties(Me)
-            Return ed
+            Return Bound(New CheckEdit)
         End Function
 
         Friend Overrides Function GetDisplayText(editValue As Object) As String
@@ -443,9 +427,7 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property SizeMode As PictureSizeMode
 
         Public Overrides Function CreateEditor() As BaseEdit
-            Dim ed As New PictureEdit
-            ed.AssignProperties(Me)
-            Return ed
+            Return Bound(New PictureEdit)
         End Function
 
         Friend Overrides Function GetDisplayText(editValue As Object) As String
@@ -463,9 +445,7 @@ Namespace DevExpress.XtraEditors.Repository
         Public ReadOnly Property Items As New RadioGroupItemCollection
 
         Public Overrides Function CreateEditor() As BaseEdit
-            Dim ed As New RadioGroup
-            ed.AssignProperties(Me)
-            Return ed
+            Return Bound(New RadioGroup)
         End Function
     End Class
 

@@ -68,18 +68,12 @@ Namespace DevExpress.XtraTab
     End Class
 
     Public Class XtraTabPageCollection
-        Inherits Collection(Of XtraTabPage)
+        Inherits ItemCollection(Of XtraTabPage)
 
         Private ReadOnly _owner As XtraTabControl
 
         Friend Sub New(owner As XtraTabControl)
             _owner = owner
-        End Sub
-
-        Public Sub AddRange(pages As XtraTabPage())
-            For Each p In pages
-                Add(p)
-            Next
         End Sub
 
         Protected Overrides Sub InsertItem(index As Integer, item As XtraTabPage)

@@ -232,6 +232,44 @@ Namespace DevExpress.Utils
         End Function
     End Class
 
+    ''' <summary>A list the designer fills with AddRange.</summary>
+    Public Class ItemCollection(Of T)
+        Inherits Collection(Of T)
+
+        Public Sub AddRange(items As T())
+            For Each i In items
+                Add(i)
+            Next
+        End Sub
+    End Class
+
+    ''' <summary>A list that raises CollectionChanged when items are added, removed or replaced, so its owner shows them again.</summary>
+    Public Class NotifyingCollection(Of T)
+        Inherits ItemCollection(Of T)
+
+        Friend Event CollectionChanged As EventHandler
+
+        Protected Overrides Sub InsertItem(index As Integer, item As T)
+            MyBase.InsertItem(index, item)
+            RaiseEvent CollectionChanged(Me, EventArgs.Empty)
+        End Sub
+
+        Protected Overrides Sub RemoveItem(index As Integer)
+            MyBase.RemoveItem(index)
+            RaiseEvent CollectionChanged(Me, EventArgs.Empty)
+        End Sub
+
+        Protected Overrides Sub ClearItems()
+            MyBase.ClearItems()
+            RaiseEvent CollectionChanged(Me, EventArgs.Empty)
+        End Sub
+
+        Protected Overrides Sub SetItem(index As Integer, item As T)
+            MyBase.SetItem(index, item)
+            RaiseEvent CollectionChanged(Me, EventArgs.Empty)
+        End Sub
+    End Class
+
     ''' <summary>A tool tip made of items; shown as the items' text joined by lines.</summary>
     Public Class SuperToolTip
         Public ReadOnly Property Items As New ToolTipItemCollection

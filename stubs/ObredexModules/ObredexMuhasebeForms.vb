@@ -24,14 +24,13 @@ Namespace ObredexMuhasebeForms
         End Property
 
         Protected Overrides Function Sonuc(satir As DataRow) As MuhasebeSonuc
-            Return New MuhasebeSonuc With {.HesKod = satir("MUHKOD").ToString.Trim, .HesAdi = satir("MUHADI1").ToString.Trim}
+            Return New MuhasebeSonuc With {.HesKod = satir("MUHKOD").ToString.Trim}
         End Function
 
     End Class
 
     Public Class MuhasebeSonuc
         Public Property HesKod As String
-        Public Property HesAdi As String
     End Class
 
     Public Class FrmMuhasebeKarti

@@ -3,10 +3,6 @@
 Public Module Ddl
     Private ReadOnly DateTypes As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {"datetime", "smalldatetime", "date", "datetime2"}
 
-    Private Function Words(toks As IEnumerable(Of Tok)) As String
-        Return String.Join(" ", toks.Select(Function(z) z.Text))
-    End Function
-
     ''' <summary>Removes CLUSTERED, WITH (options) and ON [filegroup] from a constraint or index.</summary>
     Private Function Clean(toks As List(Of Tok)) As List(Of Tok)
         Dim r As New List(Of Tok)

@@ -419,17 +419,8 @@ Public Class TdsConnection
                 Dim mb = mant.ToByteArray()
                 Array.Copy(mb, bytes, Math.Min(mb.Length, bytes.Length))
                 W(CByte(t.Size)) : W(If(dv < 0, CByte(0), CByte(1))) : W(bytes)
-            Case &HE7
-                Dim bytes = If(value Is Nothing, Nothing, Encoding.Unicode.GetBytes(CStr(value)))
-                If t.Size = &HFFFF Then
-                    WritePlp(bytes)
-                ElseIf bytes Is Nothing Then
-                    W16(&HFFFF)
-                Else
-                    W16(bytes.Length) : W(bytes)
-                End If
-            Case &HA5
-                Dim bytes = CType(value, Byte())
+            Case &HE7, &HA5
+                Dim bytes = If(t.Token = &HE7 AndAlso value IsNot Nothing, Encoding.Unicode.GetBytes(CStr(value)), CType(value, Byte()))
                 If t.Size = &HFFFF Then
                     WritePlp(bytes)
                 ElseIf bytes Is Nothing Then

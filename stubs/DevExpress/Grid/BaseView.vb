@@ -141,30 +141,8 @@ Namespace DevExpress.XtraGrid.Views.Base
 
     Public Delegate Sub CustomColumnDisplayTextEventHandler(sender As Object, e As CustomColumnDisplayTextEventArgs)
 
-    Public Class FocusedRowChangedEventArgs
-        Inherits EventArgs
-
-        Public Sub New(prevFocusedRowHandle As Integer, focusedRowHandle As Integer)
-            Me.PrevFocusedRowHandle = prevFocusedRowHandle
-            Me.FocusedRowHandle = focusedRowHandle
-        End Sub
-
-        Public ReadOnly Property PrevFocusedRowHandle As Integer
-        Public ReadOnly Property FocusedRowHandle As Integer
-    End Class
-
-    Public Delegate Sub FocusedRowChangedEventHandler(sender As Object, e As FocusedRowChangedEventArgs)
-
     Public Class FocusedRowObjectChangedEventArgs
         Inherits EventArgs
-
-        Public Sub New(rowHandle As Integer, row As Object)
-            Me.RowHandle = rowHandle
-            Me.Row = row
-        End Sub
-
-        Public ReadOnly Property RowHandle As Integer
-        Public ReadOnly Property Row As Object
     End Class
 
     Public Delegate Sub FocusedRowObjectChangedEventHandler(sender As Object, e As FocusedRowObjectChangedEventArgs)
@@ -172,12 +150,10 @@ Namespace DevExpress.XtraGrid.Views.Base
     Public Class FocusedColumnChangedEventArgs
         Inherits EventArgs
 
-        Public Sub New(prevFocusedColumn As GridColumn, focusedColumn As GridColumn)
-            Me.PrevFocusedColumn = prevFocusedColumn
+        Public Sub New(focusedColumn As GridColumn)
             Me.FocusedColumn = focusedColumn
         End Sub
 
-        Public ReadOnly Property PrevFocusedColumn As GridColumn
         Public ReadOnly Property FocusedColumn As GridColumn
     End Class
 

@@ -133,7 +133,7 @@ Namespace DevExpress.XtraGrid.Columns
 
     ''' <summary>The columns of a view; the String indexer finds a column by its field name.</summary>
     Public Class GridColumnCollection
-        Inherits Collection(Of GridColumn)
+        Inherits ItemCollection(Of GridColumn)
 
         Private ReadOnly _view As ColumnView
 
@@ -156,12 +156,6 @@ Namespace DevExpress.XtraGrid.Columns
             Next
             Return Nothing
         End Function
-
-        Public Sub AddRange(columns As GridColumn())
-            For Each c In columns
-                Add(c)
-            Next
-        End Sub
 
         ''' <summary>Adds a shown column for a field.</summary>
         Public Function AddVisible(fieldName As String, caption As String) As GridColumn
@@ -204,18 +198,12 @@ Namespace DevExpress.XtraGrid.Columns
     End Class
 
     Public Class GridColumnSortInfoCollection
-        Inherits Collection(Of GridColumnSortInfo)
+        Inherits ItemCollection(Of GridColumnSortInfo)
 
         Private ReadOnly _view As ColumnView
 
         Public Sub New(view As ColumnView)
             _view = view
-        End Sub
-
-        Public Sub AddRange(infos As GridColumnSortInfo())
-            For Each i In infos
-                Add(i)
-            Next
         End Sub
 
         Protected Overrides Sub InsertItem(index As Integer, item As GridColumnSortInfo)

@@ -73,11 +73,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
 #Region "Events"
 
-        Public Event FocusedRowChanged As FocusedRowChangedEventHandler
         Public Event FocusedRowObjectChanged As FocusedRowObjectChangedEventHandler
         Public Event FocusedColumnChanged As FocusedColumnChangedEventHandler
         Public Event CellValueChanged As CellValueChangedEventHandler
-        Public Event CellValueChanging As CellValueChangedEventHandler
         Public Event CustomColumnDisplayText As CustomColumnDisplayTextEventHandler
         Public Event RowStyle As RowStyleEventHandler
         Public Event RowCellStyle As RowCellStyleEventHandler
@@ -227,7 +225,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Dim obj = GetRow(_focusedRow)
                 If obj IsNot _focusedObject Then
                     _focusedObject = obj
-                    RaiseEvent FocusedRowObjectChanged(Me, New FocusedRowObjectChangedEventArgs(_focusedRow, obj))
+                    RaiseEvent FocusedRowObjectChanged(Me, New FocusedRowObjectChangedEventArgs)
                 End If
             End If
             InvalidateAll()
@@ -498,10 +496,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return If(r Is Nothing, Nothing, r.Row)
         End Function
 
-        Public Function GetFocusedDataRow() As DataRow
-            Return GetDataRow(_focusedRow)
-        End Function
-
         Private Function GetValue(row As Object, fieldName As String) As Object
             If row Is Nothing OrElse String.IsNullOrEmpty(fieldName) Then Return Nothing
             Dim drv = TryCast(row, DataRowView)
@@ -688,20 +682,12 @@ Namespace DevExpress.XtraGrid.Views.Grid
             HideEditor()
             Dim drv = TryCast(row, DataRowView)
             If drv IsNot Nothing Then
-                Dim dr = drv.Row
                 drv.Delete()
-                RaiseEvent RowDeleted(Me, New DevExpress.Data.RowDeletedEventArgs(rowHandle, dr))
             Else
                 _list.RemoveAt(rowHandle)
                 If Not TypeOf _list Is IBindingList Then SyncRows()
-                RaiseEvent RowDeleted(Me, New DevExpress.Data.RowDeletedEventArgs(rowHandle, row))
             End If
-        End Sub
-
-        Public Sub DeleteSelectedRows()
-            For Each h In GetSelectedRows().OrderByDescending(Function(x) x)
-                DeleteRow(h)
-            Next
+            RaiseEvent RowDeleted(Me, New DevExpress.Data.RowDeletedEventArgs)
         End Sub
 
         Public Function UpdateCurrentRow() As Boolean
@@ -750,15 +736,14 @@ Namespace DevExpress.XtraGrid.Views.Grid
             _focusedColumn = column
             If Not fromSurface Then SyncCurrentCell()
             If prevRow <> rowHandle Then
-                RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prevRow, rowHandle))
-                RaiseEvent SelectionChanged(Me, New DevExpress.Data.SelectionChangedEventArgs(CollectionChangeAction.Refresh, rowHandle))
+                RaiseEvent SelectionChanged(Me, New DevExpress.Data.SelectionChangedEventArgs)
             End If
             Dim obj = GetRow(rowHandle)
             If prevRow <> rowHandle OrElse obj IsNot _focusedObject Then
                 _focusedObject = obj
-                RaiseEvent FocusedRowObjectChanged(Me, New FocusedRowObjectChangedEventArgs(rowHandle, obj))
+                RaiseEvent FocusedRowObjectChanged(Me, New FocusedRowObjectChangedEventArgs)
             End If
-            If prevColumn IsNot column Then RaiseEvent FocusedColumnChanged(Me, New FocusedColumnChangedEventArgs(prevColumn, column))
+            If prevColumn IsNot column Then RaiseEvent FocusedColumnChanged(Me, New FocusedColumnChangedEventArgs(column))
             If _surface IsNot Nothing Then _surface.Invalidate()
         End Sub
 
@@ -794,27 +779,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Return
             End If
             SetFocus(h, col, True, _focusedRow)
-        End Sub
-
-        Public Function GetSelectedRows() As Integer()
-            If IsValidRowHandle(_focusedRow) Then Return New Integer() {_focusedRow}
-            Return New Integer() {}
-        End Function
-
-        Public Sub MoveFirst()
-            FocusedRowHandle = 0
-        End Sub
-
-        Public Sub MoveLast()
-            FocusedRowHandle = DataRowCount - 1
-        End Sub
-
-        Public Sub MoveNext()
-            If _focusedRow < DataRowCount - 1 Then FocusedRowHandle = _focusedRow + 1
-        End Sub
-
-        Public Sub MovePrev()
-            If _focusedRow > 0 Then FocusedRowHandle = _focusedRow - 1
         End Sub
 
         Private Sub MoveBy(delta As Integer)
@@ -1316,16 +1280,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
 
         ''' <summary>The filter in force: the designer's/caller's filter, the auto filter row and the find panel, joined by AND.</summary>
-        Public Property ActiveFilterString As String
-            Get
-                Return BuildFilter()
-            End Get
-            Set(value As String)
-                _baseFilter = If(value, "")
-                ApplyFilter()
-            End Set
-        End Property
-
         Private Function BuildFilter() As String
             Dim parts As New List(Of String)
             If _baseFilter <> "" Then parts.Add("(" & _baseFilter & ")")
@@ -1495,7 +1449,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private Sub Editor_EditValueChanged(sender As Object, e As EventArgs)
             If _settingEditor OrElse _editor Is Nothing Then Return
             _editorModified = True
-            RaiseEvent CellValueChanging(Me, New CellValueChangedEventArgs(_editorRow, _editorColumn, _editor.EditValue))
         End Sub
 
         Private Sub Editor_Leave(sender As Object, e As EventArgs)
