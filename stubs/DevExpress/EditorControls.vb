@@ -1,5 +1,4 @@
 ' Stand-in for the DevExpress WinForms controls: the DevExpress.XtraEditors.Controls types (editor buttons, items, columns, event args).
-Imports System.Collections.ObjectModel
 Imports DevExpress.Utils
 
 Namespace DevExpress.XtraEditors.Controls

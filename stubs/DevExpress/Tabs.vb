@@ -1,5 +1,4 @@
 ' Stand-in for the DevExpress WinForms controls: the tab control and its pages, and the wait form manager.
-Imports System.Collections.ObjectModel
 Imports System.ComponentModel
 Imports DevExpress.Utils
 

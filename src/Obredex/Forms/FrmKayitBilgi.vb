@@ -40,13 +40,14 @@ Namespace ObredexForms
                     Cmd.Parameters.AddWithValue("@Modul", CStr(CInt(Modul)))
                     Cmd.Parameters.AddWithValue("@KytKodu", KytKodu)
                     Cmd.Parameters.AddWithValue("@RefNo", CStr(RefNo))
+                    Dim Baslik = "Kayıt: " & KytKodu & If(RefNo <> 0, " / " & RefNo, "") & vbCrLf & vbCrLf
                     Using Rd = Cmd.ExecuteReader
                         If Rd.Read Then
-                            lblBilgi.Text = "Kayıt: " & KytKodu & If(RefNo <> 0, " / " & RefNo, "") & vbCrLf & vbCrLf &
+                            lblBilgi.Text = Baslik &
                                 "Ekleyen: " & KullaniciAdi(Rd("SIRLOGILKKULKOD").ToString) & "   Tarih: " & Rd("SIRLOGILKTAR").ToString & vbCrLf &
                                 "Güncelleyen: " & KullaniciAdi(Rd("SIRLOGSONKULKOD").ToString) & "   Tarih: " & Rd("SIRLOGSONTAR").ToString
                         Else
-                            lblBilgi.Text = "Kayıt: " & KytKodu & If(RefNo <> 0, " / " & RefNo, "") & vbCrLf & vbCrLf & "Kayıt bilgisi bulunamadı ..."
+                            lblBilgi.Text = Baslik & "Kayıt bilgisi bulunamadı ..."
                         End If
                     End Using
                 End Using

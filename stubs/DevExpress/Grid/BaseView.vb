@@ -159,18 +159,6 @@ Namespace DevExpress.XtraGrid.Views.Base
 
     Public Delegate Sub FocusedColumnChangedEventHandler(sender As Object, e As FocusedColumnChangedEventArgs)
 
-    Public Class InitNewRowEventArgs
-        Inherits EventArgs
-
-        Public Sub New(rowHandle As Integer)
-            Me.RowHandle = rowHandle
-        End Sub
-
-        Public ReadOnly Property RowHandle As Integer
-    End Class
-
-    Public Delegate Sub InitNewRowEventHandler(sender As Object, e As InitNewRowEventArgs)
-
     ''' <summary>Drawing of a grid part: a handler may draw it itself (Handled) or draw the default first (DefaultDraw).</summary>
     Public Class CustomDrawEventArgs
         Inherits EventArgs

@@ -83,7 +83,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Event CustomDrawCell As RowCellCustomDrawEventHandler
         Public Event RowDeleted As DevExpress.Data.RowDeletedEventHandler
         Public Event SelectionChanged As DevExpress.Data.SelectionChangedEventHandler
-        Public Event InitNewRow As InitNewRowEventHandler
 
 #End Region
 
@@ -647,7 +646,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End Try
         End Function
 
-        ''' <summary>Adds a blank row to the data, focuses it and raises InitNewRow.</summary>
+        ''' <summary>Adds a blank row to the data and focuses it.</summary>
         Public Sub AddNewRow()
             CloseEditor()
             Dim added As Object = Nothing
@@ -673,7 +672,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Next
             If h < 0 Then Return
             SetFocus(h, _focusedColumn, False, _focusedRow)
-            RaiseEvent InitNewRow(Me, New InitNewRowEventArgs(h))
         End Sub
 
         Public Sub DeleteRow(rowHandle As Integer)
