@@ -70,6 +70,17 @@ Public Class FrmCariKartTests
         Return Acik
     End Function
 
+    ''' <summary>Answers a picker by double-clicking the row whose field holds the value.</summary>
+    Private Shared Function Secen(alan As String, deger As String) As Action(Of Form)
+        Return Sub(f As Form)
+                   Dim Izgara = f.Controls.OfType(Of DevExpress.XtraGrid.GridControl).FirstOrDefault
+                   If Izgara Is Nothing Then f.DialogResult = DialogResult.Cancel : Return
+                   Dim V = CType(Izgara.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+                   V.FocusedRowHandle = Enumerable.Range(0, V.DataRowCount).FirstOrDefault(Function(i) CStr(V.GetRowCellValue(i, alan)).Trim = deger)
+                   CiftTikla(Izgara)
+               End Sub
+    End Function
+
     ''' <summary>A dialog answer that closes the dialog; the window titles are in the Diyalog's texts.</summary>
     Private Shared ReadOnly Kapatan As Action(Of Form) = Sub(f As Form) f.DialogResult = DialogResult.Cancel
 
@@ -490,17 +501,6 @@ Public Class FrmCariKartTests
         Assert.Equal("CK-NIT1", Kart.txtsatkod.Text)
         Kart.Close()
     End Sub
-
-    ''' <summary>Answers a picker by double-clicking the row whose field holds the value.</summary>
-    Private Shared Function Secen(alan As String, deger As String) As Action(Of Form)
-        Return Sub(f As Form)
-                   Dim Izgara = f.Controls.OfType(Of DevExpress.XtraGrid.GridControl).FirstOrDefault
-                   If Izgara Is Nothing Then f.DialogResult = DialogResult.Cancel : Return
-                   Dim V = CType(Izgara.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
-                   V.FocusedRowHandle = Enumerable.Range(0, V.DataRowCount).FirstOrDefault(Function(i) CStr(V.GetRowCellValue(i, alan)).Trim = deger)
-                   CiftTikla(Izgara)
-               End Sub
-    End Function
 
     <Fact>
     Public Sub Seciciler_SecimiAlaninaYazar()
