@@ -168,7 +168,8 @@ Public Class FrmCariKartTests
                 Assert.Equal({"Yetkili Alanı Boş Olamaz ..."}, D.Metinler)
             End Using
             Application.DoEvents()
-            Assert.True(Kart.txtsatyetkili.ContainsFocus)
+            ' The form's active control, not the keyboard focus: under Xvfb without a window manager the form may not be active.
+            Assert.True(Kart.txtsatyetkili.Contains(Kart.ActiveControl))
             Assert.Equal(0, Say("CARKART", "CARKOD=@p0", "CK-ZOR1"))
             Kart.Dispose()
         Finally
