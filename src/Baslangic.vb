@@ -18,7 +18,7 @@ Public Module Baslangic
     End Sub
 
     ''' <summary>
-    ''' Logs the user of App.config in, as the start does; the tests log in through it too.
+    ''' Logs the user of App.config in through Islemler.Giris.
     ''' </summary>
     Public Sub OturumAc()
         Dim Baglanti = ConfigurationManager.ConnectionStrings("Sirket").ConnectionString

@@ -536,18 +536,14 @@ Partial Public Class FrmCariKart
                 'Adreslerin eklendiği yer
                 GridViewAdresler.FocusedRowHandle = -1
                 ' Column filters are cleared so DataRowCount counts every address row, not just
-                ' the visible ones. ADRITEMNO is the row's heading number (BASITEMNO), which
-                ' the load matches on; the grid rows follow the heading list's order.
+                ' the visible ones. ADRITEMNO is renumbered 1 to n in grid order on every save.
                 GridViewAdresler.ClearColumnsFilter()
-                Dim basliklar = CType(txtcaryazisma.Properties.DataSource, System.Data.DataTable)
                 For i = 0 To GridViewAdresler.DataRowCount - 1
                     Komut.Parameters.Clear()
-                    Dim baslikSatiri = GridViewAdresler.GetDataSourceRowIndex(i)
-                    Komut.Parameters.AddWithValue("@itemNo", If(baslikSatiri < basliklar.Rows.Count, basliklar.Rows(baslikSatiri)("BASITEMNO"), i + 1))
                     Komut.CommandText = "INSERT INTO " & SirketName & "..ADRESLER(ADRMODUL,ADRKONU,ADRTIP,ADRKOD1,ADRITEMNO,ADRYETKILI,ADRADRES1,ADRADRES2,ADRADRES3,
                                                                ADRPOSTAKOD,ADRULKE,ADRIL,ADRILCE,ADRTEL1,ADRTEL2,ADRTEL3,ADRFAX1,ADRFAX2,ADRFAX3,
                                                                ADREMAIL1,ADREMAIL2,ADREMAIL3,ADRURL1,ADRURL2,ADRURL3)
-                    VALUES(" & modul & ",1,1,@kod,@itemNo,
+                    VALUES(" & modul & ",1,1,@kod,'" & i + 1 & "',
                     @yetkili,@adres1,@adres2,@adres3,
                     @postaKodu,@ulke,@il,
                     @ilce,@tel1,@tel2,

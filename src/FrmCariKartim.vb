@@ -375,7 +375,7 @@ Partial Public Class FrmCariKart
             If Not Yetki.Cari(Obredex.Yetki.Cari.Kaydet, True) Then Exit Sub
             If txtdurum.Text = "Eski Cari Kartı" Or txtdurum.Text = "Eski Potansiyel Müşteri Adayı" Or txtdurum.Text = "Eski Potansiyel Tedarikçi Adayı" Then
                 ' Looks up the record by its code, trimmed.
-                Dim x As New ObredexForms.FrmKayitBilgi(modul, 0, txtsatkod.Text.Trim)
+                Dim x As New FrmKayitBilgi(modul, 0, txtsatkod.Text.Trim)
                 x.ShowDialog()
             End If
         Catch ex As Exception

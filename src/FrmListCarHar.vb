@@ -152,35 +152,47 @@ where 1=1" & k & RefNoKisit
 
     Private Sub btnEntegreFisDuzenle_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnEntegreFisDuzenle.ItemClick
         Try
+            btnEntegreFisDuzenle.Enabled = False
             If GridViewCarFisKalemListesi.FocusedRowHandle >= 0 Then
                 Dim SrcFis As Integer = GridViewCarFisKalemListesi.GetFocusedRowCellValue("CARHARKAYNAK").ToString
                 Dim RefNo As Integer = GridViewCarFisKalemListesi.GetFocusedRowCellValue("CARHARREFNO").ToString.Trim
-                ' Each integrated document opens only if its module is licensed; an account voucher has none.
-                If SrcFis = Obredex.Enums.Moduller.Faturalar Then
+                If SrcFis = Obredex.Enums.Moduller.Cari Then
+                    btnEntegreFisDuzenle.Enabled = False
+                ElseIf SrcFis = Obredex.Enums.Moduller.Faturalar Then
                     If ObredexCommon.Islemler.Config(0).MdlFatura = True Then
-                        Dim f As New ObredexFaturaForms.FrmFatura
-                        f.Eski_Entegre(RefNo, Obredex.Enums.Moduller.Cari)
-                        f.Show()
+                        btnEntegreFisDuzenle.Enabled = True
+                    Else
+                        btnEntegreFisDuzenle.Enabled = False
                     End If
+
                 ElseIf SrcFis = Obredex.Enums.Moduller.Irsaliyeler Then
                     If ObredexCommon.Islemler.Config(0).MdlIrsaliye = True Then
-                        Dim f As New ObredexIrsaliyeForms.FrmIrsaliye
-                        f.Eski_Entegre(RefNo, Obredex.Enums.Moduller.Cari)
-                        f.Show()
+                        btnEntegreFisDuzenle.Enabled = True
+                    Else
+                        btnEntegreFisDuzenle.Enabled = False
                     End If
                 ElseIf SrcFis = Obredex.Enums.Moduller.FinansKasa Then
                     If ObredexCommon.Islemler.Config(0).MdlFinansKasa = True Then
-                        Dim f As New ObredexKasaForms.FrmKasaFis
-                        f.Eski_Entegre(RefNo, Obredex.Enums.Moduller.Cari)
-                        f.Show()
+                        btnEntegreFisDuzenle.Enabled = True
+                    Else
+                        btnEntegreFisDuzenle.Enabled = False
                     End If
                 ElseIf SrcFis = Obredex.Enums.Moduller.FinansBanka Then
                     If ObredexCommon.Islemler.Config(0).MdlFinansBanka = True Then
-                        Dim f As New ObredexBankaForms.FrmBankaFis
-                        f.Eski_Entegre(RefNo, Obredex.Enums.Moduller.Cari)
-                        f.Show()
+                        btnEntegreFisDuzenle.Enabled = True
+                    Else
+                        btnEntegreFisDuzenle.Enabled = False
                     End If
+                ElseIf SrcFis = Obredex.Enums.Moduller.FinansCekSenet Then
+                    If ObredexCommon.Islemler.Config(0).MdlFinansCekSenet = True Then
+                        btnEntegreFisDuzenle.Enabled = True
+                    Else
+                        btnEntegreFisDuzenle.Enabled = False
+                    End If
+
                 End If
+
+
             End If
 
         Catch ex As Exception

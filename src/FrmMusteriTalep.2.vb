@@ -290,7 +290,8 @@ Partial Public Class FrmMusteriTalep
                 Exit Sub
             End If
             Dim frm As New FrmMusteriTalepIptalNeden
-            If frm.ShowDialog <> Windows.Forms.DialogResult.OK OrElse frm.txtneden.Text.Trim = "" Then Exit Sub
+            frm.ShowDialog()
+            If frm.txtneden.Text.Trim = "" Then Exit Sub
             If Baglanti.State = ConnectionState.Open Then Baglanti.Close()
             Baglanti.Open()
             Dim cmd As New SqlCommand("UPDATE TMUSTERITALEP SET TALDURUM=@DURUM,TALIPTALNEDEN=@NEDEN,TALGUNCELLEYEN=@KULKOD,TALGUNCELLEMETAR=@ZAMAN WHERE TALREFNO=@REFNO", Baglanti)
@@ -447,8 +448,6 @@ Partial Public Class FrmMusteriTalep
     End Sub
 
 #Region "Doküman"
-    Dim Kopyalanan As String = ""
-
     ''' <summary>
     ''' Each saved request keeps its documents in a folder named after its record number, under
     ''' "Talep" next to the layout folder.
@@ -520,21 +519,6 @@ Partial Public Class FrmMusteriTalep
             If yol = "" Then Exit Sub
             If Msg.Sor(Msg.AskDelete, True) <> Windows.Forms.DialogResult.OK Then Exit Sub
             If IO.Directory.Exists(yol) Then IO.Directory.Delete(yol, True) Else IO.File.Delete(yol)
-            Listele()
-        Catch ex As Exception
-            Msg.Hata(ex)
-        End Try
-    End Sub
-
-    Private Sub btncopy_Click(sender As Object, e As EventArgs) Handles btncopy.Click
-        Kopyalanan = SeciliYol()
-    End Sub
-
-    Private Sub btnpaste_Click(sender As Object, e As EventArgs) Handles btnpaste.Click
-        Try
-            If Kopyalanan = "" Then Exit Sub
-            Dim hedef As String = BosAd(IO.Path.GetFileNameWithoutExtension(Kopyalanan), IO.Path.GetExtension(Kopyalanan))
-            If IO.Directory.Exists(Kopyalanan) Then My.Computer.FileSystem.CopyDirectory(Kopyalanan, hedef) Else IO.File.Copy(Kopyalanan, hedef)
             Listele()
         Catch ex As Exception
             Msg.Hata(ex)

@@ -1057,15 +1057,19 @@ Partial Class FrmMusteriTalep
         '
         'btncopy
         '
+        Me.btncopy.Enabled = False
         Me.btncopy.Name = "btncopy"
         Me.btncopy.Size = New System.Drawing.Size(145, 22)
         Me.btncopy.Text = "Kopyala"
+        Me.btncopy.Visible = False
         '
         'btnpaste
         '
+        Me.btnpaste.Enabled = False
         Me.btnpaste.Name = "btnpaste"
         Me.btnpaste.Size = New System.Drawing.Size(145, 22)
         Me.btnpaste.Text = "Yapıştır"
+        Me.btnpaste.Visible = False
         '
         'YeniToolStripMenuItem
         '

@@ -5,8 +5,8 @@ Public Class FrmMusteriTalepIptalNeden
 
     Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click
         Try
-            ' OK closes the modal window; the caller reads the reason from txtneden.
-            Me.DialogResult = DialogResult.OK
+            ' Close sets no result, so a modal caller sees DialogResult.Cancel here.
+            Me.Close()
         Catch ex As Exception
 
         End Try

@@ -126,8 +126,7 @@ Public Class FrmMusteriTeknikNot
                                   "INSERT INTO CARDETAY(CARDETKOD, CARDETSIRANO, CARDETBOLUM, CARDETNOT,CAREKLEYEN,CARGUNCELLEYEN," & vbNewLine & _
                                   "CAREKLEMETAR,CARGUNCELLEMETAR)" & vbNewLine & _
                                   "VALUES(@CARKOD,@SIRA,@BOLUM,@NOTMETNI," & vbNewLine & _
-                                  "@KULKOD,@KULKOD,@EKLEMETAR,@GUNCELLEMETAR)" & vbNewLine & _
-                                  "SELECT @SIRA"
+                                  "@KULKOD,@KULKOD,@EKLEMETAR,@GUNCELLEMETAR)"
                 cmd.Parameters.AddWithValue("@BOLUM", txtbolum.SelectedItem.ToString.Trim)
                 cmd.Parameters.AddWithValue("@NOTMETNI", txtnot.Text.Trim)
                 ' Appending "" turns a Nothing user code into an empty string.
@@ -135,8 +134,7 @@ Public Class FrmMusteriTeknikNot
                 ' Timestamps are sent as text in the yyyyMMdd HH:mm:ss form.
                 cmd.Parameters.AddWithValue("@EKLEMETAR", Now.ToString("yyyyMMdd HH:mm:ss"))
                 cmd.Parameters.AddWithValue("@GUNCELLEMETAR", Now.ToString("yyyyMMdd HH:mm:ss"))
-                ' The new sequence stays in the editor, so saving again updates this note.
-                txtsirano.Text = cmd.ExecuteScalar
+                cmd.ExecuteNonQuery()
             Else
                 cmd.CommandText = "UPDATE CARDETAY" & vbNewLine & _
                                   "SET CARDETBOLUM=@BOLUM,CARDETNOT=@NOTMETNI," & vbNewLine & _

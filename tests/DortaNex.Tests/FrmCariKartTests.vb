@@ -109,27 +109,6 @@ Public Class FrmCariKartTests
     End Sub
 
     <Fact>
-    Public Sub Adresler_BaslikNumarasiylaYazilipOkunur()
-        ' A heading numbered after a gap: its address is stored under its own number and comes back under it.
-        Sunucu.Deger("INSERT INTO BASLIKTAN (BASMODUL, BASKONU, BASITEMNO, BASKOD) VALUES (2, 41, 7, 'Depo')")
-        Try
-            Dim Kart = YeniKart()
-            Kart.txtsatkod.Text = "CK-ADR1"
-            Kart.txtsatunvan.Text = "Adresli"
-            Kart.GridViewAdresler.SetRowCellValue(3, "Adres 1", "Depo Yolu 7")
-            Using New Diyalog(DialogResult.Yes, DialogResult.OK)
-                Kart.btnKaydet.PerformClick()
-            End Using
-            Assert.Equal("Depo Yolu 7", Sunucu.Deger("SELECT ADRADRES1 FROM ADRESLER WHERE ADRKOD1=@p0 AND ADRITEMNO=7", "CK-ADR1"))
-            Assert.Equal("Depo", Kart.GridViewAdresler.GetRowCellValue(3, "BASLIK"))
-            Assert.Equal("Depo Yolu 7", Kart.GridViewAdresler.GetRowCellValue(3, "Adres 1"))
-            Kart.Close()
-        Finally
-            Sunucu.Deger("DELETE FROM BASLIKTAN WHERE BASMODUL=2 AND BASKONU=41 AND BASITEMNO=7")
-        End Try
-    End Sub
-
-    <Fact>
     Public Sub KodButonu_SonrakiBosKoduDesendenGetirir()
         KartKaydet("CKN0007", "Desen 7").Close()
         Dim Kart = YeniKart()
@@ -583,7 +562,13 @@ Public Class FrmCariKartTests
         Assert.False(Kart.btnYazdir.Enabled)
         Kart.Eski_carkart("CK-EXP1")
         Kart.XtraTabControl1.SelectedTabPage = Kart.tabDetay
-        Using D As New Diyalog(Kapatan, Kapatan, Kapatan, Kapatan, Kapatan, Kapatan, Kapatan, Kapatan, Kapatan)
+        Dim Ekleyen = ""
+        Dim Bilgi As Action(Of Form) = Sub(f As Form)
+                                           Application.DoEvents()
+                                           Ekleyen = CType(CType(f, FrmKayitBilgi).HtmlContentControl1.DataContext, List(Of FrmKayitBilgi.KayitBilgisi)).Single.Ekleyen
+                                           f.DialogResult = DialogResult.Cancel
+                                       End Sub
+        Using D As New Diyalog(Kapatan, Kapatan, Kapatan, Kapatan, Kapatan, Kapatan, Kapatan, Kapatan, Bilgi)
             Kart.btnAdresDisaVer.PerformClick()
             Kart.btnHareketDisaVer.PerformClick()
             Kart.btnTeknikNotDisaVer.PerformClick()
@@ -596,6 +581,7 @@ Public Class FrmCariKartTests
             Assert.Equal({"Dışa Aktar - Cari Adres Bilgileri", "Dışa Aktar - Hesap Dökümü Listesi", "Dışa Aktar - Teknik Not Listesi",
                           "Hareket Listesi", "Müşteri Teknik Notları", "Müşteri Teknik Notları", "Müşteri Teknik Notları", "Yazdır", "Kayıt Bilgisi"}, D.Metinler)
         End Using
+        Assert.Equal("1", Ekleyen)
         Kart.Close()
     End Sub
 

@@ -103,13 +103,13 @@ Public Class FrmListCarHarTests
     End Sub
 
     <Fact>
-    Public Sub EntegreFis_LisansYokkenBelgeAcmaz()
+    Public Sub EntegreFis_LisansYokkenKapanir()
         Using Frm = Liste(False)
             Odakla(Frm.GridViewCarFisKalemListesi, "CARHARREFNO", RefFat)
             Dim Onceki = Application.OpenForms.Count
             Frm.btnEntegreFisDuzenle.PerformClick()
             Assert.Equal(Onceki, Application.OpenForms.Count)
-            Assert.True(Frm.btnEntegreFisDuzenle.Enabled)
+            Assert.False(Frm.btnEntegreFisDuzenle.Enabled)
         End Using
     End Sub
 

@@ -282,20 +282,11 @@ Public Class FrmMusteriTalepTests
             End Using
             Assert.True(File.Exists(Path.Combine(Kok, "Teklif.txt")))
 
-            Odakla(Frm.GridView1, "name", "Teklif.txt")
-            Frm.btncopy.PerformClick()
             Odakla(Frm.GridView1, "name", "Yeni Klasör")
             CiftTikla(Frm.GridControl1)
             Assert.Equal(Path.Combine(Kok, "Yeni Klasör"), Frm.txtyol.Text)
-            Frm.btnpaste.PerformClick()
-            Assert.Equal({"Teklif.txt"}, Adlar())
-
             Frm.btnanaekran.PerformClick()
             Assert.Equal(Kok, Frm.txtyol.Text)
-            Odakla(Frm.GridView1, "name", "Yeni Klasör")
-            Frm.btncopy.PerformClick()
-            Frm.btnpaste.PerformClick()
-            Assert.True(File.Exists(Path.Combine(Kok, "Yeni Klasör (2)", "Teklif.txt")))
             Odakla(Frm.GridView1, "name", "Yeni Belge.xlsx")
             Using New Diyalog(DialogResult.Yes)
                 Frm.btndelete.PerformClick()

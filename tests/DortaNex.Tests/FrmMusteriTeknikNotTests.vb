@@ -46,16 +46,6 @@ Public Class FrmMusteriTeknikNotTests
     End Sub
 
     <Fact>
-    Public Sub Kaydet_IkinciKezKaydedinceAyniNotuGunceller()
-        Using Kart As New FrmCariKart(Moduller.Cari, FrmCariKart.PotType.Musteri), Frm = NotAc(Kart, "TN2")
-            Kaydet(Frm, "Üretim", "ilk hali")
-            Kaydet(Frm, "Üretim", "son hali")
-            Assert.Equal(1, Notlar("TN2"))
-            Assert.Equal("son hali", Sunucu.Deger("SELECT CARDETNOT FROM CARDETAY WHERE CARDETKOD='TN2'"))
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub Kaydet_BolumVeNotZorunlu()
         Using Kart As New FrmCariKart(Moduller.Cari, FrmCariKart.PotType.Musteri), Frm = NotAc(Kart, "TN3")
             Dim Once = Notlar("TN3")
@@ -110,6 +100,8 @@ Public Class FrmMusteriTeknikNotTests
         Using Kart As New FrmCariKart(Moduller.Cari, FrmCariKart.PotType.Musteri), Frm = NotAc(Kart, "TN2")
             Kaydet(Frm, "Planlama", "silinecek")
             Dim Once = Notlar("TN2")
+            Odakla(Frm.GridView1, "CARDETNOT", "silinecek")
+            CiftTikla(Frm.GridControl1)
             Assert.True(Frm.btnsil.Enabled And Frm.btnsil.Visibility = DevExpress.XtraBars.BarItemVisibility.Always)
             Using New Diyalog(DialogResult.Yes)
                 Frm.btnsil.PerformClick()
