@@ -8,14 +8,12 @@ Namespace DevExpress.XtraBars
     Public Enum BarItemVisibility
         Always = 0
         Never = 1
-        OnlyInCustomizing = 2
         OnlyInRuntime = 3
     End Enum
 
     Public Enum BarItemPaintStyle
         [Standard] = 0
         Caption = 1
-        CaptionInMenu = 2
         CaptionGlyph = 3
     End Enum
 
@@ -26,7 +24,6 @@ Namespace DevExpress.XtraBars
         Glyph = 2
         PaintStyle = 4
         Width = 8
-        KeyTip = 16
     End Enum
 
     Public Enum BarDockStyle
@@ -692,7 +689,6 @@ Namespace DevExpress.XtraBars.Docking2010
 
     Public Enum ButtonStyle
         PushButton = 0
-        CheckButton = 1
     End Enum
 
     Public Class BaseButtonEventArgs

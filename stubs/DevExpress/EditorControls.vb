@@ -17,12 +17,9 @@ Namespace DevExpress.XtraEditors.Controls
         OK = 10
         Plus = 11
         Minus = 12
-        Redo = 13
-        Undo = 14
         Delete = 15
         Search = 16
         Clear = 17
-        Separator = 18
         DropDown = 19
     End Enum
 
@@ -32,8 +29,6 @@ Namespace DevExpress.XtraEditors.Controls
         Simple = 2
         Flat = 3
         HotFlat = 4
-        UltraFlat = 5
-        Style3D = 6
         Office2003 = 7
     End Enum
 
@@ -45,19 +40,13 @@ Namespace DevExpress.XtraEditors.Controls
 
     Public Enum StyleIndeterminate
         Unchecked = 0
-        Grayed = 1
         Inactive = 2
     End Enum
 
     Public Enum CheckBoxStyle
         [Default] = 0
-        CheckBox = 1
-        Radio = 2
-        SvgCheckBox1 = 3
         SvgCheckBox2 = 4
         SvgToggle1 = 5
-        SvgRadio1 = 6
-        SvgRadio2 = 7
         Custom = 8
     End Enum
 

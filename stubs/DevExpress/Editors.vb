@@ -8,18 +8,8 @@ Namespace DevExpress.XtraEditors
 
     Public Enum ImageAlignToText
         None = 0
-        LeftTop = 1
-        LeftCenter = 2
-        LeftBottom = 3
-        RightTop = 4
         RightCenter = 5
-        RightBottom = 6
-        TopLeft = 7
         TopCenter = 8
-        TopRight = 9
-        BottomLeft = 10
-        BottomCenter = 11
-        BottomRight = 12
         MiddleCenter = 13
     End Enum
 

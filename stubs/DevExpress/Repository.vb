@@ -7,9 +7,7 @@ Namespace DevExpress.XtraEditors.Repository
 
     Public Enum CalendarView
         [Default] = 0
-        Classic = 1
         Vista = 2
-        TouchUI = 3
     End Enum
 
     ''' <summary>An editor's settings. CreateEditor makes an editor control that uses this item.</summary>
@@ -456,7 +454,6 @@ Namespace DevExpress.XtraEditors.Mask
     Public Enum MaskType
         None = 0
         DateTime = 1
-        DateTimeAdvancingCaret = 2
         Numeric = 3
         RegEx = 4
         Regular = 5

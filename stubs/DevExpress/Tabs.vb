@@ -6,7 +6,6 @@ Namespace DevExpress.XtraTab
 
     Public Enum TabButtons
         None = 0
-        Prev = 1
         [Next] = 2
         Close = 4
         [Default] = 8

@@ -41,7 +41,6 @@ Namespace DevExpress.Utils
         [Default] = 0
         Light = 1
         Title = 2
-        Inherited = 3
         Card = 4
     End Enum
 
@@ -303,8 +302,6 @@ Namespace DevExpress.LookAndFeel
 
     Public Enum LookAndFeelStyle
         Flat = 0
-        UltraFlat = 1
-        Style3D = 2
         Office2003 = 3
         Skin = 4
     End Enum

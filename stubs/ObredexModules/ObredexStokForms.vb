@@ -18,15 +18,13 @@ Namespace ObredexStokForms
         End Sub
 
         Protected Overrides Function Sonuc(satir As DataRow) As StokSonuc
-            Return New StokSonuc With {.StkKod = satir("STKKOD").ToString.Trim, .StkCins = satir("STKCINS").ToString.Trim, .StkBrm = satir("STKBRM").ToString.Trim}
+            Return New StokSonuc With {.StkKod = satir("STKKOD").ToString.Trim}
         End Function
 
     End Class
 
     Public Class StokSonuc
         Public Property StkKod As String
-        Public Property StkCins As String
-        Public Property StkBrm As String
     End Class
 
     Public Class FrmStkKart

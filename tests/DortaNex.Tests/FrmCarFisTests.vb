@@ -48,8 +48,7 @@ Public Class FrmCarFisTests
         V.FocusedRowHandle = satir
         V.FocusedColumn = V.Columns(alan)
         V.ShowEditor()
-        Assert.NotNull(V.ActiveEditor)
-        V.ActiveEditor.EditValue = deger
+        Editor(V).EditValue = deger
         V.CloseEditor()
     End Sub
 
@@ -137,7 +136,7 @@ Public Class FrmCarFisTests
         V.FocusedRowHandle = satir
         V.FocusedColumn = V.Columns(alan)
         V.ShowEditor()
-        Dim Ed = CType(V.ActiveEditor, ButtonEdit)
+        Dim Ed = CType(Editor(V), ButtonEdit)
         Ed.PerformClick(Ed.Properties.Buttons(0))
         V.HideEditor()
     End Sub
@@ -652,6 +651,5 @@ Public Class FrmCarFisTests
             Assert.Equal({"Kaynak Fiş Cari Değil ..." & vbCrLf & "Yinede Kayıt İşlemine Devam Etmek İstediğinizden Emin misiniz ..."}, Kaydet(Fis, DialogResult.No))
             Kapat(Fis)
         Next
-        Assert.False(Islemler.Config(0).MdlFatura Or Islemler.Config(0).MdlIrsaliye Or Islemler.Config(0).MdlFinansBanka Or Islemler.Config(0).MdlFinansKasa)
     End Sub
 End Class

@@ -30,6 +30,11 @@ Friend Module CariOrnek
         GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Yuzey, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>The cell editor that the view has laid over its grid.</summary>
+    Function Editor(view As DevExpress.XtraGrid.Views.Grid.GridView) As DevExpress.XtraEditors.BaseEdit
+        Return view.GridControl.Controls.OfType(Of DataGridView).First.Controls.OfType(Of DevExpress.XtraEditors.BaseEdit).First
+    End Function
+
     Sub Tus(kontrol As Control, tus As Keys)
         GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(kontrol, {New KeyEventArgs(tus)})
     End Sub

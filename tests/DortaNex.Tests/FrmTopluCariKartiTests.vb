@@ -32,7 +32,7 @@ Public Class FrmTopluCariKartiTests
         V.FocusedRowHandle = satir
         V.FocusedColumn = V.Columns(alan)
         V.ShowEditor()
-        V.ActiveEditor.EditValue = deger
+        Editor(V).EditValue = deger
         V.CloseEditor()
     End Sub
 
@@ -46,7 +46,7 @@ Public Class FrmTopluCariKartiTests
         V.FocusedRowHandle = satir
         V.FocusedColumn = V.Columns(alan)
         V.ShowEditor()
-        Dim Ed = CType(V.ActiveEditor, ButtonEdit)
+        Dim Ed = CType(Editor(V), ButtonEdit)
         Ed.PerformClick(Ed.Properties.Buttons(0))
     End Sub
 

@@ -60,8 +60,6 @@ Namespace ObredexCommon.Obredex.Enums
     ''' <summary>Which records a restriction (Kisit) is applied to.</summary>
     Public Class ModKisit
         Public Enum kisitturu
-            ''' <summary>Account cards (CARKART columns).</summary>
-            Kartlar = 1
             ''' <summary>Account vouchers (CARFISCARKOD).</summary>
             Fisler = 2
             ''' <summary>Account movements (CARHARCARKOD).</summary>

@@ -15,14 +15,13 @@ Namespace ObredexForms
         End Sub
 
         Protected Overrides Function Sonuc(satir As DataRow) As DovizKodSonuc
-            Return New DovizKodSonuc With {.DovKod = satir("DOVKOD").ToString.Trim, .DovAdi = satir("DOVADI").ToString.Trim}
+            Return New DovizKodSonuc With {.DovKod = satir("DOVKOD").ToString.Trim}
         End Function
 
     End Class
 
     Public Class DovizKodSonuc
         Public Property DovKod As String
-        Public Property DovAdi As String
     End Class
 
 End Namespace

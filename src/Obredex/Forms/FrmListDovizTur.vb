@@ -15,14 +15,13 @@ Namespace ObredexForms
         End Sub
 
         Protected Overrides Function Sonuc(satir As DataRow) As DovizTurSonuc
-            Return New DovizTurSonuc With {.DovTurKod = satir("DOVTURKOD").ToString.Trim, .DovTurAdi = satir("DOVTURADI").ToString.Trim}
+            Return New DovizTurSonuc With {.DovTurKod = satir("DOVTURKOD").ToString.Trim}
         End Function
 
     End Class
 
     Public Class DovizTurSonuc
         Public Property DovTurKod As String
-        Public Property DovTurAdi As String
     End Class
 
 End Namespace

@@ -15,14 +15,13 @@ Namespace ObredexForms
         End Sub
 
         Protected Overrides Function Sonuc(satir As DataRow) As IsyeriSonuc
-            Return New IsyeriSonuc With {.ISYKOD = satir("ISYKOD").ToString.Trim, .ISYADI = satir("ISYADI").ToString.Trim}
+            Return New IsyeriSonuc With {.ISYKOD = satir("ISYKOD").ToString.Trim}
         End Function
 
     End Class
 
     Public Class IsyeriSonuc
         Public Property ISYKOD As String
-        Public Property ISYADI As String
     End Class
 
 End Namespace

@@ -1363,13 +1363,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return column.OptionsColumn.AllowEdit AndAlso column.OptionsColumn.AllowFocus
         End Function
 
-        ''' <summary>The open cell editor, or Nothing.</summary>
-        Public ReadOnly Property ActiveEditor As BaseEdit
-            Get
-                Return _editor
-            End Get
-        End Property
-
         ''' <summary>The value in the open cell editor (Nothing when no editor is open).</summary>
         Public ReadOnly Property EditingValue As Object
             Get
