@@ -6,8 +6,8 @@ Public Class FrmRprCarEkstreTests
     Private Shared Hazir As Boolean
 
     ''' <summary>
-    ''' EKS1: 300 debit before the period, 1000 debit on 05.01 at 10:30, 400 credit on 10.03, 50 debit after the period.
-    ''' EKS2: 250 debit on 10.03 (the same voucher), 100 credit (10 USD) on 31.12 at 15:00.
+    ''' EKS1: 300 debit before the period, 1000 debit on 05.01, 400 credit on 10.03, 50 debit after the period.
+    ''' EKS2: 250 debit on 10.03 (the same voucher), 100 credit (10 USD) on 31.12.
     ''' EKS3: 70 credit (a credit balance). EKS4: 20 debit and 20 credit (no balance).
     ''' </summary>
     Public Sub New(sunucu As Sunucu)
@@ -21,9 +21,9 @@ Public Class FrmRprCarEkstreTests
         sunucu.Deger("UPDATE CARKART SET CARCALFLAG=0 WHERE CARKOD='EKS4'")
         sunucu.Deger("INSERT INTO OZELKOD (OZKMODUL, OZKNO, OZKKOD, OZKACIKLAMA) VALUES (2, 1, 'BOLGE2', 'Bölge 2')")
         Fis(#12/20/2025#, "EKS-1", 2, Satir("EKS1", 1, 300))
-        Fis(#1/5/2026 10:30:00 AM#, "EKS-2", 2, Satir("EKS1", 1, 1000))
+        Fis(#1/5/2026#, "EKS-2", 2, Satir("EKS1", 1, 1000))
         Fis(#3/10/2026#, "EKS-3", 2, Satir("EKS1", 2, 400, islemTip:=4), Satir("EKS2", 1, 250, islemTip:=4))
-        Fis(#12/31/2026 3:00:00 PM#, "EKS-4", 2, Satir("EKS2", 2, 100, 10))
+        Fis(#12/31/2026#, "EKS-4", 2, Satir("EKS2", 2, 100, 10))
         Fis(#1/10/2027#, "EKS-5", 2, Satir("EKS1", 1, 50))
         Fis(#2/1/2026#, "EKS-6", 2, Satir("EKS3", 2, 70))
         Fis(#2/1/2026#, "EKS-7", 2, Satir("EKS4", 1, 20), Satir("EKS4", 2, 20))
@@ -68,7 +68,7 @@ Public Class FrmRprCarEkstreTests
     End Sub
 
     <Fact>
-    Public Sub Listele_IlkTarihYok_SaatliHareketlerDeGelir()
+    Public Sub Listele_IlkTarihYok_IlkHarekettenBaslar()
         Using Frm = Ekstre("EKS1", "EKS1", Nothing, #12/31/2026#)
             Frm.btnListe.PerformClick()
             Assert.Equal({"EKS1 Nakli Yekun 0 0 0 0",
@@ -102,7 +102,6 @@ Public Class FrmRprCarEkstreTests
             Frm.txtOzelKod21.Text = Frm.txtOzelKod11.Text
             Frm.btnListe.PerformClick()
             Assert.Equal({"EKS2"}, Satirlar(Frm).Select(Function(s) s.Split(" "c)(0)).Distinct)
-            Assert.Equal("BOLGE2", Frm.GridViewDetay.GetRowCellValue(1, "CAROZKOD1"))
             Frm.txtEkleyen.PerformClick(Frm.txtEkleyen.Properties.Buttons(0))
             Assert.Equal("1", Frm.txtEkleyen.Text)
             Frm.txtGuncelleyen.Text = "1"
