@@ -120,3 +120,14 @@ INSERT INTO ISLEMTIP (ISLEMNO, ISLEMKOD) VALUES (7, N'Devir');
 
 INSERT INTO DOKUMANTIP (DOKTIPADI, DOKTIPMODUL) VALUES (N'Genel', 2);
 INSERT INTO DOKUMANTIP (DOKTIPADI, DOKTIPMODUL) VALUES (N'Genel', 43);
+
+INSERT INTO VERDAIRE (VERADI, VERIL) VALUES (N'Kadıköy', N'İstanbul'), (N'Çankaya', N'Ankara'), (N'Konak', N'İzmir');
+
+INSERT INTO DOVIZKOD (DOVKOD, DOVADI) VALUES (N'USD', N'Amerikan Doları'), (N'EUR', N'Euro');
+INSERT INTO DOVIZTUR (DOVTURKOD, DOVTURADI) VALUES (N'DA', N'Döviz Alış'), (N'DS', N'Döviz Satış');
+
+-- Countries (1), provinces (2) and districts (3)
+INSERT INTO BOLGEADRES (BOLGETIP, BOLGEADI, BOLGEUSTGRUP) VALUES
+    (1, N'Türkiye', ''), (1, N'Almanya', ''),
+    (2, N'İstanbul', N'Türkiye'), (2, N'Ankara', N'Türkiye'), (2, N'İzmir', N'Türkiye'),
+    (3, N'Kadıköy', N'İstanbul'), (3, N'Çankaya', N'Ankara'), (3, N'Konak', N'İzmir');

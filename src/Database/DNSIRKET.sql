@@ -748,6 +748,53 @@ INSERT INTO BASLIKTAN (BASMODUL, BASKONU, BASITEMNO, BASKOD) VALUES (2, 41, 3, N
 INSERT INTO CARFISTIP (CARFTNO, CARFTKOD, CARFTACIKLAMA, CARFTONAY, CARFTMODUL, CARFTKARFTNO, CARFTMUHGRUP, CARFTMUHFTNO, CARGENFTNO, CARGENFTKARSI, CARGENFTKAYONC, CARGENFTMUH)
 VALUES (1, N'CARİ FİŞ', N'Cari Fiş', 1, 2, 0, '', 0, 0, 0, 0, 0);
 
+-- A second approved type: the accounts on the lines (CARGENFTNO, CARGENFTKAYONC), posting through an
+-- accounting group (CARGENFTMUH) that the voucher asks for on save, to ledger voucher type 1
+INSERT INTO CARFISTIP (CARFTNO, CARFTKOD, CARFTACIKLAMA, CARFTONAY, CARFTMODUL, CARFTKARFTNO, CARFTMUHGRUP, CARFTMUHFTNO, CARGENFTNO, CARGENFTKARSI, CARGENFTKAYONC, CARGENFTMUH)
+VALUES (2, N'TOPLU TAHSİLAT', N'Toplu Tahsilat Fişi', 1, 2, 0, '', 1, 1, 0, 1, 1);
+
+INSERT INTO MUHFISTIP (MUHFTNO, MUHFTKOD, MUHFTACIKLAMA) VALUES (1, N'MAHSUP', N'Mahsup Fişi'), (2, N'TAHSİL', N'Tahsil Fişi');
+
+-- Ledger accounts (leaves only: the voucher refuses an account with sub-accounts)
+INSERT INTO MUHHESAP (MUHKOD, MUHADI1) VALUES
+    (N'100 01', N'Merkez Kasa'), (N'101 01', N'Alınan Çekler'), (N'102 01', N'Bankalar'),
+    (N'120 01', N'Yurt İçi Alıcılar'), (N'121 01', N'Alacak Senetleri'), (N'320 01', N'Satıcılar');
+
+-- Accounting groups: the group (CMGISLEMNO 0) and its ledger account per transaction kind (ISLEMTIP)
+INSERT INTO CARMUHGRUP (CMGGRUPKOD, CMGGRUPADI, CMGISLEMNO, CMGMUHKOD) VALUES
+    (N'YURTICI', N'Yurt İçi Müşteriler', 0, ''), (N'YURTICI', N'Yurt İçi Müşteriler', 1, N'100 01'),
+    (N'YURTICI', N'Yurt İçi Müşteriler', 2, N'101 01'), (N'YURTICI', N'Yurt İçi Müşteriler', 3, N'121 01'),
+    (N'YURTICI', N'Yurt İçi Müşteriler', 4, N'102 01'), (N'YURTICI', N'Yurt İçi Müşteriler', 5, N'102 01'),
+    (N'YURTICI', N'Yurt İçi Müşteriler', 6, N'320 01'), (N'YURTICI', N'Yurt İçi Müşteriler', 7, N'120 01'),
+    (N'YURTDISI', N'Yurt Dışı Müşteriler', 0, ''), (N'YURTDISI', N'Yurt Dışı Müşteriler', 1, N'100 01'),
+    (N'YURTDISI', N'Yurt Dışı Müşteriler', 4, N'102 01');
+
+-- Special codes of the account module (2) in the slots the card, the statement, the bulk cards and
+-- the voucher ask for (1-5; 6 group, 7 sector, 8 region on the card); the prospect module (43) has the same
+INSERT INTO OZELKOD (OZKMODUL, OZKNO, OZKKOD, OZKACIKLAMA) VALUES
+    (2, 1, N'TOPTAN', N'Toptan Satış'), (2, 1, N'PERAKENDE', N'Perakende Satış'),
+    (2, 2, N'A', N'A Sınıfı Müşteri'), (2, 2, N'B', N'B Sınıfı Müşteri'),
+    (2, 3, N'BAYI', N'Bayi'), (2, 3, N'SONKULLANICI', N'Son Kullanıcı'),
+    (2, 4, N'FUAR', N'Fuardan Gelen'), (2, 4, N'REFERANS', N'Referansla Gelen'),
+    (2, 5, N'PESIN', N'Peşin Çalışan'), (2, 5, N'VADELI', N'Vadeli Çalışan'),
+    (2, 6, N'KURUMSAL', N'Kurumsal Müşteriler'), (2, 6, N'BIREYSEL', N'Bireysel Müşteriler'),
+    (2, 7, N'GIDA', N'Gıda'), (2, 7, N'TEKSTIL', N'Tekstil'),
+    (2, 8, N'MARMARA', N'Marmara Bölgesi'), (2, 8, N'EGE', N'Ege Bölgesi');
+INSERT INTO OZELKOD (OZKMODUL, OZKNO, OZKKOD, OZKACIKLAMA) SELECT 43, OZKNO, OZKKOD, OZKACIKLAMA FROM OZELKOD WHERE OZKMODUL = 2;
+
+INSERT INTO CARGRUP (CARGRPKOD, CARGRPACIKLAMA) VALUES (N'MUSTERI', N'Müşteriler'), (N'TEDARIKCI', N'Tedarikçiler'), (N'PERSONEL', N'Personel');
+
+INSERT INTO CARFIYAT (CARFIYNO, CARFIYACIKLAMA) VALUES (1, N'Perakende Fiyat Listesi'), (2, N'Toptan Fiyat Listesi');
+
+INSERT INTO STKFIYATTIP (STKFIYNO, STKFIYACIKLAMA) VALUES (1, N'Alış Fiyatı'), (2, N'Satış Fiyatı'), (3, N'Bayi Fiyatı');
+
+INSERT INTO STKKART (STKKOD, STKCINS, STKBRM) VALUES (N'STK001', N'Vida M6', N'ADET'), (N'STK002', N'Somun M6', N'ADET'), (N'STK003', N'Rulman 6204', N'ADET');
+
+-- Two foreign customers, their Turkish letters kept as that program keeps them (Ý ý Þ þ Ð ð, see dbo.TRK)
+INSERT INTO TBLCASABIT (CARI_KOD, CARI_ISIM, CARI_TEL, CARI_IL, CARI_ILCE, CARI_ADRES, ULKE_KODU, CARI_TIP, GRUP_KODU, VERGI_NUMARASI) VALUES
+    (N'YD001', N'Yýldýz Dýþ Ticaret GmbH', N'+49 221 555 10 20', N'Köln', N'Ehrenfeld', N'Venloer Straße 120', N'DE', N'A', N'IHRACAT', N'DE123456789'),
+    (N'YD002', N'Baþak Trading Ltd', N'+44 20 7946 0000', N'Londra', N'Camden', N'12 High Street', N'GB', N'A', N'IHRACAT', N'GB987654321');
+
 -- dbo.TRK: shows text of the foreign table TBLCASABIT with its Turkish letters, which that
 -- program keeps in the Latin-1 code points of the same bytes (Ý ý Þ þ Ð ð for İ ı Ş ş Ğ ğ).
 GO

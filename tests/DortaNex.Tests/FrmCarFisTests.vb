@@ -228,8 +228,8 @@ Public Class FrmCarFisTests
         Assert.Equal("CF 100", V.GetRowCellValue(0, "CARHARMUHKOD"))
         Assert.Equal({"CFD", "CF-OZ", "CF-MM", "CF 320"}, {"CARHARDOVKOD", "CARHAROZKOD", "CARHARMASMER", "CARHARMUHKOD"}.Select(Function(a) V.GetRowCellValue(1, a).ToString))
         Dim T = Fis.GridViewCariAltToplam
-        Assert.Equal({"TL", "100.00", "30.00"}, {"DOVKOD", "BORC", "ALACAK"}.Select(Function(a) T.GetRowCellValue(0, a).ToString))
-        Assert.Equal({"Döviz", "0.0000", "3.0000"}, {"DOVKOD", "BORC", "ALACAK"}.Select(Function(a) T.GetRowCellValue(1, a).ToString))
+        Assert.Equal({"TL", 100D.ToString("n2"), 30D.ToString("n2")}, {"DOVKOD", "BORC", "ALACAK"}.Select(Function(a) T.GetRowCellValue(0, a).ToString))
+        Assert.Equal({"Döviz", 0D.ToString("0.0000"), 3D.ToString("0.0000")}, {"DOVKOD", "BORC", "ALACAK"}.Select(Function(a) T.GetRowCellValue(1, a).ToString))
         Assert.Equal({Ileti.AskSave, Ileti.Saved}, Kaydet(Fis))
         Dim RefNo = CInt(Fis.txtcarfisrefno.Text)
         Assert.Equal("2027-03-01", CDate(Sunucu.Deger("SELECT CARHARVADETAR FROM CARHAR WHERE CARHARREFNO=@p0 AND CARHARCARKOD='CF-1'", RefNo)).ToString("yyyy-MM-dd"))
@@ -394,6 +394,24 @@ Public Class FrmCarFisTests
         Assert.Equal({Ileti.AskSave, Ileti.Saved}, Kaydet(Fis))
         Assert.Equal("CF 610", Fis.GridViewCariFisKalem.GetRowCellValue(0, "CARHARMUHKOD"))
         Assert.Equal("CF 610|1", Sunucu.Deger("SELECT CARHARMUHKOD+'|'+CAST(CARHARIADEFLAG AS varchar) FROM CARHAR WHERE CARHARREFNO=@p0", CInt(Fis.txtcarfisrefno.Text)))
+        Kapat(Fis)
+    End Sub
+
+    ''' <summary>The start's second type (2): each line keeps its own account; the accounting group asked on save fills the lines' ledger codes.</summary>
+    <Fact>
+    Public Sub Kaydet_SatirCariliMuhasebeliBaslangicTipi_GrupSorulurSatirlarKendiCarisiyle()
+        For Each k In {"CF-Y1", "CF-Y2"}
+            Sunucu.Deger("INSERT INTO CARKART (CARKOD, CARUNVAN, CARCALFLAG, CARMUHKODU, CAREKCHAR1) VALUES (@p0, @p0, 1, '120 01', '320 01')", k)
+        Next
+        Dim Fis = YeniFis(2)
+        Hucre(Fis, 0, "CARHARCARKOD", "CF-Y1")
+        Hucre(Fis, 1, "CARHARCARKOD", "CF-Y2")
+        Satir(Fis, 0, -100D)
+        Satir(Fis, 1, -250D, 4)
+        Assert.Equal({"Cari Muhasebe Grup Listesi", Ileti.AskSave, Ileti.Saved}, Kaydet(Fis, Secen("CMGGRUPKOD", "YURTICI")))
+        For Each s In {"1|CF-Y1|100 01", "2|CF-Y2|102 01"}
+            Assert.Equal(s, Sunucu.Deger("SELECT CAST(CARHARSIRANO AS varchar)+'|'+CARHARCARKOD+'|'+CARHARMUHKOD FROM CARHAR WHERE CARHARREFNO=@p0 AND CARHARSIRANO=@p1", CInt(Fis.txtcarfisrefno.Text), CInt(s.Substring(0, 1))))
+        Next
         Kapat(Fis)
     End Sub
 
