@@ -228,8 +228,8 @@ Public Class FrmCarFisTests
         Assert.Equal("CF 100", V.GetRowCellValue(0, "CARHARMUHKOD"))
         Assert.Equal({"CFD", "CF-OZ", "CF-MM", "CF 320"}, {"CARHARDOVKOD", "CARHAROZKOD", "CARHARMASMER", "CARHARMUHKOD"}.Select(Function(a) V.GetRowCellValue(1, a).ToString))
         Dim T = Fis.GridViewCariAltToplam
-        Assert.Equal({"TL", "100.00", "30.00"}, {"DOVKOD", "BORC", "ALACAK"}.Select(Function(a) T.GetRowCellValue(0, a).ToString))
-        Assert.Equal({"Döviz", "0.0000", "3.0000"}, {"DOVKOD", "BORC", "ALACAK"}.Select(Function(a) T.GetRowCellValue(1, a).ToString))
+        Assert.Equal({"TL", "100,00", "30,00"}, {"DOVKOD", "BORC", "ALACAK"}.Select(Function(a) T.GetRowCellValue(0, a).ToString))
+        Assert.Equal({"Döviz", "0,0000", "3,0000"}, {"DOVKOD", "BORC", "ALACAK"}.Select(Function(a) T.GetRowCellValue(1, a).ToString))
         Assert.Equal({Ileti.AskSave, Ileti.Saved}, Kaydet(Fis))
         Dim RefNo = CInt(Fis.txtcarfisrefno.Text)
         Assert.Equal("2027-03-01", CDate(Sunucu.Deger("SELECT CARHARVADETAR FROM CARHAR WHERE CARHARREFNO=@p0 AND CARHARCARKOD='CF-1'", RefNo)).ToString("yyyy-MM-dd"))
