@@ -205,11 +205,9 @@ Namespace DevExpress.XtraEditors
 
         Protected ReadOnly TextBox As TextBox
         Private _updating As Boolean
-        Private _promptShown As Boolean
-        Private _prompting As Boolean
 
         Public Sub New()
-            TextBox = New TextBox With {.BorderStyle = BorderStyle.FixedSingle}
+            TextBox = New PromptTextBox(Me) With {.BorderStyle = BorderStyle.FixedSingle}
             Controls.Add(TextBox)
             HookInner(TextBox)
             AddHandler TextBox.TextChanged, AddressOf InnerTextChanged
@@ -245,7 +243,7 @@ Namespace DevExpress.XtraEditors
             TextBox.TextAlign = p.Appearance.GetTextAlignment()
             TextBox.Font = If(p.Appearance.Options.UseFont AndAlso p.Appearance.Font IsNot Nothing, p.Appearance.Font, Font)
             ApplyColors()
-            ShowNullPrompt()
+            TextBox.Invalidate()
         End Sub
 
         Private Sub ApplyColors()
@@ -253,7 +251,7 @@ Namespace DevExpress.XtraEditors
             Dim back = If(p.Appearance.Options.UseBackColor AndAlso Not p.Appearance.BackColor.IsEmpty, p.Appearance.BackColor, If(Enabled, SystemColors.Window, SystemColors.Control))
             If back.A < 255 Then back = If(Parent IsNot Nothing, Parent.BackColor, SystemColors.Control)
             TextBox.BackColor = back
-            If Not _promptShown Then TextBox.ForeColor = If(p.Appearance.Options.UseForeColor AndAlso Not p.Appearance.ForeColor.IsEmpty, p.Appearance.ForeColor, SystemColors.WindowText)
+            TextBox.ForeColor = If(p.Appearance.Options.UseForeColor AndAlso Not p.Appearance.ForeColor.IsEmpty, p.Appearance.ForeColor, SystemColors.WindowText)
         End Sub
 
         ''' <summary>True when the text can not be typed (look-ups, DisableTextEditor).</summary>
@@ -264,7 +262,6 @@ Namespace DevExpress.XtraEditors
         Public Overrides Property Text As String
             Get
                 If TextBox Is Nothing Then Return MyBase.Text
-                If _promptShown Then Return ""
                 Return TextBox.Text
             End Get
             Set(value As String)
@@ -272,9 +269,7 @@ Namespace DevExpress.XtraEditors
                     MyBase.Text = value
                     Return
                 End If
-                HideNullPrompt()
                 TextBox.Text = If(value, "")
-                ShowNullPrompt()
             End Set
         End Property
 
@@ -282,9 +277,7 @@ Namespace DevExpress.XtraEditors
         Protected Sub SetDisplayText(value As String)
             _updating = True
             Try
-                HideNullPrompt()
                 TextBox.Text = If(value, "")
-                ShowNullPrompt()
             Finally
                 _updating = False
             End Try
@@ -317,7 +310,6 @@ Namespace DevExpress.XtraEditors
         End Function
 
         Private Sub InnerTextChanged(sender As Object, e As EventArgs)
-            If _prompting Then Return
             If Not _updating Then SetEditValue(ParseText(TextBox.Text), False)
             OnTextChanged(e)
         End Sub
@@ -334,20 +326,23 @@ Namespace DevExpress.XtraEditors
             End If
         End Sub
 
-        ''' <summary>Types a character through a simple mask ("00/00/0000"): 0 and 9 take digits, L and ? letters, the rest are literals put in as the caret passes them.</summary>
+        ''' <summary>Types a character through a simple mask ("00/00/0000") over the text at the caret, as a MaskedTextBox does: 0 and 9 take
+        ''' digits, L and ? letters, the rest are literals (/ and : the culture's separators) put in as the caret passes them; a selection
+        ''' reaching the end is cleared first.</summary>
         Private Sub TypeSimpleMask(c As Char)
             Dim m = Properties.Mask.EditMask
             Dim dtf = Globalization.CultureInfo.CurrentCulture.DateTimeFormat
             Dim pos = TextBox.SelectionStart
-            Dim insert = ""
+            Dim t = TextBox.Text
+            If pos + TextBox.SelectionLength >= t.Length Then t = t.Substring(0, pos)
             Do While pos < m.Length AndAlso "09#L?Aa&C".IndexOf(m(pos)) < 0
-                Dim literal = If(m(pos) = "/"c, dtf.DateSeparator, If(m(pos) = ":"c, dtf.TimeSeparator, m(pos).ToString))
-                If literal.Contains(c) OrElse Char.IsPunctuation(c) Then
-                    TextBox.SelectedText = insert & literal
+                Dim literal = If(m(pos) = "/"c, dtf.DateSeparator(0), If(m(pos) = ":"c, dtf.TimeSeparator(0), m(pos)))
+                If pos = t.Length Then t &= literal
+                pos += 1
+                If literal = c OrElse Char.IsPunctuation(c) Then
+                    PutMaskText(t, pos)
                     Return
                 End If
-                insert &= literal
-                pos += 1
             Loop
             If pos >= m.Length Then Return
             Dim fits = True
@@ -357,37 +352,21 @@ Namespace DevExpress.XtraEditors
                 Case "A"c, "a"c : fits = Char.IsLetterOrDigit(c)
             End Select
             If Not fits Then Return
-            TextBox.SelectedText = insert & c
+            PutMaskText(t.Substring(0, pos) & c & If(pos + 1 < t.Length, t.Substring(pos + 1), ""), pos + 1)
         End Sub
 
+        Private Sub PutMaskText(t As String, caret As Integer)
+            TextBox.Text = t
+            TextBox.Select(caret, 0)
+        End Sub
+
+        ''' <summary>A masked box is entered with its text selected, so what is typed replaces it (a click then puts the caret).</summary>
         Private Sub InnerEnter(sender As Object, e As EventArgs)
-            HideNullPrompt()
-            If Properties.MaskSettings.IsNumeric Then TextBox.SelectAll()
+            If Properties.MaskSettings.IsNumeric OrElse Properties.Mask.EditMask <> "" Then TextBox.SelectAll()
         End Sub
 
         Protected Overridable Sub InnerLeave(sender As Object, e As EventArgs)
             If Not TypeOf EditValue Is String Then UpdateDisplay()
-            ShowNullPrompt()
-        End Sub
-
-        Private Sub ShowNullPrompt()
-            If _promptShown OrElse TextBox Is Nothing Then Return
-            Dim prompt = Properties.NullValuePrompt
-            If prompt = "" OrElse TextBox.Text <> "" OrElse (TextBox.Focused AndAlso Not Properties.ShowNullValuePromptWhenFocused) Then Return
-            _promptShown = True
-            _prompting = True
-            TextBox.ForeColor = Properties.NullValuePromptForeColor
-            TextBox.Text = prompt
-            _prompting = False
-        End Sub
-
-        Private Sub HideNullPrompt()
-            If Not _promptShown Then Return
-            _prompting = True
-            TextBox.Text = ""
-            _prompting = False
-            _promptShown = False
-            ApplyColors()
         End Sub
 
         Public Overrides Sub SelectAll()
@@ -418,12 +397,49 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Sub OnForeColorChanged(e As EventArgs)
             MyBase.OnForeColorChanged(e)
-            If TextBox IsNot Nothing AndAlso Not _promptShown Then TextBox.ForeColor = ForeColor
+            If TextBox IsNot Nothing Then TextBox.ForeColor = ForeColor
         End Sub
 
         Protected Overrides Sub OnBackColorChanged(e As EventArgs)
             MyBase.OnBackColorChanged(e)
             If TextBox IsNot Nothing AndAlso BackColor.A = 255 Then TextBox.BackColor = BackColor
+        End Sub
+    End Class
+
+    ''' <summary>The box of a text editor. While it is empty it draws the editor's null-value prompt grey over itself (not while focused
+    ''' unless ShowNullValuePromptWhenFocused); the prompt is never its text, so the first key typed replaces it.</summary>
+    Friend Class PromptTextBox
+        Inherits TextBox
+
+        Private ReadOnly _editor As TextEdit
+
+        Public Sub New(editor As TextEdit)
+            _editor = editor
+        End Sub
+
+        Protected Overrides Sub WndProc(ByRef m As Message)
+            MyBase.WndProc(m)
+            Const WM_PAINT = &HF
+            Dim p = _editor.Properties
+            If m.Msg <> WM_PAINT OrElse TextLength > 0 OrElse p.NullValuePrompt = "" OrElse (Focused AndAlso Not p.ShowNullValuePromptWhenFocused) Then Return
+            Using g = CreateGraphics()
+                TextRenderer.DrawText(g, p.NullValuePrompt, Font, ClientRectangle, p.NullValuePromptForeColor, TextFormatFlags.TextBoxControl Or TextFormatFlags.EndEllipsis)
+            End Using
+        End Sub
+
+        Protected Overrides Sub OnTextChanged(e As EventArgs)
+            MyBase.OnTextChanged(e)
+            Invalidate()
+        End Sub
+
+        Protected Overrides Sub OnGotFocus(e As EventArgs)
+            MyBase.OnGotFocus(e)
+            Invalidate()
+        End Sub
+
+        Protected Overrides Sub OnLostFocus(e As EventArgs)
+            MyBase.OnLostFocus(e)
+            Invalidate()
         End Sub
     End Class
 

@@ -87,7 +87,7 @@ Public Class FrmCariKartTests
     <Fact>
     Public Sub YeniKart_Kaydet_KartAdresKimlikAyarVeKayitSatirlariniYazar()
         Dim Kart = YeniKart()
-        Kart.txtsatkod.Text = "CK-YENI1"
+        Yaz(Kart.txtsatkod, "CK-YENI1")
         Kart.txtsatunvan.Text = "Yeni Firma"
         Kart.txtsattcno.Text = "12345678901"
         Kart.GridViewAdresler.SetRowCellValue(1, "Adres 1", "Fatura Sokak 2")

@@ -34,6 +34,15 @@ Friend Module CariOrnek
         GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(kontrol, {New KeyEventArgs(tus)})
     End Sub
 
+    ''' <summary>Types the text key by key into an editor's box from its start, as after a click at the box's left.</summary>
+    Sub Yaz(editor As Control, metin As String)
+        Dim Kutu = editor.Controls.OfType(Of TextBox).First
+        Kutu.Select(0, 0)
+        For Each c In metin
+            GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Kutu, {Message.Create(Kutu.Handle, &H102, New IntPtr(AscW(c)), IntPtr.Zero)})
+        Next
+    End Sub
+
     ''' <summary>Focuses the row whose field holds the value.</summary>
     Sub Odakla(view As DevExpress.XtraGrid.Views.Grid.GridView, alan As String, deger As Object)
         view.FocusedRowHandle = Enumerable.Range(0, view.DataRowCount).First(Function(h) view.GetRowCellValue(h, alan).ToString = deger.ToString)

@@ -75,8 +75,12 @@ Public Class FrmMusteriTalepTests
     Public Sub Kaydet_TalebiNumarasiylaVeNotunuAktiviteOlarakSaklar()
         Using Frm = Talep()
             Frm.txttaleptipi.SelectedIndex = 0
+            ' Typed over today's date through the mask, which puts in the culture's separators.
+            Yaz(Frm.txttarih, "20122026")
+            Yaz(Frm.txtsaat, "14:30")
             Dim RefNo = Kaydet(Frm, "MT1", "200 adet flanş için fiyat")
             Assert.True(RefNo > 0)
+            Assert.Equal("2026-12-20|14:30", CDate(Sunucu.Deger("SELECT TALTARIH FROM TMUSTERITALEP WHERE TALREFNO=@p0", RefNo)).ToString("yyyy-MM-dd") & "|" & Sunucu.Deger("SELECT TALSAAT FROM TMUSTERITALEP WHERE TALREFNO=@p0", RefNo))
             Assert.Equal(RefNo.ToString("000000"), Frm.txttalepno.Text)
             Assert.Equal("Telefon Görüşmesi", Sunucu.Deger("SELECT TALKANAL FROM TMUSTERITALEP WHERE TALREFNO=@p0", RefNo))
             Assert.Equal("200 adet flanş için fiyat", Sunucu.Deger("SELECT TEKAKTNOT FROM TEKAKT WHERE TEKAKTREFNO=@p0 AND TEKAKTKOD='MT1' AND TEKAKTSIRANO=@p1", RefNo, CInt(Frm.txtaktsirano.Text)))
