@@ -145,6 +145,9 @@ Namespace DevExpress.XtraTab
                 Return
             End If
             Dim keep = SelectedTabPage
+            ' Mono's TabControl takes the focus on each selection change; a real one leaves it where it is.
+            Dim holdFocus = IsHandleCreated AndAlso Enabled AndAlso Not ContainsFocus
+            If holdFocus Then Enabled = False
             _syncing = True
             Try
                 SuspendLayout()
@@ -159,6 +162,7 @@ Namespace DevExpress.XtraTab
                 ResumeLayout()
             Finally
                 _syncing = False
+                If holdFocus Then Enabled = True
             End Try
             ApplyPending()
             NotifySelection()

@@ -179,9 +179,14 @@ Public Class FrmCariKartTests
 
     <Fact>
     Public Sub KoddanCikinca_KullanilanKoduUyarir()
-        KartKaydet("CK-CIFT1", "İlk Sahibi").Close()
-        Dim Kart = YeniKart()
+        Dim Kart = KartKaydet("CK-CIFT1", "İlk Sahibi")
+        ' Yeni on the saved card, with the focus in its code, does not warn about the card's own code.
         Kart.txtsatkod.Focus()
+        Using D As New Diyalog(DialogResult.OK)
+            Kart.btnYeni.PerformClick()
+            Application.DoEvents()
+            Assert.Empty(D.Metinler)
+        End Using
         Kart.txtsatkod.Text = "CK-CIFT1"
         Using D As New Diyalog(DialogResult.OK)
             Kart.txtsatunvan.Focus()
