@@ -473,12 +473,19 @@ Public Class FrmCariKartTests
         Kart.Close()
         Kart = KartKaydet("TED-T1", "Aday Tedarikçi", Moduller.Potansiyel, FrmCariKart.PotType.Tedarikci)
         Assert.Equal("Eski Potansiyel Tedarikçi Adayı", Kart.txtdurum.Text)
-        Using D As New Diyalog(Secen("SATKOD", "POT-T1"))
+        ' The supplier list keeps to the supplier range (TED...): the customer prospect is not in it.
+        Dim Kodlar As New List(Of String)
+        Using D As New Diyalog(CType(Sub(f As Form)
+                                         Dim V = CType(f.Controls.OfType(Of DevExpress.XtraGrid.GridControl).First.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+                                         Kodlar.AddRange(Enumerable.Range(0, V.DataRowCount).Select(Function(i) CStr(V.GetRowCellValue(i, "SATKOD")).Trim))
+                                         Secen("SATKOD", "TED-T1")(f)
+                                     End Sub, Action(Of Form)))
             Kart.btnList.PerformClick()
             Assert.Equal({"Potansiyel Tedarikçi Listesi"}, D.Metinler)
         End Using
-        Assert.Equal("POT-T1", Kart.txtsatkod.Text)
-        Assert.Equal("Aday Müşteri", Kart.txtsatunvan.Text)
+        Assert.Contains("TED-T1", Kodlar)
+        Assert.DoesNotContain("POT-T1", Kodlar)
+        Assert.Equal("Aday Tedarikçi", Kart.txtsatunvan.Text)
         Kart.Close()
     End Sub
 
