@@ -15,12 +15,12 @@ Partial Public Class FrmCariKart
 
     ''' <summary>
     ''' One handler serves eight special-code editors. Each editor's Tag holds the code group passed
-    ''' to the list, and the module is always CrmMusteriAdayi. The first selected row fills the
+    ''' to the list, with the card's own module. The first selected row fills the
     ''' editor.
     ''' </summary>
     Private Sub txtsatozkod1_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtsatozkod5.ButtonClick, txtcarsektorgrupkodu.ButtonClick, txtsatozkod4.ButtonClick, txtsatozkod2.ButtonClick, txtcarbolgegrupkodu.ButtonClick, txtsatozkod3.ButtonClick, txtsatozkod1.ButtonClick, txtsatasgrupkodu.ButtonClick
         Try
-            Dim x As New ObredexForms.FrmListOzkod(CInt(TryCast(sender, ButtonEdit).Tag), Enums.Moduller.CrmMusteriAdayi)
+            Dim x As New ObredexForms.FrmListOzkod(CInt(TryCast(sender, ButtonEdit).Tag), modul)
 
             If x.ShowDialog = DialogResult.OK Then
                 TryCast(sender, ButtonEdit).Text = x.Result(0).OzKod
@@ -318,10 +318,10 @@ Partial Public Class FrmCariKart
                 Msg.Mesaj("Doküman Başarıyla Silindi ...", False)
             Else
                 ' Any button other than open (0) and delete (1) saves a copy. The dialog suggests
-                ' the stored name and filters on the stored extension.
+                ' the stored name and filters on the stored extension (which keeps its dot).
                 Dim savedlg As New SaveFileDialog
                 savedlg.FileName = GridViewDokumanListesi.GetFocusedRowCellValue("DOKADI").ToString.Trim
-                savedlg.Filter = "Dosya (*." & GridViewDokumanListesi.GetFocusedRowCellValue("DOKUZANTI").ToString.Trim & ")|*." & GridViewDokumanListesi.GetFocusedRowCellValue("DOKUZANTI").ToString.Trim
+                savedlg.Filter = "Dosya (*" & GridViewDokumanListesi.GetFocusedRowCellValue("DOKUZANTI").ToString.Trim & ")|*" & GridViewDokumanListesi.GetFocusedRowCellValue("DOKUZANTI").ToString.Trim
                 If savedlg.ShowDialog = DialogResult.OK Then
                     Dim resim() As Byte = CType(GridViewDokumanListesi.GetFocusedRowCellValue("DOKDOSYA"), Byte())
                     Dim dosyauzanti As String = GridViewDokumanListesi.GetFocusedRowCellValue("DOKUZANTI").ToString.Trim

@@ -517,7 +517,7 @@ Public Class FrmCariKartTests
 
     <Fact>
     Public Sub Seciciler_SecimiAlaninaYazar()
-        Sunucu.Deger("INSERT INTO OZELKOD (OZKMODUL, OZKNO, OZKKOD, OZKACIKLAMA) VALUES (43, 1, 'OZ-CK', 'Özel')")
+        Sunucu.Deger("INSERT INTO OZELKOD (OZKMODUL, OZKNO, OZKKOD, OZKACIKLAMA) VALUES (2, 1, 'OZ-CK', 'Özel')")
         Sunucu.Deger("INSERT INTO CARGRUP (CARGRPKOD, CARGRPACIKLAMA) VALUES ('GRP-CK', 'Grup')")
         Sunucu.Deger("INSERT INTO DNMASTER..VERDAIRE (VERADI, VERIL) VALUES ('Kadıköy VD', 'İstanbul')")
         Sunucu.Deger("INSERT INTO DNMASTER..DOVIZKOD (DOVKOD, DOVADI) VALUES ('CKD', 'Döviz')")
