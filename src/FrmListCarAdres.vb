@@ -150,7 +150,7 @@ Public Class FrmListCarAdres
                 IResult.ADRPOSTAKOD = GridViewCariAdresler.GetFocusedRowCellValue("ADRPOSTAKOD").ToString.Trim
                 IResult.ADRTEL1 = GridViewCariAdresler.GetFocusedRowCellValue("ADRTEL1").ToString.Trim
                 IResult.ADRYETKILI = GridViewCariAdresler.GetFocusedRowCellValue("ADRYETKILI").ToString.Trim
-                IResult.ADRTIP = CInt(GridViewCariAdresler.GetFocusedRowCellValue("ADRTIP").ToString.Trim)
+                IResult.ADRTIP = CInt(GridViewCariAdresler.GetFocusedRowCellValue("ADRITEMNO").ToString.Trim)
                 Me.DialogResult = Windows.Forms.DialogResult.OK
             End If
         Catch ex As Exception

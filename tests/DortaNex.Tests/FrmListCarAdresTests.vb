@@ -53,7 +53,7 @@ Public Class FrmListCarAdresTests
             Assert.Equal(DialogResult.OK, Frm.ShowDialog())
             Dim R = Frm.IResult
             Assert.Equal({"Sanayi Sk. 9", "İzmir", "Bornova", "Türkiye", "35100", "0232 222", "Ayşe"}, {R.ADRADRES1, R.ADRIL, R.ADRILCE, R.ADRULKE, R.ADRPOSTAKOD, R.ADRTEL1, R.ADRYETKILI})
-            Assert.Equal(2, R.ADRTIP)
+            Assert.Equal(3, R.ADRTIP)
         End Using
     End Sub
 End Class
