@@ -727,19 +727,20 @@ Public Class FrmTopluCariKarti
         Try
             ' Clipboard text as a spreadsheet copies it: one line per row, cells split by tabs. It
             ' is written from the focused cell on, in the shown column order; rows are added at the
-            ' end as needed. Save checks the pasted cards.
+            ' end as needed. Each cell goes in on its focused row as a typed one does, so YanTopla
+            ' checks it.
             Dim Kolonlar = GridViewTopluCariKarti.Columns.Cast(Of GridColumn).Where(Function(c) c.Visible).OrderBy(Function(c) c.VisibleIndex).ToList
             Dim Ilk = Math.Max(0, Kolonlar.IndexOf(GridViewTopluCariKarti.FocusedColumn))
             Dim Satir = Math.Max(0, GridViewTopluCariKarti.FocusedRowHandle)
             For Each Metin In Clipboard.GetText.Replace(vbCr, "").Split(vbLf).Where(Function(m) m <> "")
-                Dim karti As DataRow = If(Satir < GridViewTopluCariKarti.DataRowCount, GridViewTopluCariKarti.GetDataRow(Satir), DtCari.Rows.Add())
+                If Satir >= GridViewTopluCariKarti.DataRowCount Then DtCari.Rows.Add()
                 Dim Hucreler = Metin.Split(vbTab)
                 For j = 0 To Math.Min(Hucreler.Length, Kolonlar.Count - Ilk) - 1
-                    karti(Kolonlar(Ilk + j).FieldName) = Hucreler(j).Trim
+                    GridViewTopluCariKarti.FocusedRowHandle = Satir
+                    GridViewTopluCariKarti.SetRowCellValue(Satir, Kolonlar(Ilk + j), Hucreler(j).Trim)
                 Next
                 Satir += 1
             Next
-            Bekle = True
         Catch ex As Exception
             Msg.Hata(ex)
         End Try

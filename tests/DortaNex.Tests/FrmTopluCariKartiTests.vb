@@ -91,6 +91,8 @@ Public Class FrmTopluCariKartiTests
             Assert.Equal("Cari Kartlar Başarıyla Oluşturuldu ...", Kaydet(Frm))
             Assert.Equal("Top Bir Ltd", Sunucu.Deger("SELECT CARUNVAN FROM CARKART WHERE CARKOD='TOP-1'"))
             Assert.Equal("1111111111", Sunucu.Deger("SELECT CARVERHESNO FROM CARKART WHERE CARKOD='TOP-1'"))
+            ' Its correspondence, invoice and dispatch addresses are the written address 1, as on the card screen.
+            Assert.Equal("1/1/1", Sunucu.Deger("SELECT CAST(CARYAZADRNO AS VARCHAR) + '/' + CAST(CARFATADRNO AS VARCHAR) + '/' + CAST(CARIRSADRNO AS VARCHAR) FROM CARKART WHERE CARKOD='TOP-1'"))
             Assert.Equal("Top Cd. 1 İzmir", Sunucu.Deger("SELECT ADRADRES1 + ' ' + ADRIL FROM ADRESLER WHERE ADRKOD1='TOP-1' AND ADRMODUL=2 AND ADRITEMNO=1"))
             Assert.Equal("22222222222", Sunucu.Deger("SELECT KIMMERNISNO FROM KIMLIKLER WHERE KIMKOD='TOP-1' AND KIMMODUL=2"))
             Assert.Equal("Top İki AŞ", Sunucu.Deger("SELECT CARUNVAN FROM CARKART WHERE CARKOD='TOP-2'"))
@@ -333,10 +335,14 @@ Public Class FrmTopluCariKartiTests
             Dim V = Frm.GridViewTopluCariKarti
             V.FocusedRowHandle = 100
             V.FocusedColumn = V.Columns("CARKOD")
-            Clipboard.SetText("TOP-P1" & vbTab & "Top Pano Bir" & vbCrLf & "TOP-P2" & vbTab & "Top Pano İki" & vbCrLf)
-            Frm.btnYapistir.PerformClick()
-            Assert.Equal(102, V.DataRowCount)
-            Assert.Equal({"TOP-P1", "Top Pano Bir", "TOP-P2", "Top Pano İki"}, {Hucre(Frm, 100, "CARKOD"), Hucre(Frm, 100, "CARUNVAN"), Hucre(Frm, 101, "CARKOD"), Hucre(Frm, 101, "CARUNVAN")})
+            Clipboard.SetText("TOP-P1" & vbTab & "Top Pano Bir" & vbCrLf & "TOP-P2" & vbTab & "Top Pano İki" & vbCrLf & "TOP-P1" & vbCrLf)
+            ' A pasted cell is checked as a typed one: the repeated code is refused and cleared.
+            Using D As New Diyalog(DialogResult.OK)
+                Frm.btnYapistir.PerformClick()
+                Assert.Equal({"Kart Kodu Kullanılmış ..."}, D.Metinler)
+            End Using
+            Assert.Equal(103, V.DataRowCount)
+            Assert.Equal({"TOP-P1", "Top Pano Bir", "TOP-P2", "Top Pano İki", ""}, {Hucre(Frm, 100, "CARKOD"), Hucre(Frm, 100, "CARUNVAN"), Hucre(Frm, 101, "CARKOD"), Hucre(Frm, 101, "CARUNVAN"), Hucre(Frm, 102, "CARKOD")})
             Assert.Equal("Cari Kartlar Başarıyla Oluşturuldu ...", Kaydet(Frm))
             Assert.True(Var("CARKART", "CARKOD", "TOP-P1") And Var("CARKART", "CARKOD", "TOP-P2"))
         End Using
