@@ -210,6 +210,11 @@ ISNULL(VERGI_NUMARASI,'') VERGI_NUMARASI from TBLCASABIT with(nolock) WHERE CARI
         End Try
     End Sub
 
+    Private Sub txtAra_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtAra.ButtonClick
+        ' As in the account list, the button clears the search text; TextChanged lists again.
+        If e.Button.Index = 0 Then txtAra.Text = ""
+    End Sub
+
     Private Sub txtAra_KeyDown(sender As Object, e As KeyEventArgs) Handles txtAra.KeyDown
         Try
 

@@ -30,6 +30,9 @@ Public Class FrmListNCarKartTests
             Assert.Equal("İstanbul", Frm.GridView1.GetRowCellValue(0, "CARI_IL"))
             Frm.txtAra.Text = "kara"
             Assert.Equal({"NCK-2"}, Kodlar(Frm))
+            Frm.txtAra.PerformClick(Frm.txtAra.Properties.Buttons(0))
+            Assert.Equal("", Frm.txtAra.Text)
+            Assert.Contains("NCK-1", Kodlar(Frm))
         End Using
     End Sub
 
