@@ -60,7 +60,9 @@ Namespace ObredexCommon.Obredex.Editors
             Return Enumerable.Range(0, view.DataRowCount)
         End Function
 
-        Private Shared Function SayiMi(deger As Object) As Boolean
+        ''' <summary>A number written as a number; a look-up column's stored code is written as the text the grid shows.</summary>
+        Private Shared Function SayiMi(deger As Object, kolon As GridColumn) As Boolean
+            If TypeOf kolon.ColumnEdit Is DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit Then Return False
             Return TypeOf deger Is Decimal OrElse TypeOf deger Is Double OrElse TypeOf deger Is Single OrElse
                    TypeOf deger Is Integer OrElse TypeOf deger Is Long OrElse TypeOf deger Is Short
         End Function
@@ -78,7 +80,7 @@ Namespace ObredexCommon.Obredex.Editors
                     Dim Satir As New X.Row()
                     For Each c In Sutunlar
                         Dim Deger = view.GetRowCellValue(Handle, c)
-                        If SayiMi(Deger) Then
+                        If SayiMi(Deger, c) Then
                             Satir.AppendChild(New X.Cell With {.DataType = X.CellValues.Number,
                                               .CellValue = New X.CellValue(System.Convert.ToDecimal(Deger).ToString(Globalization.CultureInfo.InvariantCulture))})
                         Else
@@ -126,7 +128,7 @@ Namespace ObredexCommon.Obredex.Editors
                 For Each Handle In Satirlar(view)
                     SatirYaz(Sutunlar.Select(Function(c)
                                                  Dim Deger = view.GetRowCellValue(Handle, c)
-                                                 If SayiMi(Deger) Then Return Tuple.Create("Number", System.Convert.ToDecimal(Deger).ToString(Globalization.CultureInfo.InvariantCulture))
+                                                 If SayiMi(Deger, c) Then Return Tuple.Create("Number", System.Convert.ToDecimal(Deger).ToString(Globalization.CultureInfo.InvariantCulture))
                                                  Return Tuple.Create("String", If(view.GetRowCellDisplayText(Handle, c), ""))
                                              End Function))
                 Next
@@ -191,7 +193,12 @@ Namespace ObredexCommon.Obredex.Editors
                                Dim X = Kenar
                                Dim i = 0
                                For Each m In metinler
-                                   Cizim.DrawString(If(m, ""), font, XBrushes.Black, New XRect(X + 2, Y, Genislikler(i) - 4, SatirYuk), XStringFormats.CenterLeft)
+                                   ' Each cell's text is clipped to its column.
+                                   Dim Kutu As New XRect(X + 2, Y, Genislikler(i) - 4, SatirYuk)
+                                   Dim Durum = Cizim.Save()
+                                   Cizim.IntersectClip(Kutu)
+                                   Cizim.DrawString(If(m, ""), font, XBrushes.Black, Kutu, XStringFormats.CenterLeft)
+                                   Cizim.Restore(Durum)
                                    Cizim.DrawRectangle(XPens.Gray, X, Y, Genislikler(i), SatirYuk)
                                    X += Genislikler(i)
                                    i += 1
