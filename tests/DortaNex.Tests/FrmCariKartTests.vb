@@ -158,9 +158,14 @@ Public Class FrmCariKartTests
 
     <Fact>
     Public Sub KoddanCikinca_KullanilanKoduUyarir()
-        KartKaydet("CK-CIFT1", "İlk Sahibi").Close()
-        Dim Kart = YeniKart()
+        Dim Kart = KartKaydet("CK-CIFT1", "İlk Sahibi")
+        ' Yeni on the saved card, with the focus in its code, does not warn about the card's own code.
         Kart.txtsatkod.Focus()
+        Using D As New Diyalog(DialogResult.OK)
+            Kart.btnYeni.PerformClick()
+            Application.DoEvents()
+            Assert.Empty(D.Metinler)
+        End Using
         Kart.txtsatkod.Text = "CK-CIFT1"
         Using D As New Diyalog(DialogResult.OK)
             Kart.txtsatunvan.Focus()
@@ -447,12 +452,19 @@ Public Class FrmCariKartTests
         Kart.Close()
         Kart = KartKaydet("TED-T1", "Aday Tedarikçi", Moduller.Potansiyel, FrmCariKart.PotType.Tedarikci)
         Assert.Equal("Eski Potansiyel Tedarikçi Adayı", Kart.txtdurum.Text)
-        Using D As New Diyalog(Secen("SATKOD", "POT-T1"))
+        ' The supplier list keeps to the supplier range (TED...): the customer prospect is not in it.
+        Dim Kodlar As New List(Of String)
+        Using D As New Diyalog(CType(Sub(f As Form)
+                                         Dim V = CType(f.Controls.OfType(Of DevExpress.XtraGrid.GridControl).First.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+                                         Kodlar.AddRange(Enumerable.Range(0, V.DataRowCount).Select(Function(i) CStr(V.GetRowCellValue(i, "SATKOD")).Trim))
+                                         Secen("SATKOD", "TED-T1")(f)
+                                     End Sub, Action(Of Form)))
             Kart.btnList.PerformClick()
             Assert.Equal({"Potansiyel Tedarikçi Listesi"}, D.Metinler)
         End Using
-        Assert.Equal("POT-T1", Kart.txtsatkod.Text)
-        Assert.Equal("Aday Müşteri", Kart.txtsatunvan.Text)
+        Assert.Contains("TED-T1", Kodlar)
+        Assert.DoesNotContain("POT-T1", Kodlar)
+        Assert.Equal("Aday Tedarikçi", Kart.txtsatunvan.Text)
         Kart.Close()
     End Sub
 
@@ -484,7 +496,7 @@ Public Class FrmCariKartTests
 
     <Fact>
     Public Sub Seciciler_SecimiAlaninaYazar()
-        Sunucu.Deger("INSERT INTO OZELKOD (OZKMODUL, OZKNO, OZKKOD, OZKACIKLAMA) VALUES (43, 1, 'OZ-CK', 'Özel')")
+        Sunucu.Deger("INSERT INTO OZELKOD (OZKMODUL, OZKNO, OZKKOD, OZKACIKLAMA) VALUES (2, 1, 'OZ-CK', 'Özel')")
         Sunucu.Deger("INSERT INTO CARGRUP (CARGRPKOD, CARGRPACIKLAMA) VALUES ('GRP-CK', 'Grup')")
         Sunucu.Deger("INSERT INTO DNMASTER..VERDAIRE (VERADI, VERIL) VALUES ('Kadıköy VD', 'İstanbul')")
         Sunucu.Deger("INSERT INTO DNMASTER..DOVIZKOD (DOVKOD, DOVADI) VALUES ('CKD', 'Döviz')")
