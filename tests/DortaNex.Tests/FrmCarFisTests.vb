@@ -65,15 +65,6 @@ Public Class FrmCarFisTests
         Tus(Kutu, Keys.Enter)
     End Sub
 
-    Private Shared Sub Tus(kontrol As Control, tus As Keys)
-        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(kontrol, {New KeyEventArgs(tus)})
-    End Sub
-
-    Private Shared Sub CiftTikla(grid As DevExpress.XtraGrid.GridControl)
-        Dim Yuzey = grid.Controls.OfType(Of DataGridView).First
-        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Yuzey, {EventArgs.Empty})
-    End Sub
-
     ''' <summary>Saves with yes to every question; returns the texts shown.</summary>
     Private Shared Function Kaydet(fis As FrmCarFis, ParamArray cevaplar() As Object) As List(Of String)
         Using D As New Diyalog(cevaplar)
