@@ -310,22 +310,37 @@ Namespace DevExpress.XtraEditors
                 Dim nf = Globalization.CultureInfo.CurrentCulture.NumberFormat
                 If Not Char.IsDigit(e.KeyChar) AndAlso Not nf.NumberDecimalSeparator.Contains(e.KeyChar) AndAlso
                    Not nf.NumberGroupSeparator.Contains(e.KeyChar) AndAlso e.KeyChar <> "-"c Then e.Handled = True
-            ElseIf Properties.Mask.MaskType = Mask.MaskType.Simple AndAlso Properties.Mask.EditMask <> "" Then
+            ElseIf SimpleMask() <> "" Then
                 e.Handled = True
                 TypeSimpleMask(e.KeyChar)
             End If
         End Sub
 
+        ''' <summary>The simple mask the typed characters go through; "" for none.</summary>
+        Protected Overridable Function SimpleMask() As String
+            Return If(Properties.Mask.MaskType = Mask.MaskType.Simple, Properties.Mask.EditMask, "")
+        End Function
+
         ''' <summary>Types a character through a simple mask ("00/00/0000") over the text at the caret, as a MaskedTextBox does: 0 and 9 take
         ''' digits, L and ? letters, the rest are literals (/ and : the culture's separators) put in as the caret passes them; a selection
-        ''' reaching the end is cleared first.</summary>
+        ''' reaching the end is cleared first. A separator typed inside a part ends it, its characters so far padded with zeros ("5." is "05.").</summary>
         Private Sub TypeSimpleMask(c As Char)
-            Dim m = Properties.Mask.EditMask
+            Dim m = SimpleMask()
             Dim dtf = Globalization.CultureInfo.CurrentCulture.DateTimeFormat
             Dim pos = TextBox.SelectionStart
             Dim t = TextBox.Text
             If pos + TextBox.SelectionLength >= t.Length Then t = t.Substring(0, pos)
-            Do While pos < m.Length AndAlso "09#L?Aa&C".IndexOf(m(pos)) < 0
+            Dim yer = Function(i As Integer) i >= 0 AndAlso i < m.Length AndAlso "09#L?Aa&C".IndexOf(m(i)) >= 0
+            If Char.IsPunctuation(c) AndAlso yer(pos) AndAlso yer(pos - 1) Then
+                Dim bas = pos, son = pos
+                Do While yer(bas - 1) : bas -= 1 : Loop
+                Do While yer(son) : son += 1 : Loop
+                If son < m.Length Then
+                    t = t.Substring(0, bas) & t.Substring(bas, pos - bas).PadLeft(son - bas, "0"c) & If(son < t.Length, t.Substring(son), "")
+                    pos = son
+                End If
+            End If
+            Do While pos < m.Length AndAlso Not yer(pos)
                 Dim literal = If(m(pos) = "/"c, dtf.DateSeparator(0), If(m(pos) = ":"c, dtf.TimeSeparator(0), m(pos)))
                 If pos = t.Length Then t &= literal
                 pos += 1
@@ -351,8 +366,8 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         ''' <summary>A masked box is entered with its text selected, so what is typed replaces it (a click then puts the caret).</summary>
-        Private Sub InnerEnter(sender As Object, e As EventArgs)
-            If Properties.MaskSettings.IsNumeric OrElse Properties.Mask.EditMask <> "" Then TextBox.SelectAll()
+        Protected Overridable Sub InnerEnter(sender As Object, e As EventArgs)
+            If Properties.MaskSettings.IsNumeric OrElse Properties.Mask.EditMask <> "" OrElse SimpleMask() <> "" Then TextBox.SelectAll()
         End Sub
 
         Protected Overridable Sub InnerLeave(sender As Object, e As EventArgs)
@@ -384,6 +399,27 @@ Namespace DevExpress.XtraEditors
                 TextBox.SetBounds(l, Math.Max(0, (Height - TextBox.Height) \ 2), Math.Max(0, r - l), TextBox.Height)
             End If
         End Sub
+
+        ''' <summary>The editor's colours are its appearance's (Properties.Appearance), so the box keeps what the program set.</summary>
+        Public Overrides Property ForeColor As Color
+            Get
+                Return MyBase.ForeColor
+            End Get
+            Set(value As Color)
+                MyBase.ForeColor = value
+                Properties.Appearance.ForeColor = value
+            End Set
+        End Property
+
+        Public Overrides Property BackColor As Color
+            Get
+                Return MyBase.BackColor
+            End Get
+            Set(value As Color)
+                MyBase.BackColor = value
+                Properties.Appearance.BackColor = value
+            End Set
+        End Property
 
         Protected Overrides Sub OnForeColorChanged(e As EventArgs)
             MyBase.OnForeColorChanged(e)
@@ -886,6 +922,26 @@ Namespace DevExpress.XtraEditors
             If Date.TryParse(text.Trim, Globalization.CultureInfo.CurrentCulture, Globalization.DateTimeStyles.None, d) Then Return d
             Return EditValue
         End Function
+
+        ''' <summary>The date's format as a date mask edits it: day, month, hour, minute and second at two digits, the year at four;
+        ''' "" for a format with names or other parts, which is typed as free text.</summary>
+        Private Function EditFormat() As String
+            Dim f = Properties.GetDateFormat()
+            If f.Length = 1 Then f = Globalization.CultureInfo.CurrentCulture.DateTimeFormat.GetAllDateTimePatterns(f(0))(0)
+            If System.Text.RegularExpressions.Regex.IsMatch(f, "ddd|MMM|[^dMyHhms.:/ -]") Then Return ""
+            Return System.Text.RegularExpressions.Regex.Replace(f, "d+|M+|H+|h+|m+|s+|y+", Function(p) If(p.Value(0) = "y"c, "yyyy", p.Value.Substring(0, 1) & p.Value.Substring(0, 1)))
+        End Function
+
+        ''' <summary>A date mask types over the date's digits at the caret, each digit of the edit format a 0 of a simple mask.</summary>
+        Protected Overrides Function SimpleMask() As String
+            Return System.Text.RegularExpressions.Regex.Replace(EditFormat(), "[dMyHhms]", "0")
+        End Function
+
+        ''' <summary>The date is edited in its edit format, so each digit stands where the mask expects it.</summary>
+        Protected Overrides Sub InnerEnter(sender As Object, e As EventArgs)
+            If TypeOf EditValue Is Date AndAlso EditFormat() <> "" Then SetDisplayText(CDate(EditValue).ToString(EditFormat()))
+            MyBase.InnerEnter(sender, e)
+        End Sub
 
         Protected Overrides Sub InnerLeave(sender As Object, e As EventArgs)
             If TypeOf EditValue Is String Then

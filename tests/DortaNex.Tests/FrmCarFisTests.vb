@@ -257,6 +257,9 @@ Public Class FrmCarFisTests
     Public Sub Kaydet_SatirlarCarharaBakiyeyeNumaraVeBosAlanlaraYazilir()
         Dim Once = Bakiye("CF-C")
         Dim Fis = YeniFis()
+        ' The date typed over the box's date through its mask, as after a click at the box's left.
+        Fis.txtcarfistar.Focus()
+        Yaz(Fis.txtcarfistar, "11.12.2026")
         Cari(Fis, "CF-C")
         Satir(Fis, 0, 120D)
         Satir(Fis, 1, -20D, 4)
@@ -264,6 +267,8 @@ Public Class FrmCarFisTests
         Hucre(Fis, 1, "CARHARACIKLAMA", "Havale")
         Assert.Equal({Ileti.AskSave, Ileti.Saved}, Kaydet(Fis))
         Dim RefNo = CInt(Fis.txtcarfisrefno.Text)
+        Assert.Equal("2026-12-11|2026-12-11", CDate(Sunucu.Deger("SELECT CARFISTAR FROM CARFIS WHERE CARFISREFNO=@p0", RefNo)).ToString("yyyy-MM-dd") & "|" &
+                     CDate(Sunucu.Deger("SELECT MIN(CARHARTAR) FROM CARHAR WHERE CARHARREFNO=@p0", RefNo)).ToString("yyyy-MM-dd"))
         Dim EvrakNo = Fis.txtcarfisevrakno1.Text
         Assert.Matches("^\d{6}$", EvrakNo)
         Assert.Equal("Cari Fiş (CARİ FİŞ)(" & RefNo & ")", Fis.Text)
