@@ -262,8 +262,9 @@ Namespace DevExpress.XtraEditors
             Return If(CaptionImageOptions.Image IsNot Nothing, 26, 6)
         End Function
 
-        Protected Overrides Sub OnResize(eventargs As EventArgs)
-            MyBase.OnResize(eventargs)
+        ''' <summary>Lays the header buttons out on every layout: after a resize and after the form's scaling has moved them.</summary>
+        Protected Overrides Sub OnLayout(levent As LayoutEventArgs)
+            MyBase.OnLayout(levent)
             LayoutHeaderButtons()
         End Sub
 
