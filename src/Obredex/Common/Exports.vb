@@ -178,36 +178,50 @@ Namespace ObredexCommon.Obredex.Editors
             Dim Sayfa As PdfPage = Nothing
             Dim Cizim As XGraphics = Nothing
             Dim Y As Double = 0
-            Dim Genislikler As Double() = Nothing
-            Dim SatirCiz = Sub(metinler As IEnumerable(Of String), font As XFont)
-                               If Sayfa Is Nothing OrElse Y + SatirYuk > Sayfa.Height.Point - Kenar Then
-                                   Cizim?.Dispose()
-                                   Sayfa = Belge.AddPage()
-                                   Sayfa.Orientation = PdfSharp.PageOrientation.Landscape
-                                   Cizim = XGraphics.FromPdfPage(Sayfa)
-                                   Dim Toplam = System.Math.Max(1, Sutunlar.Sum(Function(c) System.Math.Max(c.Width, 20)))
-                                   Genislikler = Sutunlar.Select(Function(c) (Sayfa.Width.Point - 2 * Kenar) * System.Math.Max(c.Width, 20) / Toplam).ToArray()
-                                   Cizim.DrawString(baslik, New XFont("Arial", 12, XFontStyleEx.Bold), XBrushes.Black, New XPoint(Kenar, Kenar))
-                                   Y = Kenar + 12
-                               End If
+            Dim YeniSayfa = Sub()
+                                Cizim?.Dispose()
+                                Sayfa = Belge.AddPage()
+                                Sayfa.Orientation = PdfSharp.PageOrientation.Landscape
+                                Cizim = XGraphics.FromPdfPage(Sayfa)
+                                Cizim.DrawString(baslik, New XFont("Arial", 12, XFontStyleEx.Bold), XBrushes.Black, New XPoint(Kenar, Kenar))
+                                Y = Kenar + 12
+                            End Sub
+            YeniSayfa()
+            ' Each column at its grid width; the columns are cut into bands a page wide, and each band after the first
+            ' goes on pages of its own, as a grid's print carries the columns that do not fit.
+            Dim Alan = Sayfa.Width.Point - 2 * Kenar
+            Dim Genislik = Function(c As GridColumn) System.Math.Min(System.Math.Max(c.Width, 20), Alan)
+            Dim Bantlar As New List(Of List(Of GridColumn))
+            Dim Dolu = Alan
+            For Each c In Sutunlar
+                If Dolu + Genislik(c) > Alan Then
+                    Bantlar.Add(New List(Of GridColumn))
+                    Dolu = 0
+                End If
+                Bantlar.Last().Add(c)
+                Dolu += Genislik(c)
+            Next
+            Dim SatirCiz = Sub(bant As List(Of GridColumn), metin As Func(Of GridColumn, String), font As XFont)
+                               If Y + SatirYuk > Sayfa.Height.Point - Kenar Then YeniSayfa()
                                Dim X = Kenar
-                               Dim i = 0
-                               For Each m In metinler
+                               For Each c In bant
                                    ' Each cell's text is clipped to its column.
-                                   Dim Kutu As New XRect(X + 2, Y, Genislikler(i) - 4, SatirYuk)
+                                   Dim Kutu As New XRect(X + 2, Y, Genislik(c) - 4, SatirYuk)
                                    Dim Durum = Cizim.Save()
                                    Cizim.IntersectClip(Kutu)
-                                   Cizim.DrawString(If(m, ""), font, XBrushes.Black, Kutu, XStringFormats.CenterLeft)
+                                   Cizim.DrawString(If(metin(c), ""), font, XBrushes.Black, Kutu, XStringFormats.CenterLeft)
                                    Cizim.Restore(Durum)
-                                   Cizim.DrawRectangle(XPens.Gray, X, Y, Genislikler(i), SatirYuk)
-                                   X += Genislikler(i)
-                                   i += 1
+                                   Cizim.DrawRectangle(XPens.Gray, X, Y, Genislik(c), SatirYuk)
+                                   X += Genislik(c)
                                Next
                                Y += SatirYuk
                            End Sub
-            SatirCiz(Sutunlar.Select(Function(c) c.GetCaption()), Kalin)
-            For Each Handle In Satirlar(view)
-                SatirCiz(Sutunlar.Select(Function(c) view.GetRowCellDisplayText(Handle, c)), Yazi)
+            For Each Bant In Bantlar
+                If Bant IsNot Bantlar(0) Then YeniSayfa()
+                SatirCiz(Bant, Function(c) c.GetCaption(), Kalin)
+                For Each Handle In Satirlar(view)
+                    SatirCiz(Bant, Function(c) view.GetRowCellDisplayText(Handle, c), Yazi)
+                Next
             Next
             Cizim?.Dispose()
             Belge.Save(yol)
