@@ -790,6 +790,8 @@ INSERT INTO STKFIYATTIP (STKFIYNO, STKFIYACIKLAMA) VALUES (1, N'Alış Fiyatı')
 
 INSERT INTO STKKART (STKKOD, STKCINS, STKBRM) VALUES (N'STK001', N'Vida M6', N'ADET'), (N'STK002', N'Somun M6', N'ADET'), (N'STK003', N'Rulman 6204', N'ADET');
 
+INSERT INTO TTANTESLIMAT (TESLIMATACIKLAMA) VALUES (N'Fabrika Teslim'), (N'Adrese Teslim'), (N'Kargo ile Teslim');
+
 -- Two foreign customers, their Turkish letters kept as that program keeps them (Ý ý Þ þ Ð ð, see dbo.TRK)
 INSERT INTO TBLCASABIT (CARI_KOD, CARI_ISIM, CARI_TEL, CARI_IL, CARI_ILCE, CARI_ADRES, ULKE_KODU, CARI_TIP, GRUP_KODU, VERGI_NUMARASI) VALUES
     (N'YD001', N'Yýldýz Dýþ Ticaret GmbH', N'+49 221 555 10 20', N'Köln', N'Ehrenfeld', N'Venloer Straße 120', N'DE', N'A', N'IHRACAT', N'DE123456789'),

@@ -91,10 +91,12 @@ Public Class FrmCariKartTests
         Kart.txtsatunvan.Text = "Yeni Firma"
         Kart.txtsattcno.Text = "12345678901"
         Kart.GridViewAdresler.SetRowCellValue(1, "Adres 1", "Fatura Sokak 2")
+        Kart.txtteslimat.EditValue = 2
         Using D As New Diyalog(DialogResult.Yes, DialogResult.OK)
             Kart.btnKaydet.PerformClick()
             Assert.Equal({Ileti.AskSave, Ileti.Saved}, D.Metinler)
         End Using
+        Assert.Equal("2|Adrese Teslim", Sunucu.Deger("SELECT CAST(MUHKONTINT AS varchar)+'|'+MUHKONTSTR FROM MUHKONTROL WHERE MUHKONTKOD=@p0 AND MUHKONTISLEM=7 AND MUHKONTITEMNO=3", "CK-YENI1"))
         Assert.Equal("Yeni Firma", Sunucu.Deger("SELECT CARUNVAN FROM CARKART WHERE CARKOD=@p0", "CK-YENI1"))
         Assert.Equal(3, Say("ADRESLER", "ADRKOD1=@p0 AND ADRMODUL=2", "CK-YENI1"))
         Assert.Equal("Fatura Sokak 2", Sunucu.Deger("SELECT ADRADRES1 FROM ADRESLER WHERE ADRKOD1=@p0 AND ADRITEMNO=2", "CK-YENI1"))
