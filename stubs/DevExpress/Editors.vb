@@ -929,7 +929,7 @@ Namespace DevExpress.XtraEditors
             Dim f = Properties.GetDateFormat()
             If f.Length = 1 Then f = Globalization.CultureInfo.CurrentCulture.DateTimeFormat.GetAllDateTimePatterns(f(0))(0)
             If System.Text.RegularExpressions.Regex.IsMatch(f, "ddd|MMM|[^dMyHhms.:/ -]") Then Return ""
-            Return System.Text.RegularExpressions.Regex.Replace(f, "d+|M+|H+|h+|m+|s+|y+", Function(p) If(p.Value(0) = "y"c, "yyyy", p.Value.Substring(0, 1) & p.Value.Substring(0, 1)))
+            Return System.Text.RegularExpressions.Regex.Replace(f, "d+|M+|H+|h+|m+|s+|y+", Function(p) If(p.Value(0) = "y"c, "yyyy", New String(p.Value(0), 2)))
         End Function
 
         ''' <summary>A date mask types over the date's digits at the caret, each digit of the edit format a 0 of a simple mask.</summary>
