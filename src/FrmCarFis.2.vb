@@ -249,6 +249,7 @@ Partial Public Class FrmCarFis
 
 
         Catch ex As Exception
+            If Baglan.State = System.Data.ConnectionState.Open Then Baglan.Close()
             Msg.Hata(ex)
         End Try
 
