@@ -132,15 +132,15 @@ Partial Public Class FrmCarFis
                                 kmut.CommandText = "SELECT TOP 1 IRSFISREFNO AS REFNO FROM " + ObredexCommon.Islemler.SirketName + "..IRSFIS WITH(NOLOCK) WHERE IRSFISCARREFNO=@RefNo"
                                 ayraccmdreader = kmut.ExecuteReader
                             Case Moduller.Ban
-                                kmut.CommandText = "SELECT TOP 1 BANFISREFNO AS REFNO FROM " + ObredexCommon.Islemler.SirketName + "..BANKAFIS WITH(NOLOCK) WHERE BANFISTOPCARREFNO=(SELECT TOP 1 CARFISTOPREFNO FROM CARFIS WHERE CARFISREFNO=@RefNo)"
+                                kmut.CommandText = "SELECT TOP 1 BANFISREFNO AS REFNO FROM " + ObredexCommon.Islemler.SirketName + "..BANKAFIS WITH(NOLOCK) WHERE BANFISTOPCARREFNO=(SELECT TOP 1 CARFISTOPREFNO FROM " + ObredexCommon.Islemler.SirketName + "..CARFIS WHERE CARFISREFNO=@RefNo)"
                                 ayraccmdreader = kmut.ExecuteReader
                             Case Moduller.Kas
-                                kmut.CommandText = "SELECT TOP 1 KASFISREFNO AS REFNO FROM " + ObredexCommon.Islemler.SirketName + "..KASAFIS WITH(NOLOCK) WHERE KASFISTOPCARREFNO=(SELECT TOP 1 CARFISTOPREFNO FROM CARFIS WHERE CARFISREFNO=@RefNo)"
+                                kmut.CommandText = "SELECT TOP 1 KASFISREFNO AS REFNO FROM " + ObredexCommon.Islemler.SirketName + "..KASAFIS WITH(NOLOCK) WHERE KASFISTOPCARREFNO=(SELECT TOP 1 CARFISTOPREFNO FROM " + ObredexCommon.Islemler.SirketName + "..CARFIS WHERE CARFISREFNO=@RefNo)"
                                 ayraccmdreader = kmut.ExecuteReader
 
                         End Select
                         ' When no row matches, varKarsiRef stays 0.
-                        If ayraccmdreader.Read Then
+                        If Not ayraccmdreader.IsClosed AndAlso ayraccmdreader.Read Then
                             varKarsiRef = ayraccmdreader("REFNO").ToString
                             ayraccmdreader.Close()
                         Else
