@@ -416,7 +416,7 @@ Partial Public Class FrmCarFis
                 If TipGenel.CARGENFTKARSI = 1 Then
                     If txtcarfiscarkarsikod.Text.Trim <> "" Then
                         If fld = "CARHARCARKARSIKOD" Then
-                            If GridViewCariFisKalem.GetFocusedRowCellValue("CARHARCARKARSIKOD").ToString.Trim = "" Then
+                            If GridViewCariFisKalem.GetFocusedRowCellValue("CARHARCARKARSIKOD")?.ToString.Trim = "" Then
                                 yanbekle = True
                                 GridViewCariFisKalem.SetFocusedRowCellValue("CARHARCARKARSIKOD", txtcarfiscarkarsikod.Text.Trim)
                                 GridViewCariFisKalem.SetFocusedRowCellValue("CARHARCARKARSIUNVAN", txtcarfiscarkarsiunvan.Text.Trim)
