@@ -11,6 +11,7 @@ Partial Public Class FrmCarFis
     ''' attempt.
     ''' </summary>
     Public Sub Kaydet()
+        Dim MySorgu As SqlClient.SqlCommand = Nothing
         Try
             ' An empty reference number means a new voucher, which needs the add permission. Any
             ' other value needs the change permission.
@@ -65,7 +66,7 @@ Tamam:
             End If
             Baglan.Open()
 
-            Dim MySorgu As New SqlClient.SqlCommand
+            MySorgu = New SqlClient.SqlCommand
             MySorgu.Connection = Baglan
 
             Dim MyReader As SqlClient.SqlDataReader = Nothing
@@ -135,6 +136,11 @@ Tamam:
 
         Catch ex As Exception
             Msg.Hata(ex)
+        Finally
+            If MySorgu IsNot Nothing Then
+                MySorgu.Dispose()
+                Baglan.Close()
+            End If
         End Try
     End Sub
 
