@@ -150,6 +150,9 @@ Partial Public Class FrmCarFis
             If yeni.ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' A new voucher is started with the type the user picked. Closing the type list
                 ' without OK changes nothing.
+                If bekle Then
+                    If Msg.Sor(Msg.AskAdd, True) = Windows.Forms.DialogResult.OK Then Else Exit Sub
+                End If
                 yenicarifis(yeni.Result(0).FisTipNo)
             End If
         Catch ex As Exception
@@ -389,6 +392,8 @@ Partial Public Class FrmCarFis
 
         Catch ex As Exception
             Msg.Hata(ex)
+        Finally
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
         End Try
     End Sub
 
@@ -457,7 +462,7 @@ Partial Public Class FrmCarFis
             Dim kart As New FrmListCarKart(True)
             ' The search box is pre-filled with the focused line's current account code. A pick
             ' overwrites that line's code with the trimmed result.
-            Dim prevcar As String = (GridViewCariFisKalem.GetFocusedRowCellValue("CARHARCARKOD")).ToString.Trim
+            Dim prevcar As String = GridViewCariFisKalem.GetFocusedRowCellValue("CARHARCARKOD")?.ToString.Trim
             kart.txtAra.Text = prevcar
             If kart.ShowDialog = Windows.Forms.DialogResult.OK Then
                 yanbekle = True
