@@ -59,6 +59,12 @@ Public Class FrmCarFisTipList
 
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        Finally
+            If Baglan.State = ConnectionState.Open
+                Baglan.Close()
+
+            End If
         End Try
     End Sub
 
