@@ -106,84 +106,85 @@ Partial Public Class FrmCariKart
                 Komut.Parameters.AddWithValue("@SATKOD", If(carkod, ""))
             End If
 
-            Dim dr As SqlDataReader = Komut.ExecuteReader()
-            If dr.Read = True Then
+            Using dr As SqlDataReader = Komut.ExecuteReader()
+                If dr.Read = True Then
 
-                If modul = Obredex.Enums.Moduller.Potansiyel_Nitelikli_Musteri Then
-                    txtdurum.Text = "Yeni Cari Kartı"
-                    ' The incoming code is kept in the special card number field, while txtsatkod
-                    ' is unlocked for the user to edit.
-                    txtOzelKartNo.Text = carkod
-                    txtsatkod.Focus()
-                    Potkart = True
-                    txtsatkod.Properties.ReadOnly = False
-                    btnSil.Enabled = True
-                    txtsatkod.Text = dr("SATKOD").ToString.Trim
-                    txtsatunvan.Text = dr("SATUNVAN").ToString.Trim
-                    txtsatunvan2.Text = dr("SATUNVAN2").ToString.Trim
-                    txtsatunvan3.Text = dr("SATUNVAN3").ToString.Trim
-                    txtsatyetkili.Text = dr("SATYETKILI").ToString.Trim
-                    txtsatyetkili2.Text = dr("SATYETKILI2").ToString.Trim
-                    txtsatyetkili3.Text = dr("SATYETKILI3").ToString.Trim
-                    txtsatozkod1.Text = dr("SATOZKOD1").ToString.Trim
-                    txtsatozkod2.Text = dr("SATOZKOD2").ToString.Trim
-                    txtsatozkod3.Text = dr("SATOZKOD3").ToString.Trim
-                    txtsatozkod4.Text = dr("SATOZKOD4").ToString.Trim
-                    txtsatozkod5.Text = dr("SATOZKOD5").ToString.Trim
-                    txtsataciklama1.Text = dr("SATACIK1").ToString.Trim
-                    txtsataciklama2.Text = dr("SATACIK2").ToString.Trim
-                    txtsataciklama3.Text = dr("SATACIK3").ToString.Trim
-                    txtsataciklama4.Text = dr("SATACIK4").ToString.Trim
-                    txtsataciklama5.Text = dr("SATACIK5").ToString.Trim
-                    txtsatvergidaire.Text = dr("SATVERDAIRE").ToString.Trim
-                    txtsatvergino.Text = dr("SATVERHESNO").ToString.Trim
-                    txtsatsevno.Text = dr("SATSEVNO").ToString.Trim
-                    txtsatasgrupkodu.Text = dr("SATGRUPKODU").ToString.Trim
-                    txtcarsektorgrupkodu.Text = dr("SATSEKTORKODU").ToString.Trim
-                    txtcarbolgegrupkodu.Text = dr("SATBOLGEKODU").ToString.Trim
-                    txtcargrup.Text = dr("SATGRUPKOD").ToString.Trim
-                    txtekchar1.Text = dr("SATEKCHAR1").ToString.Trim
-                    txtmuhkodu.Text = dr("SATMUHKODU").ToString.Trim
-                    AdresYazismaKod = dr("SATYAZADRNO").ToString.Trim
-                    AdresFaturaKod = dr("SATFATADRNO").ToString.Trim
-                    AdresIrsaliyeKod = dr("SATIRSADRNO").ToString.Trim
-                    ' The limits pass through Single, so they show without the n2 format used for
-                    ' the amounts below. A NULL column gives an empty string, which CSng rejects.
-                    ' The exception goes to Msg.Hata, and the fields after this one stay unfilled.
-                    txtsatkredilimit.Text = CStr(CSng(dr("SATKREDILIMIT").ToString.Trim()))
-                    txtsatrisklimit.Text = CStr(CSng(dr("SATRISKLIMIT").ToString.Trim()))
-                    ' CDec throws on a NULL column. "n2" follows the current culture with two
-                    ' decimals, so 1234.5 shows as "1.234,50" under a Turkish culture.
-                    txtteminat.Text = CDec(dr("SATTEMINATTUT")).ToString("n2")
-                    txtsatuyari.Text = dr("SATUYARI").ToString.Trim
-                    ' Only the value 1 checks the blacklist box. Every other number leaves it
-                    ' unchecked.
-                    chksatkaraliste.Checked = If(CInt(dr("SATKARALISTEFLAG")) = 1, True, False)
-                    txtsatkarauyari.Text = dr("SATKARALISTEACK").ToString.Trim
-                    ' SATCALFLAG 0 shows "İzin Verme" and 1 shows "İzin Ver". Any other value,
-                    ' such as 2, shows "Uyar".
-                    txtpotcalflag.Text = If(CInt(dr("SATCALFLAG")) = 0, "İzin Verme", If(CInt(dr("SATCALFLAG")) = 1, "İzin Ver", "Uyar"))
-                    txtborc.Text = CDec(dr("SATBORCTOP")).ToString("n2")
-                    txtalacak.Text = CDec(dr("SATALACAKTOP")).ToString("n2")
-                    txtbakiye.Text = CDec(dr("SATBAKIYE")).ToString("n2")
-                    ' The lookup editors get the raw column values, which are neither trimmed nor
-                    ' converted. The trimmed copies above are kept separately in locals.
-                    txtcaryazisma.EditValue = dr("SATYAZADRNO")
-                    txtcarfatura.EditValue = dr("SATFATADRNO")
-                    txtcarirs.EditValue = dr("SATIRSADRNO")
-                    txtSatIskYuz.Text = CDec(dr("SATISKYUZ")).ToString("n2")
-                    txtSatAlisFiyNo.Text = dr("SATSTKALISFIYNO").ToString.Trim
-                    txtSatSatisFiyNo.Text = dr("SATSTKSATISFIYNO").ToString.Trim
-                    txtSatFiyListesi.Text = dr("SATLISFIYNO").ToString.Trim
-                    txtSatDovKod.Text = dr("SATDOVKOD1").ToString.Trim
-                    txtSatDovTur.Text = dr("SATDOVTUR1").ToString.Trim
+                    If modul = Obredex.Enums.Moduller.Potansiyel_Nitelikli_Musteri Then
+                        txtdurum.Text = "Yeni Cari Kartı"
+                        ' The incoming code is kept in the special card number field, while txtsatkod
+                        ' is unlocked for the user to edit.
+                        txtOzelKartNo.Text = carkod
+                        txtsatkod.Focus()
+                        Potkart = True
+                        txtsatkod.Properties.ReadOnly = False
+                        btnSil.Enabled = True
+                        txtsatkod.Text = dr("SATKOD").ToString.Trim
+                        txtsatunvan.Text = dr("SATUNVAN").ToString.Trim
+                        txtsatunvan2.Text = dr("SATUNVAN2").ToString.Trim
+                        txtsatunvan3.Text = dr("SATUNVAN3").ToString.Trim
+                        txtsatyetkili.Text = dr("SATYETKILI").ToString.Trim
+                        txtsatyetkili2.Text = dr("SATYETKILI2").ToString.Trim
+                        txtsatyetkili3.Text = dr("SATYETKILI3").ToString.Trim
+                        txtsatozkod1.Text = dr("SATOZKOD1").ToString.Trim
+                        txtsatozkod2.Text = dr("SATOZKOD2").ToString.Trim
+                        txtsatozkod3.Text = dr("SATOZKOD3").ToString.Trim
+                        txtsatozkod4.Text = dr("SATOZKOD4").ToString.Trim
+                        txtsatozkod5.Text = dr("SATOZKOD5").ToString.Trim
+                        txtsataciklama1.Text = dr("SATACIK1").ToString.Trim
+                        txtsataciklama2.Text = dr("SATACIK2").ToString.Trim
+                        txtsataciklama3.Text = dr("SATACIK3").ToString.Trim
+                        txtsataciklama4.Text = dr("SATACIK4").ToString.Trim
+                        txtsataciklama5.Text = dr("SATACIK5").ToString.Trim
+                        txtsatvergidaire.Text = dr("SATVERDAIRE").ToString.Trim
+                        txtsatvergino.Text = dr("SATVERHESNO").ToString.Trim
+                        txtsatsevno.Text = dr("SATSEVNO").ToString.Trim
+                        txtsatasgrupkodu.Text = dr("SATGRUPKODU").ToString.Trim
+                        txtcarsektorgrupkodu.Text = dr("SATSEKTORKODU").ToString.Trim
+                        txtcarbolgegrupkodu.Text = dr("SATBOLGEKODU").ToString.Trim
+                        txtcargrup.Text = dr("SATGRUPKOD").ToString.Trim
+                        txtekchar1.Text = dr("SATEKCHAR1").ToString.Trim
+                        txtmuhkodu.Text = dr("SATMUHKODU").ToString.Trim
+                        AdresYazismaKod = dr("SATYAZADRNO").ToString.Trim
+                        AdresFaturaKod = dr("SATFATADRNO").ToString.Trim
+                        AdresIrsaliyeKod = dr("SATIRSADRNO").ToString.Trim
+                        ' The limits pass through Double, so they show without the n2 format used for
+                        ' the amounts below. A NULL column gives an empty string, which CDbl rejects.
+                        ' The exception goes to Msg.Hata, and the fields after this one stay unfilled.
+                        txtsatkredilimit.Text = CStr(CDbl(dr("SATKREDILIMIT").ToString.Trim()))
+                        txtsatrisklimit.Text = CStr(CDbl(dr("SATRISKLIMIT").ToString.Trim()))
+                        ' CDec throws on a NULL column. "n2" follows the current culture with two
+                        ' decimals, so 1234.5 shows as "1.234,50" under a Turkish culture.
+                        txtteminat.Text = CDec(dr("SATTEMINATTUT")).ToString("n2")
+                        txtsatuyari.Text = dr("SATUYARI").ToString.Trim
+                        ' Only the value 1 checks the blacklist box. Every other number leaves it
+                        ' unchecked.
+                        chksatkaraliste.Checked = If(CInt(dr("SATKARALISTEFLAG")) = 1, True, False)
+                        txtsatkarauyari.Text = dr("SATKARALISTEACK").ToString.Trim
+                        ' SATCALFLAG 0 shows "İzin Verme" and 1 shows "İzin Ver". Any other value,
+                        ' such as 2, shows "Uyar".
+                        txtpotcalflag.Text = If(CInt(dr("SATCALFLAG")) = 0, "İzin Verme", If(CInt(dr("SATCALFLAG")) = 1, "İzin Ver", "Uyar"))
+                        txtborc.Text = CDec(dr("SATBORCTOP")).ToString("n2")
+                        txtalacak.Text = CDec(dr("SATALACAKTOP")).ToString("n2")
+                        txtbakiye.Text = CDec(dr("SATBAKIYE")).ToString("n2")
+                        ' The lookup editors get the raw column values, which are neither trimmed nor
+                        ' converted. The trimmed copies above are kept separately in locals.
+                        txtcaryazisma.EditValue = dr("SATYAZADRNO")
+                        txtcarfatura.EditValue = dr("SATFATADRNO")
+                        txtcarirs.EditValue = dr("SATIRSADRNO")
+                        txtSatIskYuz.Text = CDec(dr("SATISKYUZ")).ToString("n2")
+                        txtSatAlisFiyNo.Text = dr("SATSTKALISFIYNO").ToString.Trim
+                        txtSatSatisFiyNo.Text = dr("SATSTKSATISFIYNO").ToString.Trim
+                        txtSatFiyListesi.Text = dr("SATLISFIYNO").ToString.Trim
+                        txtSatDovKod.Text = dr("SATDOVKOD1").ToString.Trim
+                        txtSatDovTur.Text = dr("SATDOVTUR1").ToString.Trim
 
-                    dr.Close()
+                        dr.Close()
 
-                Else
-                    dr.Close()
+                    Else
+                        dr.Close()
+                    End If
                 End If
-            End If
+            End Using
         Catch ex As Exception
             Msg.Hata(ex)
         End Try
@@ -221,7 +222,7 @@ Partial Public Class FrmCariKart
             End If
 
         Catch ex As Exception
-
+            Msg.Hata(ex)
         End Try
 
 
@@ -548,6 +549,8 @@ GoToEnd:
                             btnEntegreHareketDuzenle.Enabled = False
                     End Select
                 End If
+            Else
+                btnEntegreHareketDuzenle.Enabled = False
             End If
         Catch ex As Exception
             Msg.Hata(ex)
