@@ -170,7 +170,7 @@ Partial Public Class FrmCariKart
             _frm.CariGetir(txtsatkod.Text.Trim)
             _frm.ShowDialog()
         Catch ex As Exception
-
+            Msg.Hata(ex)
         End Try
     End Sub
 
@@ -295,6 +295,7 @@ Partial Public Class FrmCariKart
 
     Private Sub GridViewServis_FocusedRowObjectChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowObjectChangedEventArgs) Handles GridViewServis.FocusedRowObjectChanged
         Try
+            If GridViewServis.FocusedRowHandle < 0 Then Exit Sub
             Dim _id As String = (GridViewServis.GetFocusedRowCellValue("SERID")).ToString.Trim
             ' This runs on every focus change, so the list is refreshed for each service row the
             ' user moves to.
@@ -463,6 +464,7 @@ Partial Public Class FrmCariKart
             ' as positive.
             If txtbakiye.Text.Trim = "0,00" Or txtbakiye.Text.Trim = "0" Or txtbakiye.Text.Trim = "" Then
                 txtbakiye.Properties.Appearance.BackColor = Color.White
+                txtbakiye.Properties.Appearance.ForeColor = Color.Black
             Else
                 ' Text that isn't numeric leaves the current colours unchanged.
                 If IsNumeric(txtbakiye.Text.Trim) Then
