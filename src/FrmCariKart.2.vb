@@ -100,7 +100,7 @@ Partial Public Class FrmCariKart
             ObredexCommon.Obredex.Editors.HaneBoy.Column(Me.colSTKTEDSIPMINMIKTAR, ObredexCommon.Islemler.HaneBoy.Miktar, ObredexCommon.Obredex.Editors.HaneBoy.ButtonType.Yok)
 
         Catch ex As Exception
-
+            Msg.Hata(ex)
         End Try
 
     End Sub
