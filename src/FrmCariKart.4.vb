@@ -349,9 +349,9 @@ Partial Public Class FrmCariKart
                     End If
                 End If
 
-                ' Number fields are written into the SQL text. Each value goes through CSng and
-                ' then its comma is replaced with a dot, so 1234,5 becomes '1234.5'. CSng keeps
-                ' about seven significant digits, so larger amounts are rounded. The call flag
+                ' Number fields are written into the SQL text. Each amount goes through CDec (the
+                ' discount rate through CSng) and then its comma is replaced with a dot, so 1234,5
+                ' becomes '1234.5'. CSng keeps about seven significant digits. The call flag
                 ' maps "İzin Verme" to 0, "İzin Ver" to 1 and anything else to 2. Debit, credit
                 ' and balance start at 0.
                 If modul = 2 Then 'Cari İse
@@ -367,12 +367,12 @@ Partial Public Class FrmCariKart
                     @vergiDaire,@vergiNo,@ozelKartNo,
                     @aciklama1,@aciklama2,@aciklama3,@aciklama4,@aciklama5,
                     '" & CStr(If(txtpotcalflag.Text.Trim = "İzin Verme", 0, If(txtpotcalflag.Text.Trim = "İzin Ver", 1, 2))) & "',@uyari,
-                    '" & Replace(CSng(If(txtsatkredilimit.Text.Trim = "", 0, CDec(txtsatkredilimit.Text.Trim))).ToString(), ",", ".") & "',
-                    '" & Replace(CSng(If(txtsatrisklimit.Text.Trim = "", 0, CDec(txtsatrisklimit.Text.Trim))).ToString(), ",", ".") & "',
+                    '" & Replace(CDec(If(txtsatkredilimit.Text.Trim = "", 0, CDec(txtsatkredilimit.Text.Trim))).ToString(), ",", ".") & "',
+                    '" & Replace(CDec(If(txtsatrisklimit.Text.Trim = "", 0, CDec(txtsatrisklimit.Text.Trim))).ToString(), ",", ".") & "',
                     @grupKod,@sektorKodu,@bolgeKodu,@yazismaAdrNo,
                     @faturaAdrNo,@irsaliyeAdrNo,0,0,0,@asGrupKodu,
                     '" & CStr(If(chksatkaraliste.Checked, 1, 0)) & "',@karaListeAck,5,@muhKodu,@ekChar1,
-                    '" & Replace(CSng(If(txtteminat.Text.Trim = "", 0, CDec(txtteminat.Text.Trim))).ToString(), ",", ".") & "',
+                    '" & Replace(CDec(If(txtteminat.Text.Trim = "", 0, CDec(txtteminat.Text.Trim))).ToString(), ",", ".") & "',
                     '" & Replace(CSng(If(txtSatIskYuz.Text.Trim = "", 0, CDec(txtSatIskYuz.Text.Trim))).ToString(), ",", ".") & "',
                     @alisFiyNo,@satisFiyNo,@fiyListesi,
                     @dovKod,@dovTur,@firmaTipi,
@@ -442,12 +442,12 @@ Partial Public Class FrmCariKart
                     @vergiDaire,@vergiNo,@ozelKartNo,
                     @aciklama1,@aciklama2,@aciklama3,
                     @aciklama4,@aciklama5,'" & CStr(If(txtpotcalflag.Text.Trim = "İzin Verme", 0, If(txtpotcalflag.Text.Trim = "İzin Ver", 1, 2))) & "',
-                    @uyari,'" & Replace(CSng(If(txtsatkredilimit.Text.Trim = "", 0, CDec(txtsatkredilimit.Text.Trim))).ToString(), ",", ".") & "',
-                    '" & Replace(CSng(If(txtsatrisklimit.Text.Trim = "", 0, CDec(txtsatrisklimit.Text.Trim))).ToString(), ",", ".") & "',
+                    @uyari,'" & Replace(CDec(If(txtsatkredilimit.Text.Trim = "", 0, CDec(txtsatkredilimit.Text.Trim))).ToString(), ",", ".") & "',
+                    '" & Replace(CDec(If(txtsatrisklimit.Text.Trim = "", 0, CDec(txtsatrisklimit.Text.Trim))).ToString(), ",", ".") & "',
                     @grupKod,@sektorKodu,@bolgeKodu,@yazismaAdrNo,
                     @faturaAdrNo,@irsaliyeAdrNo,0,0,0,@asGrupKodu,
                     '" & CStr(If(chksatkaraliste.Checked, 1, 0)) & "',@karaListeAck,5,@muhKodu,@ekChar1,
-                    '" & Replace(CSng(If(txtteminat.Text.Trim = "", 0, CDec(txtteminat.Text.Trim))).ToString(), ",", ".") & "',
+                    '" & Replace(CDec(If(txtteminat.Text.Trim = "", 0, CDec(txtteminat.Text.Trim))).ToString(), ",", ".") & "',
                     '" & Replace(CSng(If(txtSatIskYuz.Text.Trim = "", 0, CDec(txtSatIskYuz.Text.Trim))).ToString(), ",", ".") & "',
                     @alisFiyNo,@satisFiyNo,@fiyListesi,
                     @dovKod,@dovTur,@firmaTipi,@odemeGun)"
