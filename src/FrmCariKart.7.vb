@@ -341,10 +341,9 @@ Partial Public Class FrmCariKart
                     dr = Komut.ExecuteReader
                     If dr.Read Then
                         RESIM = CType(dr("RESIMDETAY"), Byte())
-                        Using mstream As New MemoryStream(RESIM)
-                            resimm = Image.FromStream(mstream)
-                            txtlogo.Image = resimm
-                        End Using
+                        Dim mstream As New MemoryStream(RESIM)
+                        resimm = Image.FromStream(mstream)
+                        txtlogo.Image = resimm
                         dr.Close()
                     Else
                         txtlogo.Image = My.Resources.Resources.ResimYok
