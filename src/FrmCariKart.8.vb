@@ -464,6 +464,7 @@ SELECT BASKOD AS 'BASLIK',
                     'sec butonuna basılınca form kapatılır ve Stkkod a result[0] degeri aktarılır 
                     gridViewTedarik.SetFocusedRowCellValue("STKTEDSTKKOD", form.Result(0).StkKod)
                 End If
+                form.Dispose()
             ElseIf e.Button.Index = 1 Then
                 'gitbutonuna basılınca (seçme butonunun yanındaki buton)yapılcak islemler.
                 If gridViewTedarik.GetFocusedRowCellValue("STKTEDSTKKOD").ToString.Trim <> "" Then ' stok kart kodu varsa ..
@@ -474,6 +475,7 @@ SELECT BASKOD AS 'BASLIK',
                     ' The tab is set before ShowDialog so the stock card opens on tabBaglantilar.
                     form.tabStkkart.SelectedTabPage = form.tabBaglantilar 'gidilen stk kartının açılışta hangi sekmede açılacağının belirlenmesi
                     form.ShowDialog() ' form gösterilir.
+                    form.Dispose()
                 Else
                     Msg.Mesaj("Stok Kartı Bulunamadı ...", True)
                 End If
@@ -489,6 +491,7 @@ SELECT BASKOD AS 'BASLIK',
             ' Only an OK result changes the field; cancelling leaves the previous code. The other
             ' pickers below follow the same rule.
             If liste.ShowDialog = DialogResult.OK Then txtSatDovKod.Text = liste.Result(0).DovKod
+            liste.Dispose()
         Catch ex As Exception
             Msg.Hata(ex)
         End Try
@@ -497,6 +500,7 @@ SELECT BASKOD AS 'BASLIK',
         Try
             Dim liste As New ObredexForms.FrmListDovizTur
             If liste.ShowDialog = DialogResult.OK Then txtSatDovTur.Text = liste.Result(0).DovTurKod
+            liste.Dispose()
         Catch ex As Exception
             Msg.Hata(ex)
         End Try
@@ -505,6 +509,7 @@ SELECT BASKOD AS 'BASLIK',
         Try
             Dim liste As New ObredexForms.FrmListCarFiyat
             If liste.ShowDialog = DialogResult.OK Then txtSatFiyListesi.Text = liste.Result(0).FiyNo
+            liste.Dispose()
         Catch ex As Exception
             Msg.Hata(ex)
         End Try
@@ -513,6 +518,7 @@ SELECT BASKOD AS 'BASLIK',
         Try
             Dim liste As New ObredexForms.FrmListStkFiyatTip
             If liste.ShowDialog = DialogResult.OK Then txtSatAlisFiyNo.Text = liste.Result(0).FiyNo
+            liste.Dispose()
         Catch ex As Exception
             Msg.Hata(ex)
         End Try
