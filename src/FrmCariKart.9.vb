@@ -33,7 +33,9 @@ Partial Public Class FrmCariKart
             openFileDialog.Filter = "Resim Dosyaları (*.JPG;*.PNG;*.GIF)|*.jpg;*.png;*.gif"
             If openFileDialog.ShowDialog() = DialogResult.OK Then
                 ' Seçilen resmi pictureBox'a yükleyin
-                txtlogo.Image = Image.FromFile(openFileDialog.FileName)
+                Dim eskiResim = txtlogo.Image
+                txtlogo.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(openFileDialog.FileName)))
+                If eskiResim IsNot Nothing Then eskiResim.Dispose()
             End If
 
         Catch ex As Exception
@@ -54,12 +56,10 @@ Partial Public Class FrmCariKart
 #End Region
     Private Sub GridControl6_DoubleClick(sender As Object, e As EventArgs) Handles GridControl6.DoubleClick, btnAktiviteDuzenle.ItemClick
         Try
-            Dim TREFNO As Integer = CInt(GridViewAktivite.GetFocusedRowCellValue("TEKAKTREFNO").ToString)
-            ' The activity screen opens with the module stored on the row, not this form's modul.
-            Dim TMODUL As Integer = CInt(GridViewAktivite.GetFocusedRowCellValue("TEKAKTMODUL").ToString)
-
-
             If GridViewAktivite.FocusedRowHandle >= 0 Then
+                Dim TREFNO As Integer = CInt(GridViewAktivite.GetFocusedRowCellValue("TEKAKTREFNO").ToString)
+                ' The activity screen opens with the module stored on the row, not this form's modul.
+                Dim TMODUL As Integer = CInt(GridViewAktivite.GetFocusedRowCellValue("TEKAKTMODUL").ToString)
                 Dim frm As New ObredexCrmForms.FrmAktivite(0, txtsatkod.Text.Trim, TMODUL)
                 ' The account code goes as the third argument only when the activity has no
                 ' reference (TREFNO = 0); otherwise an empty string is passed.
@@ -501,8 +501,9 @@ Partial Public Class FrmCariKart
 
             End If
         Catch ex As Exception
-
-
+            Msg.Hata(ex)
+        Finally
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
         End Try
     End Sub
 
