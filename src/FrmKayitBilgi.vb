@@ -71,6 +71,8 @@ Public Class FrmKayitBilgi
         Catch ex As Exception
             ' After the error message, the function returns Nothing, which Load then binds.
             Msg.Hata(ex)
+        Finally
+            Baglan.Close()
         End Try
     End Function
 
