@@ -28,7 +28,7 @@ Public Class FrmListCarAdres
 
     End Sub
     ''' <summary>
-    ''' Any failure is swallowed, and the form then opens with empty grids and no filter items.
+    ''' Any failure is reported to the user, and the form then opens with whatever was loaded.
     ''' </summary>
     Sub Liste()
         Try
@@ -85,6 +85,11 @@ Public Class FrmListCarAdres
             Next
             RadioGroup1.SelectedIndex = 0
         Catch ex As Exception
+            Msg.Hata(ex)
+        Finally
+            If Baglan.State = ConnectionState.Open Then
+                Baglan.Close()
+            End If
         End Try
     End Sub
     Private Sub GridControl1_DoubleClick(sender As Object, e As EventArgs) Handles GridControl1.DoubleClick
