@@ -548,7 +548,7 @@ Partial Class FrmListCarHar
         Me.GridColumn27.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
         Me.GridColumn27.FieldName = "CARHARVADETAR"
         Me.GridColumn27.GroupFormat.FormatString = "d"
-        Me.GridColumn27.GroupFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.GridColumn27.GroupFormat.FormatType = DevExpress.Utils.FormatType.DateTime
         Me.GridColumn27.Name = "GridColumn27"
         Me.GridColumn27.Visible = True
         Me.GridColumn27.VisibleIndex = 17
