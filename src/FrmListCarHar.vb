@@ -89,13 +89,14 @@ where 1=1" & k & RefNoKisit
 
     Private Sub btnYeniCariFisi_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnYeniCariFisi.ItemClick
         Try
-            Dim frm As New FrmCarFisTipList
-            If frm.ShowDialog = DialogResult.OK Then
-                Dim f As New FrmCarFis
-                ' Only the first picked slip type is used.
-                f.yenicarifis(frm.Result(0).FisTipNo)
-                f.Show()
-            End If
+            Using frm As New FrmCarFisTipList
+                If frm.ShowDialog = DialogResult.OK Then
+                    Dim f As New FrmCarFis
+                    ' Only the first picked slip type is used.
+                    f.yenicarifis(frm.Result(0).FisTipNo)
+                    f.Show()
+                End If
+            End Using
         Catch ex As Exception
 
         End Try
@@ -223,7 +224,7 @@ where 1=1" & k & RefNoKisit
             If GridViewCarFisKalemListesi.FocusedRowHandle >= 0 Then
                 ' Every source other than Cari enables the integrated-slip button. A null cell
                 ' throws on ToString and is reported.
-                Dim SrcFis As Integer = GridViewCarFisKalemListesi.GetFocusedRowCellValue("CARFISKAYNAK").ToString
+                Dim SrcFis As Integer = GridViewCarFisKalemListesi.GetFocusedRowCellValue("CARHARKAYNAK").ToString
 
                 If SrcFis = Obredex.Enums.Moduller.Cari Then
                     btnEntegreFisDuzenle.Enabled = False
