@@ -234,6 +234,7 @@ UPPER(CARKOD) + ' ' + UPPER(CARUNVAN) + ' ' + UPPER(CARYETKILI) LIKE '%' + '" & 
 
             Obredex.Data.DataFill.View(Islemler.Command, GridControl1)
         Catch ex As Exception
+            Msg.Hata(ex)
         End Try
     End Sub
 #End Region
@@ -280,6 +281,7 @@ UPPER(CARKOD) + ' ' + UPPER(CARUNVAN) + ' ' + UPPER(CARYETKILI) LIKE '%' + '" & 
                     Dim Frm As New FrmCariKart(Obredex.Enums.Moduller.Cari, FrmCariKart.PotType.Musteri)
                     Frm.Eski_carkart(CariKodu)
                     Frm.ShowDialog()
+                    Frm.Dispose()
                 End If
             End If
         Catch ex As Exception
