@@ -46,6 +46,8 @@ where CMGISLEMNO=0 and CMGGRUPKOD + ' ' + CMGGRUPADI like  '%' + @Ara + '%' orde
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
         Catch ex As Exception
             Msg.Hata(ex)
+        Finally
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
         End Try
     End Sub
     Private Sub txtAra_TextChanged(sender As Object, e As EventArgs) Handles txtAra.TextChanged
