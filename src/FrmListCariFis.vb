@@ -210,7 +210,8 @@ WITH(NOLOCK) ORDER BY ISLEMNO ASC"
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
 
         Catch ex As Exception
-
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
+            Msg.Hata(ex)
         End Try
     End Sub
 
@@ -316,27 +317,27 @@ WITH(NOLOCK) ORDER BY ISLEMNO ASC"
             Dim FisRefNo = dr("CARFISREFNO").ToString.Trim
 
             If FormDialog Then
-                ' Any DBNull among these columns makes its cast throw before Add runs. In that
+                ' Any DBNull among the non-text columns makes its cast throw before Add runs. In that
                 ' case no item is added, the dialog stays open, and only the message is shown.
                 Result.Add(New IResult With {.Tar = dr("CARFISTAR"),
                                              .FisRefNo = dr("CARFISREFNO"),
                                              .Kaynak = dr("CARFISKAYNAK"),
-                                             .KarsiFisRefNo = dr("CARFISKARREFNO"),
+                                             .KarsiFisRefNo = dr("CARFISKARREFNO").ToString,
                                              .MuhFisRefNo = dr("CARFISMUHREFNO"),
                                              .TransferRefNo = dr("CARFISTRNREFNO"),
-                                             .CarKarsiUnvan = dr("CARFISCARKARSIUNVAN"),
-                                             .CarKod = dr("CARFISCARKOD"),
-                                             .CarUnvan = dr("CARFISCARUNVAN"),
+                                             .CarKarsiUnvan = dr("CARFISCARKARSIUNVAN").ToString,
+                                             .CarKod = dr("CARFISCARKOD").ToString,
+                                             .CarUnvan = dr("CARFISCARUNVAN").ToString,
                                              .FisTip = dr("CARFISTIPI"),
-                                             .Ozkod1 = dr("CARFISOZKOD1"),
-                                             .Ozkod2 = dr("CARFISOZKOD2"),
-                                             .Ozkod3 = dr("CARFISOZKOD3"),
-                                             .Acikla1 = dr("CARFISACIKLAMA1"),
-                                             .Acikla2 = dr("CARFISACIKLAMA2"),
-                                             .Acikla3 = dr("CARFISACIKLAMA3"),
-                                             .EvrakNo1 = dr("CARFISEVRAKNO1"),
-                                             .EvrakNo2 = dr("CARFISEVRAKNO2"),
-                                             .EvrakNo3 = dr("CARFISEVRAKNO3")})
+                                             .Ozkod1 = dr("CARFISOZKOD1").ToString,
+                                             .Ozkod2 = dr("CARFISOZKOD2").ToString,
+                                             .Ozkod3 = dr("CARFISOZKOD3").ToString,
+                                             .Acikla1 = dr("CARFISACIKLAMA1").ToString,
+                                             .Acikla2 = dr("CARFISACIKLAMA2").ToString,
+                                             .Acikla3 = dr("CARFISACIKLAMA3").ToString,
+                                             .EvrakNo1 = dr("CARFISEVRAKNO1").ToString,
+                                             .EvrakNo2 = dr("CARFISEVRAKNO2").ToString,
+                                             .EvrakNo3 = dr("CARFISEVRAKNO3").ToString})
 
 
                 ' Setting DialogResult closes the form when it was shown with ShowDialog. The
