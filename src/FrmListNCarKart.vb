@@ -68,6 +68,8 @@ Public Class FrmListNCarKart
             view.Indicator()
             List()
         Catch ex As Exception
+            Msg.Hata(ex)
+            List()
         End Try
     End Sub
 
@@ -103,6 +105,7 @@ ISNULL(VERGI_NUMARASI,'') VERGI_NUMARASI from TBLCASABIT with(nolock) WHERE CARI
             DataFill.View(Islemler.Command, GridControl1)
 
         Catch ex As Exception
+            Msg.Hata(ex)
         End Try
     End Sub
 
