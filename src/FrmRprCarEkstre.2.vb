@@ -97,6 +97,7 @@ Partial Public Class FrmRprCarEkstre
 
 
         Catch ex As Exception
+            Msg.Hata(ex)
         End Try
 
     End Sub
