@@ -14,12 +14,13 @@ Partial Public Class FrmRprCarEkstre
         Try
             ' A missing or non-numeric Tag makes CInt throw, and the error is reported through
             ' Msg.Hata.
-            Dim frm As New FrmListOzkod(CInt(TryCast(sender, DevExpress.XtraEditors.ButtonEdit).Tag), Moduller.CariHesaplar)
-            If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
-                ' Only the first selected entry is used, and it goes into the box that was
-                ' clicked.
-                TryCast(sender, DevExpress.XtraEditors.ButtonEdit).Text = frm.Result(0).OzKod
-            End If
+            Using frm As New FrmListOzkod(CInt(TryCast(sender, DevExpress.XtraEditors.ButtonEdit).Tag), Moduller.CariHesaplar)
+                If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
+                    ' Only the first selected entry is used, and it goes into the box that was
+                    ' clicked.
+                    TryCast(sender, DevExpress.XtraEditors.ButtonEdit).Text = frm.Result(0).OzKod
+                End If
+            End Using
         Catch ex As Exception
             Msg.Hata(ex)
         End Try
@@ -39,16 +40,17 @@ Partial Public Class FrmRprCarEkstre
                     cmd.CommandText = "SELECT TOP 1 CARKOD,CARUNVAN FROM  " & ObredexCommon.Islemler.SirketName & "..CARKART WITH(NOLOCK) " &
                                        " WHERE CARKOD=@CARKOD"
                     cmd.Parameters.AddWithValue("@CARKOD", txtCarKod2.Text)
-                    Dim _rdget As SqlClient.SqlDataReader = cmd.ExecuteReader
-                    ' If no account matches, the typed code and the current title are left
-                    ' unchanged.
-                    If _rdget.Read Then
-                        txtCarKod2.Text = _rdget("CARKOD")
-                        txtCarUnvan2.Text = _rdget("CARUNVAN")
-                        _rdget.Close()
-                    Else
-                        _rdget.Close()
-                    End If
+                    Using _rdget As SqlClient.SqlDataReader = cmd.ExecuteReader
+                        ' If no account matches, the typed code and the current title are left
+                        ' unchanged.
+                        If _rdget.Read Then
+                            txtCarKod2.Text = _rdget("CARKOD")
+                            txtCarUnvan2.Text = _rdget("CARUNVAN")
+                            _rdget.Close()
+                        Else
+                            _rdget.Close()
+                        End If
+                    End Using
                 End If
             End If
         Catch ex As Exception
@@ -74,6 +76,8 @@ Partial Public Class FrmRprCarEkstre
         End Try
     End Sub
 
+    Private Shared ReadOnly fntKalin As New Font("Tahoma", 8.25F, FontStyle.Bold)
+
     ''' <summary>
     ''' Any styling error is swallowed, so the cell keeps its default look and painting goes on.
     ''' </summary>
@@ -82,7 +86,7 @@ Partial Public Class FrmRprCarEkstre
             If e.RowHandle >= 0 Then
                 If e.Column.FieldName = "TARIH" Then
                     If e.CellValue.ToString = "Nakli Yekun" Or e.CellValue.ToString = "Toplam" Then
-                        e.Appearance.Font = New Font("Tahoma", 8.25F, FontStyle.Bold)
+                        e.Appearance.Font = fntKalin
                     End If
                 End If
             End If
