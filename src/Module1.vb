@@ -51,7 +51,13 @@ Module Module1
                 Dim img As Image
                 ' Any icon failure falls back to planlama16, so one file cannot stop the listing.
                 Try
-                    img = Module1.GetShellIcon(di.FullName).ToBitmap
+                    Dim ico As Icon = Module1.GetShellIcon(di.FullName)
+                    Try
+                        img = ico.ToBitmap
+                    Finally
+                        DestroyIcon(ico.Handle)
+                        ico.Dispose()
+                    End Try
                 Catch ex As Exception
                     img = My.Resources.planlama16
                 End Try
@@ -78,6 +84,8 @@ Module Module1
     End Structure
 
     Private Declare Auto Function SHGetFileInfo Lib "Shell32.dll" (ByVal path As String, ByVal attributes As Integer, ByRef info As SHFILEINFO, ByVal infoSize As Integer, ByVal flags As Integer) As IntPtr
+
+    Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
 
     Public Function GetShellIcon(ByVal path As String) As System.Drawing.Icon
         Dim info As New SHFILEINFO()
