@@ -14,6 +14,8 @@ Namespace My
         
 #Region "My.Settings Özellik Otomatik Eşitleme"
 #If _MyType = "WindowsForms" Then
+    Private Shared addedHandler As Boolean
+    Private Shared addedHandlerLockObject As New Object
     Private Shared Sub AutoSaveSettings()
         If My.Application.SaveMySettingsOnExit Then
             My.Settings.Save()
@@ -26,9 +28,12 @@ Namespace My
             Get
                 
 #If _MyType = "WindowsForms" Then
-               If Not Application.SaveMySettingsOnExit Then
-                   AddHandler Application.Shutdown, AddressOf AutoSaveSettings
-               End If
+               SyncLock addedHandlerLockObject
+                   If Not addedHandler Then
+                       AddHandler Application.Shutdown, AddressOf AutoSaveSettings
+                       addedHandler = True
+                   End If
+               End SyncLock
 #End If
                 Return defaultInstance
             End Get
