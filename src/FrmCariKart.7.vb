@@ -138,11 +138,11 @@ Partial Public Class FrmCariKart
                     caradresno = dr("CARFATADRNO").ToString.Trim
                     caririsaliyeadresno = dr("CARIRSADRNO").ToString.Trim
 
-                    ' CSng then CStr re-renders the limit without fixed decimals. A stored 1500.00
+                    ' CDbl then CStr re-renders the limit without fixed decimals. A stored 1500.00
                     ' shows as 1500, unlike the two-decimal "n2" amounts below. Parsing uses the
                     ' current culture, the same one ToString produced.
-                    txtsatkredilimit.Text = CStr(CSng(dr("CARKREDILIMIT").ToString.Trim))
-                    txtsatrisklimit.Text = CStr(CSng(dr("CARRISKLIMIT").ToString.Trim))
+                    txtsatkredilimit.Text = CStr(CDbl(dr("CARKREDILIMIT").ToString.Trim))
+                    txtsatrisklimit.Text = CStr(CDbl(dr("CARRISKLIMIT").ToString.Trim))
 
                     ' CDec and CInt on a DBNull column throw, so these numeric columns must be
                     ' non-null. Otherwise the card loads only up to this point and the error is
@@ -232,8 +232,8 @@ Partial Public Class FrmCariKart
                     caradresno = dr("SATFATADRNO").ToString.Trim
                     caririsaliyeadresno = dr("SATIRSADRNO").ToString.Trim
 
-                    txtsatkredilimit.Text = CStr(CSng(dr("SATKREDILIMIT").ToString.Trim))
-                    txtsatrisklimit.Text = CStr(CSng(dr("SATRISKLIMIT").ToString.Trim))
+                    txtsatkredilimit.Text = CStr(CDbl(dr("SATKREDILIMIT").ToString.Trim))
+                    txtsatrisklimit.Text = CStr(CDbl(dr("SATRISKLIMIT").ToString.Trim))
 
                     txtteminat.Text = CDec(dr("SATTEMINATTUT")).ToString("n2")
                     txtsatuyari.Text = dr("SATUYARI").ToString.Trim
