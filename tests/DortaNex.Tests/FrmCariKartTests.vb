@@ -92,6 +92,7 @@ Public Class FrmCariKartTests
         Kart.txtsattcno.Text = "12345678901"
         Kart.GridViewAdresler.SetRowCellValue(1, "Adres 1", "Fatura Sokak 2")
         Kart.txtteslimat.EditValue = 2
+        Kart.txtsatkredilimit.Text = "12345678,91"
         Using D As New Diyalog(DialogResult.Yes, DialogResult.OK)
             Kart.btnKaydet.PerformClick()
             Assert.Equal({Ileti.AskSave, Ileti.Saved}, D.Metinler)
@@ -107,6 +108,9 @@ Public Class FrmCariKartTests
         ' A plain save reopens the stored card.
         Assert.Equal("Eski Cari Kartı", Kart.txtdurum.Text)
         Assert.Equal("Fatura Sokak 2", Kart.GridViewAdresler.GetRowCellValue(1, "Adres 1"))
+        ' A limit past Single's seven digits is stored and shown whole.
+        Assert.Equal(12345678.91D, CDec(Sunucu.Deger("SELECT CARKREDILIMIT FROM CARKART WHERE CARKOD=@p0", "CK-YENI1")))
+        Assert.Equal("12345678,91", Kart.txtsatkredilimit.Text)
         Kart.Close()
     End Sub
 
