@@ -467,6 +467,11 @@ Public Class FrmCarFisTests
             Assert.Equal({Ileti.AskAdd}, D.Metinler)
         End Using
         Assert.Equal(R1.ToString, Fis.txtcarfisrefno.Text)
+        Using D As New Diyalog(Secen("CARFTNO", TipSatir), DialogResult.No)
+            Fis.btnYeni.PerformClick()
+            Assert.Equal({"Cari Fiş Tip Listesi", Ileti.AskAdd}, D.Metinler)
+        End Using
+        Assert.Equal(R1.ToString, Fis.txtcarfisrefno.Text)
         Kapat(Fis)
     End Sub
 
