@@ -146,7 +146,6 @@ Public Class FrmCarFisTests
     End Function
 #End Region
 
-    ' 1
     <Fact>
     Public Sub AnaMenu_YeniFis_TipListesiAramaVeEnterIleAcilir()
         AcikKapat(Of FrmCarFis)()
@@ -172,7 +171,6 @@ Public Class FrmCarFisTests
         Ana.Dispose()
     End Sub
 
-    ' 2
     <Fact>
     Public Sub Satirlar_CariIslemBorcAlacakSecicilerVeToplamlar()
         Sunucu.Deger("INSERT INTO DNMASTER..DOVIZKOD (DOVKOD, DOVADI) VALUES ('CFD', 'Cfs Dovizi')")
@@ -252,7 +250,6 @@ Public Class FrmCarFisTests
         Kapat(Fis)
     End Sub
 
-    ' 3
     <Fact>
     Public Sub Kaydet_SatirlarCarharaBakiyeyeNumaraVeBosAlanlaraYazilir()
         Dim Once = Bakiye("CF-C")
@@ -434,7 +431,6 @@ Public Class FrmCarFisTests
         Kapat(Fis)
     End Sub
 
-    ' 4
     <Fact>
     Public Sub Liste_FisAcar_IlkOncekiSonrakiSonTipIcindeGezer()
         Dim R1 = KayitliFis("CF-A", 11D, TipKarsi)
@@ -475,7 +471,6 @@ Public Class FrmCarFisTests
         Kapat(Fis)
     End Sub
 
-    ' 5
     <Fact>
     Public Sub Sil_IkiSoruylaSilerAyniTipteYeniFisAcar()
         Dim RefNo = KayitliFis("CF-10", 50D, TipSatir)
@@ -502,7 +497,6 @@ Public Class FrmCarFisTests
         Kapat(Fis)
     End Sub
 
-    ' 6
     <Fact>
     Public Sub Yazdir_VeKayitBilgisi()
         Dim RefNo = KayitliFis("CF-A", 7D)
@@ -526,7 +520,6 @@ Public Class FrmCarFisTests
         Kapat(Fis)
     End Sub
 
-    ' 7
     <Fact>
     Public Sub DetayMenu_YeniKartCariVeKarsiCariKartVeEkstreleri()
         AcikKapat(Of FrmCariKart)()
@@ -555,7 +548,6 @@ Public Class FrmCarFisTests
         Kapat(Fis)
     End Sub
 
-    ' 8
     <Fact>
     Public Sub DovizEvrakNoAktarimiVeCtrlBBakiye()
         Dim Fis = YeniFis(TipSatir)
@@ -593,7 +585,6 @@ Public Class FrmCarFisTests
         Kapat(Fis)
     End Sub
 
-    ' 9
     <Fact>
     Public Sub IzgaraAraclari()
         Dim Fis = YeniFis(TipSatir)
@@ -634,7 +625,6 @@ Public Class FrmCarFisTests
         Kapat(Fis)
     End Sub
 
-    ' 10
     <Fact>
     Public Sub Kapat_KaydedilmemisDegisiklikteSorar()
         Dim Fis = YeniFis()
@@ -657,7 +647,6 @@ Public Class FrmCarFisTests
         Fis.Dispose()
     End Sub
 
-    ' 11
     <Fact>
     Public Sub KaynakBelgeButonlari_LisanssizKapali()
         For Each Kaynak In {3, 4, 38, 39}
