@@ -108,9 +108,9 @@ Partial Public Class FrmCarFis
                 Try
                     Dim varKarsiRef As Integer = 0
                     lblKarsiRefTxt.Text = "Kaynak Ref. No"
-                    ' With source 2, the counter reference is the stored CARFISKARREFNO, but only
+                    ' With the Cari source, the counter reference is the stored CARFISKARREFNO, but only
                     ' for a cari-to-cari type. Every other type shows 0.
-                    If txtcarfiskaynak.EditValue = 2 Then
+                    If txtcarfiskaynak.EditValue = Moduller.Cari Then
                         lblKarsiRefTxt.Text = "Karşı Ref. No"
                         If (TipGenel.CARGENFTKARSI = 1) Then
                             varKarsiRef = txtcarfiskarrefno.Text

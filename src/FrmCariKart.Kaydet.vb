@@ -26,13 +26,13 @@ Partial Public Class FrmCariKart
             ' modul 2 covers account cards and 43 covers prospect cards. The permission number
             ' depends on whether the status text marks a new card, and any other module skips the
             ' permission check.
-            If modul = 2 Then
+            If modul = Moduller.Cari Then
                 If txtdurum.Text = "Yeni Cari Kartı" Then
                     If Yetki.Cari(1, True) = False Then Exit Sub
                 Else
                     If Yetki.Cari(3, True) = False Then Exit Sub
                 End If
-            ElseIf modul = 43 Then
+            ElseIf modul = Moduller.Potansiyel Then
                 If txtdurum.Text = "Yeni Potansiyel Müşteri Adayı" Or txtdurum.Text = "Yeni Potansiyel Tedarikçi Adayı" Then
                     If Yetki.Cari(2, True) = False Then Exit Sub
                 Else
@@ -64,7 +64,7 @@ Partial Public Class FrmCariKart
             ' After a prospect is converted, its SATKART row gets the new account code in
             ' SATOZELKARTNO (see the Potkart block). A match on this card's special number
             ' therefore means the prospect was already converted, and it may no longer be edited.
-            If modul = 43 And (txtdurum.Text = "Eski Potansiyel Müşteri Adayı" Or txtdurum.Text = "Eski Potansiyel Tedarikçi Adayı") Then
+            If modul = Moduller.Potansiyel And (txtdurum.Text = "Eski Potansiyel Müşteri Adayı" Or txtdurum.Text = "Eski Potansiyel Tedarikçi Adayı") Then
 
                 If Baglan.State = ConnectionState.Closed Then Baglan.Open()
                 If txtOzelKartNo.Text.Trim() <> "" Then
@@ -82,7 +82,7 @@ Partial Public Class FrmCariKart
 
             ' These checks run only for account cards whose firm type is not YurtICiGercek.
             ' Prospects and that type skip them.
-            If (modul = 2 And txtFirmaTipi.EditValue <> ObredexCommon.Obredex.Enums.Eta.MusteriTipi.YurtICiGercek) Then
+            If (modul = Moduller.Cari And txtFirmaTipi.EditValue <> ObredexCommon.Obredex.Enums.Eta.MusteriTipi.YurtICiGercek) Then
                 ' Empty limits are filled with zero text; the insert itself also treats an empty
                 ' limit as 0.
                 If txtsatkredilimit.Text.Trim = "" Then txtsatkredilimit.Text = "0,00"
@@ -214,7 +214,7 @@ Partial Public Class FrmCariKart
                 ' For new cards with the CRM module on, a "created" activity and its link row are
                 ' logged instead of clearing old rows. Dates are written as yyyyMMdd text taken
                 ' from the local clock.
-                If modul = 2 And txtdurum.Text = "Yeni Cari Kartı" And Config(0).MdlCrm = True Then
+                If modul = Moduller.Cari And txtdurum.Text = "Yeni Cari Kartı" And Config(0).MdlCrm = True Then
                     Komut.Parameters.Clear()
                     Komut.CommandText = "INSERT INTO " & SirketName & "..TEKAKT(TEKAKTREFNO,TEKAKTKOD,TEKAKTTAR,TEKAKTSIRANO,TEKAKTDURUMU,TEKAKTNOT,TEKAKTHATIRLAT,TEKAKTHATTAR,TEKAKTHATNOT,TEKAKTEKLEYEN,TEKAKTGUNCELLEYEN,TEKAKTEKLEMETAR,TEKAKTGUNCELLEMETAR,TEKAKTMODUL,TEKAKTTAMAM,TEKAKTOKMESAJ)
                     VALUES(0,@kod,'" & Now.ToString("yyyyMMdd") & "',1,'Cari Oluşturuldu',@not,0,'','',@kulKod,@kulKod,
@@ -228,7 +228,7 @@ Partial Public Class FrmCariKart
                     ' @kulKod added for the TEKAKT insert above.
                     Komut.CommandText = "INSERT INTO " & SirketName & "..TEKAKTILG(TEKAKTILGSATKOD,TEKAKTILGREFNO,TEKAKTILGKOD,TEKAKTILGTAMAM,TEKAKTILGSIRANO,TEKAKTILGFIRMA,TEKAKTILGMODUL) VALUES(@kulKod,0,@kod,1,1,0,'" & modul & "')" : Komut.ExecuteNonQuery()
 
-                ElseIf modul = 43 And (txtdurum.Text = "Yeni Potansiyel Müşteri Adayı" Or txtdurum.Text = "Yeni Potansiyel Tedarikçi Adayı") And Config(0).MdlCrm = True Then
+                ElseIf modul = Moduller.Potansiyel And (txtdurum.Text = "Yeni Potansiyel Müşteri Adayı" Or txtdurum.Text = "Yeni Potansiyel Tedarikçi Adayı") And Config(0).MdlCrm = True Then
 
                     Komut.Parameters.Clear()
                     Komut.CommandText = "INSERT INTO " & SirketName & "..TEKAKT(TEKAKTREFNO,TEKAKTKOD,TEKAKTTAR,TEKAKTSIRANO,TEKAKTDURUMU,TEKAKTNOT,TEKAKTHATIRLAT,TEKAKTHATTAR,TEKAKTHATNOT,TEKAKTEKLEYEN,TEKAKTGUNCELLEYEN,TEKAKTEKLEMETAR,TEKAKTGUNCELLEMETAR,TEKAKTMODUL,TEKAKTTAMAM,TEKAKTOKMESAJ)
@@ -252,10 +252,10 @@ Partial Public Class FrmCariKart
                     ' code that has just been checked as free.
                     Komut.Parameters.AddWithValue("@kod", kaydedilecekKod)
                     Komut.CommandText = "DELETE FROM " & SirketName & "..STKTEDARIK WHERE STKTEDCARKOD=@kod" : Komut.ExecuteNonQuery()
-                    If modul = 2 Then
+                    If modul = Moduller.Cari Then
                         Komut.CommandText = "DELETE FROM " & SirketName & "..CARKART WHERE CARKOD=@kod" : Komut.ExecuteNonQuery()
 
-                    ElseIf modul = 43 Then
+                    ElseIf modul = Moduller.Potansiyel Then
                         Komut.CommandText = "DELETE FROM " & SirketName & "..SATKART WHERE SATKOD=@kod" : Komut.ExecuteNonQuery()
                     End If
                     Komut.CommandText = "DELETE FROM " & SirketName & "..ADRESLER WHERE ADRMODUL='" & modul & "' AND ADRKOD1=@kod" : Komut.ExecuteNonQuery()
@@ -354,7 +354,7 @@ Partial Public Class FrmCariKart
                 ' becomes '1234.5'. CSng keeps about seven significant digits. The call flag
                 ' maps "İzin Verme" to 0, "İzin Ver" to 1 and anything else to 2. Debit, credit
                 ' and balance start at 0.
-                If modul = 2 Then 'Cari İse
+                If modul = Moduller.Cari Then 'Cari İse
                     Komut.Parameters.Clear()
                     Komut.CommandText = "INSERT INTO " & SirketName & "..CARKART(CARKOD,CARUNVAN,CARUNVAN2,CARUNVAN3,CARYETKILI,CARYETKILI2,CARYETKILI3,CAROZKOD1,CAROZKOD2,CAROZKOD3,CAROZKOD4,CAROZKOD5,
                     CARVERDAIRE,CARVERHESNO,CAROZELKARTNO,CARACIK1,CARACIK2,CARACIK3,CARACIK4,CARACIK5,CARCALFLAG,CARUYARI,
@@ -430,7 +430,7 @@ Partial Public Class FrmCariKart
                     Komut.Parameters.AddWithValue("@gonderimSekli", SqlDegeri(txtGonderimSekli.EditValue))
                     Komut.Parameters.AddWithValue("@odemeGun", SqlDegeri(txtodemegun.EditValue))
                     Komut.ExecuteNonQuery()
-                ElseIf modul = 43 Then 'Müşteri İse
+                ElseIf modul = Moduller.Potansiyel Then 'Müşteri İse
                     Komut.Parameters.Clear()
                     Komut.CommandText = "INSERT INTO " & SirketName & "..SATKART(SATKOD,SATUNVAN,SATUNVAN2,SATUNVAN3,SATYETKILI,SATYETKILI2,SATYETKILI3,SATOZKOD1,SATOZKOD2,SATOZKOD3,SATOZKOD4,SATOZKOD5,
                     SATVERDAIRE,SATVERHESNO,SATOZELKARTNO,SATACIK1,SATACIK2,SATACIK3,SATACIK4,SATACIK5,SATCALFLAG,SATUYARI,
