@@ -5,7 +5,7 @@ Imports System.Reflection
 Imports System.Data.SqlClient
 Imports System.Runtime.InteropServices
 
-Module Module1
+Module KlasorIcerigi
     Public Function klasoryukle(ByVal yol As String) As DataTable
         Try
             ' A missing or invalid path throws here, before any table is built.
@@ -51,7 +51,7 @@ Module Module1
                 Dim img As Image
                 ' Any icon failure falls back to planlama16, so one file cannot stop the listing.
                 Try
-                    Dim ico As Icon = Module1.GetShellIcon(di.FullName)
+                    Dim ico As Icon = GetShellIcon(di.FullName)
                     Try
                         img = ico.ToBitmap
                     Finally
