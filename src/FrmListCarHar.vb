@@ -32,8 +32,6 @@ Public Class FrmListCarHar
 
             Dim vGrid As New ObredexCommon.Obredex.Views.Grid(GridViewCarFisKalemListesi, BarManager1)
             vGrid.ListeAyar(50, True)
-            ' Any exception in this handler is swallowed with no message. A failure before this
-            ' call leaves the grid empty.
             Liste()
             ' The enum tables must expose ID and NAME columns, because the lookups bind to those
             ' names.
@@ -45,7 +43,8 @@ Public Class FrmListCarHar
             secGCFLAGMuh.ValueMember = "ID"
             secGCFLAGMuh.DisplayMember = "NAME"
         Catch ex As Exception
-
+            Msg.Hata(ex)
+            Liste()
         End Try
     End Sub
     Sub Liste()

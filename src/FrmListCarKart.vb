@@ -81,7 +81,8 @@ Public Class FrmListCarKart
             YetkiKontol()
             KullaniciGetir()
         Catch ex As Exception
-
+            Msg.Hata(ex)
+            List()
         End Try
     End Sub
 #End Region
