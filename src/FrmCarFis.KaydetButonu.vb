@@ -246,8 +246,8 @@ Partial Public Class FrmCarFis
                         CariCalismaFlag + " AND CARKOD=@CARKOD"
                 Okuyucu = cmd.ExecuteReader
                 If Okuyucu.Read Then
-                    txtcarfiscarkod.Text = Okuyucu("CARKOD").ToString.ToString
-                    txtcarfiscarunvan.Text = Okuyucu("CARUNVAN").ToString.ToString
+                    txtcarfiscarkod.Text = Okuyucu("CARKOD").ToString
+                    txtcarfiscarunvan.Text = Okuyucu("CARUNVAN").ToString
                     Okuyucu.Close()
                 Else
                     Okuyucu.Close()
@@ -282,8 +282,8 @@ Partial Public Class FrmCarFis
                         CariCalismaFlag + " AND CARKOD=@CARKOD"
                             Okuyucu = cmd.ExecuteReader
                             If Okuyucu.Read Then
-                                txtcarfiscarkod.Text = Okuyucu("CARKOD").ToString.ToString
-                                txtcarfiscarunvan.Text = Okuyucu("CARUNVAN").ToString.ToString
+                                txtcarfiscarkod.Text = Okuyucu("CARKOD").ToString
+                                txtcarfiscarunvan.Text = Okuyucu("CARUNVAN").ToString
                                 Okuyucu.Close()
                             Else
                                 Okuyucu.Close()
@@ -322,8 +322,8 @@ Partial Public Class FrmCarFis
                             CariCalismaFlag + " AND CARKOD=@CARKOD"
                     Okuyucu = cmd.ExecuteReader
                     If Okuyucu.Read Then
-                        txtcarfiscarkarsikod.Text = Okuyucu("CARKOD").ToString.ToString
-                        txtcarfiscarkarsiunvan.Text = Okuyucu("CARUNVAN").ToString.ToString
+                        txtcarfiscarkarsikod.Text = Okuyucu("CARKOD").ToString
+                        txtcarfiscarkarsiunvan.Text = Okuyucu("CARUNVAN").ToString
                         Okuyucu.Close()
                     Else
                         Okuyucu.Close()
@@ -354,8 +354,8 @@ Partial Public Class FrmCarFis
                             CariCalismaFlag + " AND CARKOD=@CARKOD"
                                 Okuyucu = cmd.ExecuteReader
                                 If Okuyucu.Read Then
-                                    txtcarfiscarkarsikod.Text = Okuyucu("CARKOD").ToString.ToString
-                                    txtcarfiscarkarsiunvan.Text = Okuyucu("CARUNVAN").ToString.ToString
+                                    txtcarfiscarkarsikod.Text = Okuyucu("CARKOD").ToString
+                                    txtcarfiscarkarsiunvan.Text = Okuyucu("CARUNVAN").ToString
                                     Okuyucu.Close()
                                 Else
                                     Okuyucu.Close()

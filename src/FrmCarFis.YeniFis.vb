@@ -33,7 +33,7 @@ Partial Public Class FrmCarFis
     Dim UserCariBakiye As New ObredexComponents.userCariBakiye
 
     Private Function CariKartSorguKisit() As String
-        Return Kisit.ModulKontrol(Moduller.Cari, 1).ToString()
+        Return Kisit.ModulKontrol(Moduller.Cari, 1)
     End Function
 
     Dim yanbekle As Boolean = False

@@ -72,7 +72,7 @@ Partial Public Class FrmCariKart
                     Komut.Parameters.Clear()
                     Komut.CommandText = "SELECT COUNT(*) FROM " & SirketName & "..SATKART WITH(NOLOCK) WHERE SATOZELKARTNO=@ozelKartNo"
                     Komut.Parameters.AddWithValue("@ozelKartNo", txtOzelKartNo.Text.Trim)
-                    Dim bulunanKayitAdedi As Integer = CInt(Komut.ExecuteScalar).ToString()
+                    Dim bulunanKayitAdedi As Integer = CInt(Komut.ExecuteScalar)
                     If bulunanKayitAdedi > 0 Then
                         Msg.Mesaj("Nitelikli Hale Çevirilmiş Potansiyel Kart Güncelleştirilemez ... ", True)
                         Exit Sub

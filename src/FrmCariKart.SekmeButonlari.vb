@@ -283,10 +283,7 @@ Partial Public Class FrmCariKart
 
                 ' Only the first selected voucher type is used. An empty Result after OK throws
                 ' and goes to Msg.Hata.
-                Dim FisList = FrmFisTipList.Result
-                Dim Fis = FisList(0)
-
-                Dim FisTipNo = Fis.FisTipNo
+                Dim FisTipNo = FrmFisTipList.Result(0).FisTipNo
 
                 Dim cariFisForm As New FrmCarFis
                 ' The voucher is set up for the chosen type first, and then the account from this
@@ -313,10 +310,7 @@ Partial Public Class FrmCariKart
             Dim FrmFisTipList As New FrmFatFisTipList
             If FrmFisTipList.ShowDialog = Windows.Forms.DialogResult.OK Then
 
-                Dim FisList = FrmFisTipList.Result
-                Dim Fis = FisList(0)
-
-                Dim FisTipNo = Fis.FisTipNo
+                Dim FisTipNo = FrmFisTipList.Result(0).FisTipNo
 
                 Dim frmfat As New FrmFatura
                 frmfat.YeniFatura(FisTipNo)
@@ -372,10 +366,7 @@ Partial Public Class FrmCariKart
             Dim FrmFisTipList As New FrmIrsFisTipList
             If FrmFisTipList.ShowDialog = Windows.Forms.DialogResult.OK Then
 
-                Dim FisList = FrmFisTipList.Result
-                Dim Fis = FisList(0)
-
-                Dim FisTipNo = Fis.FisTipNo
+                Dim FisTipNo = FrmFisTipList.Result(0).FisTipNo
 
                 Dim irsaliyeForm As New FrmIrsaliye
                 irsaliyeForm.yeni_irsaliye(FisTipNo)

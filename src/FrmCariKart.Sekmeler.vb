@@ -196,8 +196,7 @@ Partial Public Class FrmCariKart
     ''' </summary>
     Private Sub XtraTabControl2_SelectedPageChanged(sender As Object, e As DevExpress.XtraTab.TabPageChangedEventArgs) Handles XtraTabControl2.SelectedPageChanged
         Try
-            Dim Sayfa = e.Page.Name.ToString
-            Select Case Sayfa
+            Select Case e.Page.Name
                 Case tabSiparis.Name
                     SiparisGetir()
                 Case tabSevkiyat.Name

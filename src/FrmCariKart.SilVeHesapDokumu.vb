@@ -347,7 +347,7 @@ Partial Public Class FrmCariKart
         Dim com As New SqlClient.SqlCommand
         com.Connection = Baglan
 
-        Dim SifreKisitlama As String = Kisit.ModulKontrol(Obredex.Enums.Moduller.Cari, 2).ToString
+        Dim SifreKisitlama As String = Kisit.ModulKontrol(Obredex.Enums.Moduller.Cari, 2)
         Dim CarKod As String = txtsatkod.Text.Trim
         ' GCFLAG 1 goes to BORC (debit) and 2 to ALACAK (credit). Any other flag adds 0 to both.
         ' FATFISREFNO is 0 when no invoice points to the row. The ORDER BY fixes the order of the

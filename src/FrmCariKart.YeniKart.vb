@@ -262,9 +262,7 @@ SELECT BASKOD AS 'BASLIK',
         Try
             ' With unsaved changes, the move goes on only if the user answers OK.
             If Bekle = True Then
-                Dim a As DialogResult
-                a = Msg.Sor(Msg.AskAdd, True)
-                If a = DialogResult.OK Then
+                If Msg.Sor(Msg.AskAdd, True) = DialogResult.OK Then
                 Else
                     Exit Sub
                 End If
@@ -280,7 +278,7 @@ SELECT BASKOD AS 'BASLIK',
             ' kisitla is appended straight after "where 1=1", so it must be empty or begin with a
             ' conjunction such as AND. It only restricts the CARKART queries; the SATKART queries
             ' in CRM ignore it.
-            Dim kisitla As String = Kisit.ModulKontrol(Moduller.Satislar, 1).ToString
+            Dim kisitla As String = Kisit.ModulKontrol(Moduller.Satislar, 1)
 
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Baglan.Open()

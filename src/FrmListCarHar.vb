@@ -57,7 +57,7 @@ Public Class FrmListCarHar
             End If
             ' k is appended straight after "where 1=1", so it must be empty or begin with its own
             ' " and".
-            Dim k As String = Kisit.ModulKontrol(Obredex.Enums.Moduller.Cari, Obredex.Enums.ModKisit.kisitturu.Cariler).ToString
+            Dim k As String = Kisit.ModulKontrol(Obredex.Enums.Moduller.Cari, Obredex.Enums.ModKisit.kisitturu.Cariler)
             ' When RefNo is 0 this filter adds nothing and every movement allowed by k is listed.
             ' A nonzero RefNo narrows the list to a single slip.
             Dim RefNoKisit As String = If(RefNo = 0, "", " and CARHARREFNO='" & RefNo & "'")

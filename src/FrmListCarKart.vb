@@ -203,7 +203,7 @@ Public Class FrmListCarKart
         Try
             'EKRAN KONTROL
             If Not Yetki.Cari(Obredex.Yetki.Cari.CariKartListe, True) Then Exit Sub
-            Dim KisitString As String = Kisit.ModulKontrol(Obredex.Enums.Moduller.Cari, 1).ToString
+            Dim KisitString As String = Kisit.ModulKontrol(Obredex.Enums.Moduller.Cari, 1)
 
             ' Builds the list query on the shared Islemler.Command. The search text is trimmed,
             ' "*" becomes the SQL wildcard "%", single quotes are doubled and it is upper-cased.

@@ -181,7 +181,7 @@ WITH(NOLOCK) ORDER BY ISLEMNO ASC"
 
             ' The second argument is passed to Kisit as is; the returned text is spliced into the
             ' WHERE clause below.
-            Dim kkod As String = Kisit.ModulKontrol(ObredexCommon.Obredex.Enums.Moduller.CariModu, 2).ToString
+            Dim kkod As String = Kisit.ModulKontrol(ObredexCommon.Obredex.Enums.Moduller.CariModu, 2)
 
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Baglan.Open()
@@ -240,8 +240,7 @@ WITH(NOLOCK) ORDER BY ISLEMNO ASC"
                 ' Only the lines of the focused voucher are loaded, ordered by line number to
                 ' match the Sıra No column.
                 cmd.CommandText = "Select * from " + ObredexCommon.Islemler.SirketName + "..CARHAR WITH(NOLOCK) WHERE CARHARREFNO = '" & fisrefno & "' ORDER BY CARHARSIRANO"
-                Dim dcmd As SqlClient.SqlCommand = cmd
-                Dim adptr As New SqlDataAdapter(dcmd)
+                Dim adptr As New SqlDataAdapter(cmd)
                 adptr.Fill(dthareketler)
                 gridControl2.DataSource = dthareketler
                 If Baglan.State = ConnectionState.Open Then Baglan.Close()

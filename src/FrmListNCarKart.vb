@@ -160,7 +160,7 @@ ISNULL(VERGI_NUMARASI,'') VERGI_NUMARASI from TBLCASABIT with(nolock) WHERE CARI
             ' nothing.
             If GridView1.FocusedRowHandle < 0 Then Exit Sub
 
-            Dim dr As DataRow = CType(GridView1.GetDataRow(GridView1.FocusedRowHandle), DataRow)
+            Dim dr As DataRow = GridView1.GetDataRow(GridView1.FocusedRowHandle)
 
             Dim CARI_KOD = dr.Item("CARI_KOD").ToString.Trim
 

@@ -91,7 +91,7 @@ Partial Public Class FrmRprCarEkstre
             SatirWhere &= " AND SIRLOGSONKULKOD=@PGUNCELLEYEN "
         End If
         ' Appended after the list filters, so it becomes part of the WHERE inside the EKSTRE set.
-        Dim Modulno As String = Kisit.ModulKontrol(Obredex.Enums.Moduller.Cari, 1).ToString
+        Dim KisitKosulu As String = Kisit.ModulKontrol(Obredex.Enums.Moduller.Cari, 1)
         tabKriterler.Focus()
 
         ' Closing first means Open never fails on a connection already left open by an earlier
@@ -145,7 +145,7 @@ WHERE
 (CAROZKOD3 BETWEEN CASE WHEN ISNULL(@OZKOD3,'')='' THEN CAROZKOD3 ELSE @OZKOD3 END AND CASE WHEN ISNULL(@OZKOD23,'')='' THEN CAROZKOD3 ELSE @OZKOD23 END) AND
 (CAROZKOD4 BETWEEN CASE WHEN ISNULL(@OZKOD4,'')='' THEN CAROZKOD4 ELSE @OZKOD4 END AND CASE WHEN ISNULL(@OZKOD24,'')='' THEN CAROZKOD4 ELSE @OZKOD24 END) AND
 (CAROZKOD5 BETWEEN CASE WHEN ISNULL(@OZKOD5,'')='' THEN CAROZKOD5 ELSE @OZKOD5 END AND CASE WHEN ISNULL(@OZKOD25,'')='' THEN CAROZKOD5 ELSE @OZKOD25 END)
-" & SatirWhere & Modulno & "
+" & SatirWhere & KisitKosulu & "
 )
 
 SELECT

@@ -261,8 +261,7 @@ Public Class FrmTopluCariKarti
                 YanBekle = True
                 For Each karti As DataRow In dt.Rows
                     For Each clm As DataColumn In DtCari.Columns
-                        Dim pnr As String = karti(clm.ColumnName).ToString
-                        GridViewTopluCariKarti.SetFocusedRowCellValue(clm.ColumnName, pnr)
+                        GridViewTopluCariKarti.SetFocusedRowCellValue(clm.ColumnName, karti(clm.ColumnName).ToString)
                     Next
                     GridViewTopluCariKarti.SetFocusedRowCellValue("CARSTATE", "Mevcut Cari")
                     GridViewTopluCariKarti.SetFocusedRowCellValue("FLAG", True)
