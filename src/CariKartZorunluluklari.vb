@@ -114,7 +114,7 @@ Friend NotInheritable Class CariKartZorunluluklari
         End If
 
         'Kurallari saglayan tek bir satir yeterlidir; hic yoksa ilk eksik satir bildirilir.
-        Dim yazilmisEksik As EksikAlan = Nothing
+        Dim ilkEksik As EksikAlan = Nothing
         If adresler IsNot Nothing Then
             For i As Integer = 0 To adresler.Rows.Count - 1
                 Dim satir = adresler.Rows(i)
@@ -125,12 +125,12 @@ Friend NotInheritable Class CariKartZorunluluklari
                 Dim eksik = AdresEksigi(satir, i)
                 ' A single row that meets every rule passes the whole table.
                 If eksik Is Nothing Then Return Nothing
-                If yazilmisEksik Is Nothing Then yazilmisEksik = eksik
+                If ilkEksik Is Nothing Then ilkEksik = eksik
             Next
         End If
         ' A null table, an empty one, or one with only deleted rows falls through to a check on an
         ' empty address, so any enabled rule fails with row 0.
-        If yazilmisEksik IsNot Nothing Then Return yazilmisEksik
+        If ilkEksik IsNot Nothing Then Return ilkEksik
 
         'Hic satir yoksa kurallar bos bir adres uzerinden denetlenir.
         Return AdresEksigi(Nothing, 0)

@@ -506,12 +506,12 @@ Partial Public Class FrmCarFis
         Try
             If Yetki.Cari(Obredex.Yetki.Cari.Ekstre, True) = True Then Else Exit Sub
 
-            Dim logo As New FrmRprCarEkstre
-            logo.Yeni()
-            logo.TekCariGetir(txtcarfiscarkod.Text)
-            logo.CariEkstreGetir()
-            logo.Bekle = False
-            logo.Show()
+            Dim ekstre As New FrmRprCarEkstre
+            ekstre.Yeni()
+            ekstre.TekCariGetir(txtcarfiscarkod.Text)
+            ekstre.CariEkstreGetir()
+            ekstre.Bekle = False
+            ekstre.Show()
 
         Catch ex As Exception
             Msg.Hata(ex)
@@ -559,12 +559,12 @@ Partial Public Class FrmCarFis
     Private Sub btnSeciliKarMusteriHesapEkstresi_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnSeciliKarMusteriHesapEkstresi.ItemClick
         Try
             If Yetki.Cari(Obredex.Yetki.Cari.Ekstre, True) = True Then Else Exit Sub
-            Dim logo As New FrmRprCarEkstre
-            logo.Yeni()
-            logo.TekCariGetir(txtcarfiscarkarsikod.Text)
-            logo.btnListe_ItemClick(sender, e)
-            logo.Bekle = False
-            logo.Show()
+            Dim ekstre As New FrmRprCarEkstre
+            ekstre.Yeni()
+            ekstre.TekCariGetir(txtcarfiscarkarsikod.Text)
+            ekstre.btnListe_ItemClick(sender, e)
+            ekstre.Bekle = False
+            ekstre.Show()
 
         Catch ex As Exception
             Msg.Hata(ex)

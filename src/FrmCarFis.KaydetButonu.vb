@@ -212,7 +212,7 @@ Partial Public Class FrmCarFis
             Next
 
             ' MUHASEBEYE AKTARIM YAPACAK İSE BAKILACAK DEĞİŞKENLER
-            Dim CariCalismaFlag As String = CariKartSorguKisit()
+            Dim KisitKosulu As String = CariKartSorguKisit()
 
             ' CARİ KOD VARMI ?
             If lst_CariKod.Count = 0 And txtcarfiscarkod.Text.Trim = "" Then
@@ -225,10 +225,10 @@ Partial Public Class FrmCarFis
             If lst_CariKod.Count = 0 And txtcarfiscarkod.Text.Trim <> "" Then
                 cmd.Parameters.Clear()
                 cmd.Parameters.AddWithValue("@CARKOD", txtcarfiscarkod.Text.Trim)
-                ' CariCalismaFlag is concatenated into the SQL as is. It must be empty or a
+                ' KisitKosulu is concatenated into the SQL as is. It must be empty or a
                 ' complete clause starting with AND.
                 cmd.CommandText = "select COUNT(*) from " & Islemler.SirketName & "..CARKART WITH(NOLOCK) WHERE 1=1 " +
-                        CariCalismaFlag + " AND CARKOD=@CARKOD"
+                        KisitKosulu + " AND CARKOD=@CARKOD"
                 Dim exist As Integer = CInt(cmd.ExecuteScalar)
                 If exist > 0 Then
                 Else
@@ -243,7 +243,7 @@ Partial Public Class FrmCarFis
                 ' card. An unknown or restricted code stops the save.
                 cmd.Parameters.AddWithValue("@CARKOD", lst_CariKod(0).ToString.Trim)
                 cmd.CommandText = "select TOP 1 CARKOD,CARUNVAN,CARCALFLAG from " & Islemler.SirketName & "..CARKART WITH(NOLOCK) WHERE 1=1 " +
-                        CariCalismaFlag + " AND CARKOD=@CARKOD"
+                        KisitKosulu + " AND CARKOD=@CARKOD"
                 Okuyucu = cmd.ExecuteReader
                 If Okuyucu.Read Then
                     txtcarfiscarkod.Text = Okuyucu("CARKOD").ToString
@@ -279,7 +279,7 @@ Partial Public Class FrmCarFis
                             cmd.Parameters.Clear()
                             cmd.Parameters.AddWithValue("@CARKOD", lst_CariKod(0).ToString.Trim)
                             cmd.CommandText = "select TOP 1 CARKOD,CARUNVAN,CARCALFLAG from " & Islemler.SirketName & "..CARKART WITH(NOLOCK) WHERE 1=1 " +
-                        CariCalismaFlag + " AND CARKOD=@CARKOD"
+                        KisitKosulu + " AND CARKOD=@CARKOD"
                             Okuyucu = cmd.ExecuteReader
                             If Okuyucu.Read Then
                                 txtcarfiscarkod.Text = Okuyucu("CARKOD").ToString
@@ -306,7 +306,7 @@ Partial Public Class FrmCarFis
                     cmd.Parameters.Clear()
                     cmd.Parameters.AddWithValue("@CARKOD", txtcarfiscarkarsikod.Text.Trim)
                     cmd.CommandText = "select COUNT(*) from " & Islemler.SirketName & "..CARKART WITH(NOLOCK) WHERE 1=1 " +
-                            CariCalismaFlag + " AND CARKOD=@CARKOD"
+                            KisitKosulu + " AND CARKOD=@CARKOD"
                     Dim exist As Integer = CInt(cmd.ExecuteScalar)
                     If exist > 0 Then
                     Else
@@ -319,7 +319,7 @@ Partial Public Class FrmCarFis
                     cmd.Parameters.Clear()
                     cmd.Parameters.AddWithValue("@CARKOD", lst_CariKarsiKod(0).ToString.Trim)
                     cmd.CommandText = "select TOP 1 CARKOD,CARUNVAN,CARCALFLAG from " & Islemler.SirketName & "..CARKART WITH(NOLOCK) WHERE 1=1 " +
-                            CariCalismaFlag + " AND CARKOD=@CARKOD"
+                            KisitKosulu + " AND CARKOD=@CARKOD"
                     Okuyucu = cmd.ExecuteReader
                     If Okuyucu.Read Then
                         txtcarfiscarkarsikod.Text = Okuyucu("CARKOD").ToString
@@ -351,7 +351,7 @@ Partial Public Class FrmCarFis
                                 cmd.Parameters.Clear()
                                 cmd.Parameters.AddWithValue("@CARKOD", lst_CariKarsiKod(0).ToString.Trim)
                                 cmd.CommandText = "select TOP 1 CARKOD,CARUNVAN,CARCALFLAG from " & Islemler.SirketName & "..CARKART WITH(NOLOCK) WHERE 1=1 " +
-                            CariCalismaFlag + " AND CARKOD=@CARKOD"
+                            KisitKosulu + " AND CARKOD=@CARKOD"
                                 Okuyucu = cmd.ExecuteReader
                                 If Okuyucu.Read Then
                                     txtcarfiscarkarsikod.Text = Okuyucu("CARKOD").ToString
@@ -486,7 +486,7 @@ Partial Public Class FrmCarFis
                 cmd.Connection = Baglan
 
                 ' MUHASEBEYE AKTARIM YAPACAK İSE BAKILACAK DEĞİŞKENLER
-                CariCalismaFlag = CariKartSorguKisit()
+                KisitKosulu = CariKartSorguKisit()
 
                 ' In counter-entry mode the per-line ledger code checks are skipped entirely.
                 If TipGenel.CARGENFTKARSI = 1 Then
@@ -520,7 +520,7 @@ Partial Public Class FrmCarFis
                                 cmd.Parameters.Clear()
                                 cmd.Parameters.AddWithValue("@CARKOD", varCARHARCARKOD)
                                 cmd.CommandText = "SELECT TOP 1 CARMUHKODU,CAREKCHAR1 FROM " & Islemler.SirketName & "..CARKART WITH(NOLOCK) WHERE 1=1 " +
-                                        CariCalismaFlag + " AND CARKOD=@CARKOD"
+                                        KisitKosulu + " AND CARKOD=@CARKOD"
                                 Okuyucu = cmd.ExecuteReader
                                 If Okuyucu.Read Then
                                     ' The card field depends on the side of the line. A debit line

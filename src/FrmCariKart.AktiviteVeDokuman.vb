@@ -130,7 +130,7 @@ ON TEKAKTKOD=SS.TEKAKTILGKOD AND TEKAKTSIRANO=SS.TEKAKTILGSIRANO WHERE TEKAKTMOD
 
             Dim cmd As New SqlClient.SqlCommand
             cmd.Connection = Baglan
-            Dim doktip As String = txtsatkod.Text.Trim
+            Dim kartKodu As String = txtsatkod.Text.Trim
 
             ' The module enum is concatenated as its numeric value and compared as text with
             ' DOKTIPMODUL.
@@ -147,7 +147,7 @@ ON TEKAKTKOD=SS.TEKAKTILGKOD AND TEKAKTSIRANO=SS.TEKAKTILGSIRANO WHERE TEKAKTMOD
             ' The documents attached to this card, for the list below the form.
             cmd.CommandText = "SELECT * FROM " & MasterName & "..DOKUMAN WHERE DOKMODUL=@MODUL AND DOKKOD1=@KOD ORDER BY DOKID"
             cmd.Parameters.AddWithValue("@MODUL", CInt(modul))
-            cmd.Parameters.AddWithValue("@KOD", doktip)
+            cmd.Parameters.AddWithValue("@KOD", kartKodu)
             Dim dtListe As New DataTable
             da.Fill(dtListe)
             GridControl2.DataSource = dtListe

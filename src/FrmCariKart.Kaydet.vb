@@ -184,8 +184,8 @@ Partial Public Class FrmCariKart
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Baglan.Open()
             Komut.Connection = Baglan
-            Dim kayitTuru = Baglan.BeginTransaction
-            Komut.Transaction = kayitTuru
+            Dim kayitIslemi = Baglan.BeginTransaction
+            Komut.Transaction = kayitIslemi
 
             Try
                 ' The LOCKTABLE rows of this module are removed here, and one row with LOCKDEGER 0
@@ -196,7 +196,7 @@ Partial Public Class FrmCariKart
                 ' open local transaction has to carry it. This second read covers the time between
                 ' the checks before the prompt and the writes, when another user may have taken
                 ' the code or retitled the card.
-                Dim veritabanindakiBaglantiliUnvan = KayitliKartUnvani(Baglan, kaydedilecekKod, kayitTuru)
+                Dim veritabanindakiBaglantiliUnvan = KayitliKartUnvani(Baglan, kaydedilecekKod, kayitIslemi)
 
                 ' A new card needs its code still unused. An existing card needs its row still
                 ' present, with the same title that was read before the prompt. Either throw lands
@@ -634,7 +634,7 @@ Partial Public Class FrmCariKart
 
                 End If
                 'Eğer veri tabanında tutulan bir kayıt değiştirildiyse o kayıt her şey ok ise veritabanına aktarılıyor.
-                kayitTuru.Commit()
+                kayitIslemi.Commit()
                 If Baglan.State = ConnectionState.Open Then Baglan.Close()
                 ' Save-and-new clears the form after the commit; a plain save reloads the stored
                 ' card under its code.
@@ -656,7 +656,7 @@ Partial Public Class FrmCariKart
             Catch ex As Exception
                 ' A failed rollback is swallowed so that the original error is the one shown.
                 Try
-                    kayitTuru.Rollback()
+                    kayitIslemi.Rollback()
                 Catch exRollback As Exception
 
                 End Try

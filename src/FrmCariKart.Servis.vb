@@ -213,12 +213,12 @@ Partial Public Class FrmCariKart
     Private Sub btnServisTeklifi_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnServisTeklifi.ItemClick
         Try
             If Not Yetki.Servis(Yetki.Servis.TeklifEkle, False) Then Exit Sub
-            Dim _FrmSevkiyat As New ObredexTeklif.FrmTeklif
-            _FrmSevkiyat.Yeni(Moduller.TeklifKutusu)
+            Dim _FrmTeklif As New ObredexTeklif.FrmTeklif
+            _FrmTeklif.Yeni(Moduller.TeklifKutusu)
             ' The customer is passed as "Kayıtlı" from the customer module and as "Kayıtsız" from
             ' the potential-customer module. Any other module passes an empty string.
-            _FrmSevkiyat.CariGetir(txtsatkod.Text.Trim, If(modul = Moduller.Cariler, "Kayıtlı", If(modul = Moduller.Potansiyel_Cariler, "Kayıtsız", "")))
-            _FrmSevkiyat.ShowDialog()
+            _FrmTeklif.CariGetir(txtsatkod.Text.Trim, If(modul = Moduller.Cariler, "Kayıtlı", If(modul = Moduller.Potansiyel_Cariler, "Kayıtsız", "")))
+            _FrmTeklif.ShowDialog()
         Catch ex As Exception
             Msg.Hata(ex)
         End Try

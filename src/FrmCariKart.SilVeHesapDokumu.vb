@@ -373,8 +373,8 @@ Partial Public Class FrmCariKart
         dt.Columns.Add("DOVBAKIYE", GetType(Decimal))
         dt.Columns.Add("SATIRTIPI", GetType(String))
 
-        Dim bakiyeborc As Decimal = 0
-        Dim bakiyealacak As Decimal = 0
+        Dim bakiye As Decimal = 0
+        Dim dovBakiye As Decimal = 0
         Dim toplamborc As Decimal = 0
         Dim toplamalacak As Decimal = 0
 
@@ -396,13 +396,13 @@ Partial Public Class FrmCariKart
             toplamdovalacak += dovalacak
 
             ' This is the running balance: cumulative debit minus credit. For debit 100, credit
-            ' 30, then debit 50, the rows show 100, 70, 120. bakiyealacak holds the same running
+            ' 30, then debit 50, the rows show 100, 70, 120. dovBakiye holds the same running
             ' balance in currency amounts.
-            bakiyeborc += borc - alacak
-            bakiyealacak += dovborc - dovalacak
+            bakiye += borc - alacak
+            dovBakiye += dovborc - dovalacak
 
-            drw("BAKIYE") = bakiyeborc
-            drw("DOVBAKIYE") = bakiyealacak
+            drw("BAKIYE") = bakiye
+            drw("DOVBAKIYE") = dovBakiye
         Next
 
         ' The TOPLAM row is appended only when there are movements. It carries the column totals
@@ -417,11 +417,11 @@ Partial Public Class FrmCariKart
 
             drw("BORC") = toplamborc
             drw("ALACAK") = toplamalacak
-            drw("BAKIYE") = bakiyeborc
+            drw("BAKIYE") = bakiye
 
             drw("DOVBORCTUTAR") = toplamdovborc
             drw("DOVALACAKTUTAR") = toplamdovalacak
-            drw("DOVBAKIYE") = bakiyealacak
+            drw("DOVBAKIYE") = dovBakiye
             dt.Rows.Add(drw)
         End If
         GridControl5.DataSource = dt

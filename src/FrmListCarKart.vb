@@ -415,9 +415,9 @@ UPPER(CARKOD) + ' ' + UPPER(CARUNVAN) + ' ' + UPPER(CARYETKILI) LIKE '%' + '" & 
             Dim _Carkod = GridViewCariListesi.GetFocusedRowCellValue("CARKOD").ToString.Trim
             If _Carkod = "" Then Exit Sub
 
-            Dim EkstreForm As New ObredexCrmForms.FrmAktivite(0, _Carkod, 2)
-            EkstreForm.Yeni_teklifduz_activite()
-            EkstreForm.Show()
+            Dim AktiviteForm As New ObredexCrmForms.FrmAktivite(0, _Carkod, Obredex.Enums.Moduller.Cari)
+            AktiviteForm.Yeni_teklifduz_activite()
+            AktiviteForm.Show()
         Catch ex As Exception
             Msg.Hata(ex)
         End Try

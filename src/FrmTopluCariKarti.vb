@@ -116,7 +116,7 @@ Public Class FrmTopluCariKarti
             ' the picker which code list (slot, module) to show. A column without a numeric Tag
             ' fails this conversion.
             Dim TagMdl As Integer = gCol.Tag
-            Dim frm As New ObredexForms.FrmListOzkod(TagMdl, 2)
+            Dim frm As New ObredexForms.FrmListOzkod(TagMdl, ObredexCommon.Obredex.Enums.Moduller.CarKart)
             If frm.ShowDialog = DialogResult.OK Then
                 ' The chosen code goes into the column that was focused when the button was
                 ' pressed.
@@ -197,14 +197,14 @@ Public Class FrmTopluCariKarti
             GridViewTopluCariKarti.SetFocusedRowCellValue("CARSTATE", "")
             YanBekle = False
             Dim Sayac As Integer = 0
-            Dim tam As Object()
+            Dim hucreler As Object()
             ' Reads the focused row, not necessarily the row whose cell changed. FLAG and CARSTATE
             ' (the first two items) are skipped, so only the card's own cells count.
-            tam = GridViewTopluCariKarti.GetDataRow(GridViewTopluCariKarti.FocusedRowHandle).ItemArray.Skip(2).Select(Function(x) x.ToString).ToArray
-            For Each dazs As String In tam
-                If dazs Is Nothing Then
+            hucreler = GridViewTopluCariKarti.GetDataRow(GridViewTopluCariKarti.FocusedRowHandle).ItemArray.Skip(2).Select(Function(x) x.ToString).ToArray
+            For Each hucre As String In hucreler
+                If hucre Is Nothing Then
                 Else
-                    If Not dazs.Trim = "" Then
+                    If Not hucre.Trim = "" Then
                         Sayac = 1
                         Exit For
                     End If
@@ -360,8 +360,8 @@ Public Class FrmTopluCariKarti
                     komut.Parameters.AddWithValue("@CARKOD", GridViewTopluCariKarti.GetRowCellValue(i, "CARKOD").ToString)
                     ' COUNT(*) comes back as an Integer, so any value above 0 means the code has
                     ' movement records.
-                    Dim kytyzısı As Integer = komut.ExecuteScalar
-                    If kytyzısı = 0 Then
+                    Dim hareketSayisi As Integer = komut.ExecuteScalar
+                    If hareketSayisi = 0 Then
                     Else
                         GridViewTopluCariKarti.FocusedColumn = GridViewTopluCariKarti.Columns("CARKOD")
                         GridViewTopluCariKarti.FocusedRowHandle = i
@@ -443,7 +443,7 @@ Public Class FrmTopluCariKarti
             ' Third pass: one CARKART model per row with a non-blank code. Each model carries
             ' exactly one address (ADRITEMNO 1) and one identity record. CARCALFLAG is fixed to
             ' Alis for every card.
-            Dim dili As New List(Of ObredexCommon.Obredex.Data.Eta.Models.ModelCariGrup.CARKART)
+            Dim kartlar As New List(Of ObredexCommon.Obredex.Data.Eta.Models.ModelCariGrup.CARKART)
             For i = 0 To GridViewTopluCariKarti.DataRowCount - 1
                 Dim Adresler As New List(Of ObredexCommon.Obredex.Data.Eta.Models.ModelCariGrup.ADRESLER)
                 Dim Kimlikler As New List(Of ObredexCommon.Obredex.Data.Eta.Models.ModelCariGrup.KIMLIKLER)
@@ -482,7 +482,7 @@ Public Class FrmTopluCariKarti
                                   .KIMITEMNO = 1,
                                   .KIMMERNISNO = karti("KIMMERNISNO").ToString.Trim})
 
-                    dili.Add(New ObredexCommon.Obredex.Data.Eta.Models.ModelCariGrup.CARKART With {
+                    kartlar.Add(New ObredexCommon.Obredex.Data.Eta.Models.ModelCariGrup.CARKART With {
                              .CARKOD = karti("CARKOD").ToString.Trim,
                              .CARUNVAN = karti("CARUNVAN").ToString.Trim,
                              .CARUNVAN2 = karti("CARUNVAN2").ToString.Trim,
@@ -512,14 +512,14 @@ Public Class FrmTopluCariKarti
             komut.Connection = Baglan
             komut.Parameters.Clear()
             Dim MyTrans As SqlClient.SqlTransaction
-            ' Every card in dili is inserted under this one transaction. Any exception rolls all
+            ' Every card in kartlar is inserted under this one transaction. Any exception rolls all
             ' of them back, and Bekle stays True so the close prompt still appears.
             MyTrans = Baglan.BeginTransaction()
             komut.Transaction = MyTrans
             Try
                 ' ManageCari receives komut, which already has the open transaction attached.
                 Dim MN As New ObredexCommon.Obredex.Data.Eta.Manage.ManageCari(komut, ObredexCommon.Islemler.MasterName, ObredexCommon.Islemler.KulKod)
-                MN.InsertCari(dili)
+                MN.InsertCari(kartlar)
                 MyTrans.Commit()
                 Bekle = False
                 Msg.Mesaj("Cari Kartlar Başarıyla Oluşturuldu ...", False)
@@ -778,15 +778,15 @@ Public Class FrmTopluCariKarti
 
     Private Sub secil_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles secIl.ButtonClick
         Try
-            Dim ülk As String = ""
+            Dim ulke As String = ""
             ' The country already in the row limits the province list. When it is empty, a fixed
             ' placeholder text is passed instead.
             If Not GridViewTopluCariKarti.GetRowCellValue(GridViewTopluCariKarti.FocusedRowHandle, "ADRULKE").ToString = "" Then
-                ülk = GridViewTopluCariKarti.GetRowCellValue(GridViewTopluCariKarti.FocusedRowHandle, "ADRULKE")
+                ulke = GridViewTopluCariKarti.GetRowCellValue(GridViewTopluCariKarti.FocusedRowHandle, "ADRULKE")
             Else
-                ülk = "Ülke Yok"
+                ulke = "Ülke Yok"
             End If
-            Dim frm As New ObredexForms.FrmListBolgeAdres(ülk, ObredexForms.FrmListBolgeAdres.Bolge.Il)
+            Dim frm As New ObredexForms.FrmListBolgeAdres(ulke, ObredexForms.FrmListBolgeAdres.Bolge.Il)
             If frm.ShowDialog = DialogResult.OK Then
                 GridViewTopluCariKarti.SetFocusedRowCellValue("ADRIL", frm.Result(0).BolgeIl)
             End If
@@ -798,15 +798,15 @@ Public Class FrmTopluCariKarti
 
     Private Sub secilce_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles secIlce.ButtonClick
         Try
-            Dim ught As String = ""
+            Dim il As String = ""
             ' Same rule for districts, using the row's province.
             If Not GridViewTopluCariKarti.GetRowCellValue(GridViewTopluCariKarti.FocusedRowHandle, "ADRIL").ToString = "" Then
-                ught = GridViewTopluCariKarti.GetRowCellValue(GridViewTopluCariKarti.FocusedRowHandle, "ADRIL")
+                il = GridViewTopluCariKarti.GetRowCellValue(GridViewTopluCariKarti.FocusedRowHandle, "ADRIL")
             Else
-                ught = "İl Yok"
+                il = "İl Yok"
             End If
 
-            Dim frm As New ObredexForms.FrmListBolgeAdres(ught, ObredexForms.FrmListBolgeAdres.Bolge.Ilce)
+            Dim frm As New ObredexForms.FrmListBolgeAdres(il, ObredexForms.FrmListBolgeAdres.Bolge.Ilce)
             If frm.ShowDialog = DialogResult.OK Then
                 GridViewTopluCariKarti.SetFocusedRowCellValue("ADRILCE", frm.Result(0).BolgeIlce)
             End If
