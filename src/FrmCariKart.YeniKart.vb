@@ -238,7 +238,7 @@ SELECT BASKOD AS 'BASLIK',
 
             txtsatkod.Focus()
 
-            ' Every Text and EditValue assignment above fires txtsatkod_TextChanged, which sets
+            ' Most Text and EditValue assignments above fire txtsatkod_TextChanged, which sets
             ' Bekle to True. Resetting it last makes a freshly opened blank card count as
             ' unchanged, so navigation does not ask about unsaved data. Any default assigned after
             ' this line would mark the card as changed.

@@ -16,7 +16,7 @@ Partial Public Class FrmCariKart
     Friend WithEvents chkIlkNumuneKontrolu As DevExpress.XtraEditors.CheckEdit
 
     ''' <summary>
-    ''' Public like Gib. Until assigned it holds the enum's zero value, which is the default for any
+    ''' Until assigned it holds the enum's zero value, which is the default for any
     ''' Enum field whether or not a member has that value.
     ''' </summary>
     Public modul As ObredexCommon.Obredex.Enums.Moduller

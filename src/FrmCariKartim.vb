@@ -104,7 +104,7 @@ Partial Public Class FrmCariKart
                 End If
             Else
                 ' Existing record: the statement, delete, navigation and print buttons are
-                ' enabled, and the status box turns red on white to stand out.
+                ' enabled, and the status box turns white on red to stand out.
                 btnCariEkstre.Enabled = True
                 btnSil.Enabled = True
                 txtdurum.ForeColor = Color.White

@@ -129,7 +129,7 @@ Public Class FrmMusteriTeknikNot
                                   "@KULKOD,@KULKOD,@EKLEMETAR,@GUNCELLEMETAR)"
                 cmd.Parameters.AddWithValue("@BOLUM", txtbolum.SelectedItem.ToString.Trim)
                 cmd.Parameters.AddWithValue("@NOTMETNI", txtnot.Text.Trim)
-                ' Appending "" turns a Nothing user code into an empty string.
+                ' Appending "" sends the numeric user code as text, so 1 goes as "1".
                 cmd.Parameters.AddWithValue("@KULKOD", Islemler.KulKod & "")
                 ' Timestamps are sent as text in the yyyyMMdd HH:mm:ss form.
                 cmd.Parameters.AddWithValue("@EKLEMETAR", Now.ToString("yyyyMMdd HH:mm:ss"))
