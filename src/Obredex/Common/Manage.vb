@@ -230,10 +230,10 @@ Namespace ObredexCommon.Obredex.Data.Eta.Manage
         ''' <summary>Writes the header (new: insert, existing: update) and the lines; returns the reference number.</summary>
         Private Function FisYaz(f As ModelCariGrup.CARFIS, satirlar As List(Of ModelCariGrup.CARHAR), kayOnc As Integer) As Integer
             Dim Baslik = Alanlar(f, "CARFISREFNO")
-            Baslik("CARFISBORCTOP") = satirlar.Where(Function(h) h.CARHARGCFLAG = 1).Sum(Function(h) h.CARHARTUTAR)
-            Baslik("CARFISALACAKTOP") = satirlar.Where(Function(h) h.CARHARGCFLAG = 2).Sum(Function(h) h.CARHARTUTAR)
-            Baslik("CARFISDOVBORCTOP") = satirlar.Where(Function(h) h.CARHARGCFLAG = 1).Sum(Function(h) h.CARHARDOVTUTAR)
-            Baslik("CARFISDOVALACAKTOP") = satirlar.Where(Function(h) h.CARHARGCFLAG = 2).Sum(Function(h) h.CARHARDOVTUTAR)
+            Baslik("CARFISBORCTOP") = satirlar.Where(Function(h) h.CARHARGCFLAG = Enums.Eta.GcflagMuh.Borc).Sum(Function(h) h.CARHARTUTAR)
+            Baslik("CARFISALACAKTOP") = satirlar.Where(Function(h) h.CARHARGCFLAG = Enums.Eta.GcflagMuh.Alacak).Sum(Function(h) h.CARHARTUTAR)
+            Baslik("CARFISDOVBORCTOP") = satirlar.Where(Function(h) h.CARHARGCFLAG = Enums.Eta.GcflagMuh.Borc).Sum(Function(h) h.CARHARDOVTUTAR)
+            Baslik("CARFISDOVALACAKTOP") = satirlar.Where(Function(h) h.CARHARGCFLAG = Enums.Eta.GcflagMuh.Alacak).Sum(Function(h) h.CARHARDOVTUTAR)
             Dim RefNo = f.CARFISREFNO
             If RefNo > 0 Then
                 If Guncelle("CARFIS", Baslik, "CARFISREFNO", RefNo) = 0 Then Throw New InvalidOperationException("Fiş Bulunamadı (" & RefNo & ") ...")
@@ -271,7 +271,7 @@ Namespace ObredexCommon.Obredex.Data.Eta.Manage
             Next
             Karsi.CARHARCARKOD = h.CARHARCARKARSIKOD : Karsi.CARHARCARUNVAN = h.CARHARCARKARSIUNVAN
             Karsi.CARHARCARKARSIKOD = h.CARHARCARKOD : Karsi.CARHARCARKARSIUNVAN = h.CARHARCARUNVAN
-            Karsi.CARHARGCFLAG = If(h.CARHARGCFLAG = 1, 2, 1)
+            Karsi.CARHARGCFLAG = If(h.CARHARGCFLAG = Enums.Eta.GcflagMuh.Borc, Enums.Eta.GcflagMuh.Alacak, Enums.Eta.GcflagMuh.Borc)
             Return Karsi
         End Function
 
