@@ -77,7 +77,7 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
-        ''' <summary>Sets the value; updateDisplay False when the value came from the text being typed.</summary>
+        ''' <summary>Sets the value; refreshText False when the value came from the text being typed.</summary>
         Protected Sub SetEditValue(value As Object, refreshText As Boolean)
             If Object.Equals(value, _editValue) Then
                 If refreshText Then UpdateDisplay()
@@ -945,8 +945,7 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Sub InnerLeave(sender As Object, e As EventArgs)
             If TypeOf EditValue Is String Then
-                Dim d = ParseText(CStr(EditValue))
-                EditValue = d
+                EditValue = ParseText(CStr(EditValue))
             End If
             UpdateDisplay()
         End Sub

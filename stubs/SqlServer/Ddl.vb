@@ -147,7 +147,6 @@ Public Module Ddl
     End Function
 
     Public Function CreateIndex(s As List(Of Tok), tr As Translator) As List(Of String)
-        Dim c = Clean(s)
-        Return New List(Of String) From {tr.Translate(c)}
+        Return New List(Of String) From {tr.Translate(Clean(s))}
     End Function
 End Module

@@ -120,8 +120,7 @@ Public Module SqlValues
                 Return s
             Case "int", "integer", "bigint", "smallint", "tinyint"
                 If TypeOf v Is Long Then Return v
-                Dim d = ToDecimal(v)
-                Return CLng(Decimal.Truncate(d.Value))
+                Return CLng(Decimal.Truncate(ToDecimal(v).Value))
             Case "decimal", "numeric", "money", "smallmoney"
                 Dim d = ToDecimal(v).Value
                 Dim scale = If(base.EndsWith("money"), 4, 0)

@@ -337,8 +337,7 @@ Public Class TdsConnection
                     _session.Rollback()
                     WriteEnvChangeBytes(10, New Byte() {}, BitConverter.GetBytes(_tranId))
                 Case 9 ' save point: SQLite savepoints stand in
-                    Dim name = r.Str(r.U8())
-                    _session.SavePoint(name)
+                    _session.SavePoint(r.Str(r.U8()))
                 Case Else
                     ' DTC address and the like: nothing to do
             End Select

@@ -116,8 +116,7 @@ Public Module Tokenizer
                 While j < n AndAlso (Char.IsLetterOrDigit(s(j)) OrElse s(j) = "_"c OrElse s(j) = "@"c OrElse s(j) = "#"c OrElse s(j) = "$"c)
                     j += 1
                 End While
-                Dim w = s.Substring(i, j - i)
-                list.Add(New Tok(If(c = "@"c, TokKind.Var, TokKind.Word), w))
+                list.Add(New Tok(If(c = "@"c, TokKind.Var, TokKind.Word), s.Substring(i, j - i)))
                 i = j
             Else
                 Dim two = If(i + 1 < n, s.Substring(i, 2), "")

@@ -114,8 +114,7 @@ Public Class Translator
                     t(b - 1) = New Tok(TokKind.Quoted, t(b - 1).Text)
                 End If
                 If b - a > 2 AndAlso (t(a).IsName OrElse t(a).Kind = TokKind.Str) AndAlso t(a + 1).Is_("=") Then
-                    Dim name = New Tok(TokKind.Quoted, t(a).Text)
-                    t.Insert(b, name)
+                    t.Insert(b, New Tok(TokKind.Quoted, t(a).Text))
                     t.Insert(b, New Tok(TokKind.Word, "AS"))
                     t.RemoveRange(a, 2)
                 End If
@@ -542,11 +541,11 @@ Public Class Translator
         Dim items = FromItems(t, fromAt + 1, If(whereAt < 0, t.Count, whereAt))
         Dim hit = items.FindIndex(Function(it) it.Alias.Equals(target, StringComparison.OrdinalIgnoreCase) OrElse it.Table.Equals(target, StringComparison.OrdinalIgnoreCase))
         If hit < 0 Then Return
-        Dim it0 = items(hit)
-        Dim inner As New List(Of Tok) From {New Tok(TokKind.Word, "SELECT"), New Tok(TokKind.Quoted, it0.Alias), New Tok(TokKind.Op, "."), New Tok(TokKind.Word, "rowid")}
+        Dim item = items(hit)
+        Dim inner As New List(Of Tok) From {New Tok(TokKind.Word, "SELECT"), New Tok(TokKind.Quoted, item.Alias), New Tok(TokKind.Op, "."), New Tok(TokKind.Word, "rowid")}
         inner.AddRange(t.GetRange(fromAt, t.Count - fromAt))
         Dim res As New List(Of Tok) From {New Tok(TokKind.Word, "DELETE"), New Tok(TokKind.Word, "FROM")}
-        res.AddRange(t.GetRange(it0.NameStart, it0.NameEnd - it0.NameStart))
+        res.AddRange(t.GetRange(item.NameStart, item.NameEnd - item.NameStart))
         res.AddRange({New Tok(TokKind.Word, "WHERE"), New Tok(TokKind.Word, "rowid"), New Tok(TokKind.Word, "IN"), New Tok(TokKind.Op, "(")})
         res.AddRange(inner)
         res.Add(New Tok(TokKind.Op, ")"))

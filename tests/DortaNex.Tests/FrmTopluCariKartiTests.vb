@@ -283,8 +283,7 @@ Public Class FrmTopluCariKartiTests
             Frm.btnOtoGenislik.PerformClick()
             Assert.True(Kolon.Width > 5)
             Frm.btnKolonSecimi.PerformClick()
-            Dim Secim = Application.OpenForms.Cast(Of Form).Single(Function(f) f.Text = "Kolonlar")
-            Secim.Dispose()
+            Application.OpenForms.Cast(Of Form).Single(Function(f) f.Text = "Kolonlar").Dispose()
             Using New Diyalog(DialogResult.Yes)
                 Frm.Close()
             End Using

@@ -330,7 +330,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If _surface Is Nothing Then Return
             Dim s = _surface
             Dim g = GridControl
-            Set1(s.RowHeadersVisible, OptionsView.ShowIndicator, Sub(x) s.RowHeadersVisible = x)
+            SetIfChanged(s.RowHeadersVisible, OptionsView.ShowIndicator, Sub(x) s.RowHeadersVisible = x)
             Dim iw = If(IndicatorWidth > 4, IndicatorWidth, 24)
             If s.RowHeadersWidth <> iw Then s.RowHeadersWidth = iw
             Dim hh = If(ColumnPanelRowHeight > 4, ColumnPanelRowHeight, 24)
@@ -348,9 +348,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim h = OptionsView.ShowHorizontalLines <> DefaultBoolean.False
             Dim border = If(v AndAlso h, DataGridViewCellBorderStyle.Single, If(v, DataGridViewCellBorderStyle.SingleVertical, If(h, DataGridViewCellBorderStyle.SingleHorizontal, DataGridViewCellBorderStyle.None)))
             If s.CellBorderStyle <> border Then s.CellBorderStyle = border
-            Set1(g.FooterPanel.Visible, OptionsView.ShowFooter, Sub(x) g.FooterPanel.Visible = x)
-            Set1(g.FilterPanel.Visible, OptionsView.ShowAutoFilterRow, Sub(x) g.FilterPanel.Visible = x)
-            Set1(g.FindPanel.Visible, _findVisible, Sub(x) g.FindPanel.Visible = x)
+            SetIfChanged(g.FooterPanel.Visible, OptionsView.ShowFooter, Sub(x) g.FooterPanel.Visible = x)
+            SetIfChanged(g.FilterPanel.Visible, OptionsView.ShowAutoFilterRow, Sub(x) g.FilterPanel.Visible = x)
+            SetIfChanged(g.FindPanel.Visible, _findVisible, Sub(x) g.FindPanel.Visible = x)
             If g.FindPanel.Visible AndAlso _findBox Is Nothing Then BuildFindPanel()
             Dim autoFill = OptionsView.ColumnAutoWidth
             For i = 0 To Math.Min(_shown.Count, s.ColumnCount) - 1
@@ -365,7 +365,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Next
         End Sub
 
-        Private Shared Sub Set1(current As Boolean, wanted As Boolean, apply As Action(Of Boolean))
+        Private Shared Sub SetIfChanged(current As Boolean, wanted As Boolean, apply As Action(Of Boolean))
             If current <> wanted Then apply(wanted)
         End Sub
 
@@ -659,8 +659,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     added = CType(_list, IBindingList).AddNew()
                     If TypeOf added Is IEditableObject Then CType(added, IEditableObject).EndEdit()
                 Else
-                    Dim t = ListBindingHelper.GetListItemType(_list)
-                    added = Activator.CreateInstance(t)
+                    added = Activator.CreateInstance(ListBindingHelper.GetListItemType(_list))
                     _list.Add(added)
                 End If
                 SyncRows()
@@ -722,8 +721,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Property
 
         Private Function FirstFocusable() As GridColumn
-            Dim shown = If(_surface Is Nothing, VisibleColumns, _shown)
-            Return shown.FirstOrDefault(Function(c) c.OptionsColumn.AllowFocus)
+            Return If(_surface Is Nothing, VisibleColumns, _shown).FirstOrDefault(Function(c) c.OptionsColumn.AllowFocus)
         End Function
 
         ''' <summary>Moves the focus and raises the focus events for what changed.</summary>
@@ -1518,7 +1516,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                         MoveNextCell(e.Shift)
                         Return True
                     Case Keys.Up, Keys.Down
-                        If e.Alt OrElse TypeOf FindTextBox(_editor) Is TextBoxBase AndAlso CType(FindTextBox(_editor), TextBoxBase).Multiline Then Return False
+                        If e.Alt OrElse TypeOf FindTextBox(_editor) Is TextBoxBase AndAlso FindTextBox(_editor).Multiline Then Return False
                         CloseEditor()
                         MoveBy(If(e.KeyCode = Keys.Up, -1, 1))
                         Return True

@@ -86,20 +86,20 @@ Namespace DevExpress.XtraPivotGrid
         Private _initializing As Boolean
         Private ReadOnly _countColumns As New HashSet(Of String)
         Private ReadOnly _strip As New FlowLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True, .WrapContents = True, .Padding = New Padding(2)}
-        Private ReadOnly _table As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False,
+        Private ReadOnly _grid As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False,
             .AllowUserToDeleteRows = False, .RowHeadersVisible = False, .BackgroundColor = SystemColors.Window,
             .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.DisplayedCells}
 
         Public Sub New()
             Fields = New PivotGridFieldCollection(Me)
-            Controls.Add(_table)
+            Controls.Add(_grid)
             Controls.Add(_strip)
-            AddHandler _table.CellFormatting, Sub(s, e)
-                                                  If TypeOf e.Value Is Decimal Then
-                                                      e.Value = CDec(e.Value).ToString(If(_countColumns.Contains(_table.Columns(e.ColumnIndex).DataPropertyName), "n0", "n2"))
-                                                      e.FormattingApplied = True
-                                                  End If
-                                              End Sub
+            AddHandler _grid.CellFormatting, Sub(s, e)
+                                                 If TypeOf e.Value Is Decimal Then
+                                                     e.Value = CDec(e.Value).ToString(If(_countColumns.Contains(_grid.Columns(e.ColumnIndex).DataPropertyName), "n0", "n2"))
+                                                     e.FormattingApplied = True
+                                                 End If
+                                             End Sub
         End Sub
 
         Public ReadOnly Property Fields As PivotGridFieldCollection
@@ -199,8 +199,8 @@ Namespace DevExpress.XtraPivotGrid
                 keys(0) = "Genel Toplam"
                 AddResultRow(result, keys, rows, rowFields, colFields, measures, cellCols)
             End If
-            _table.DataSource = result
-            For Each c As DataGridViewColumn In _table.Columns
+            _grid.DataSource = result
+            For Each c As DataGridViewColumn In _grid.Columns
                 If result.Columns.Contains(c.DataPropertyName) AndAlso result.Columns(c.DataPropertyName).DataType Is GetType(Decimal) Then c.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
             Next
         End Sub
