@@ -54,10 +54,6 @@ Public Class FrmCarFisTipList
 
             DT.Fill(dtDataSource)
             GridControl1.DataSource = dtDataSource
-            If Baglan.State = ConnectionState.Open
-                Baglan.Close()
-
-            End If
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         Finally

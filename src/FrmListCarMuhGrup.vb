@@ -42,8 +42,6 @@ where CMGISLEMNO=0 and CMGGRUPKOD + ' ' + CMGGRUPADI like  '%' + @Ara + '%' orde
             Dim dt As New DataTable
             da.Fill(dt)
             GridControl1.DataSource = dt
-
-            If Baglan.State = ConnectionState.Open Then Baglan.Close()
         Catch ex As Exception
             Msg.Hata(ex)
         Finally
