@@ -610,6 +610,7 @@ Public Class FrmTopluCariKarti
             Catch ex4 As Exception
 
             End Try
+            Msg.Hata(ex)
         End Try
     End Sub
 

@@ -233,6 +233,15 @@ Public Class FrmTopluCariKartiTests
         Using Frm = Yeni()
             Dim V = Frm.GridViewTopluCariKarti
             Assert.Equal(101, V.DataRowCount)
+            Sunucu.Deger("ALTER TABLE KIMLIKLER RENAME TO KIMLIKLER_YOK")
+            Try
+                Using D As New Diyalog(DialogResult.Yes, DialogResult.OK)
+                    Frm.btnTumUrunleriGetir.PerformClick()
+                    Assert.Contains("KIMLIKLER", D.Metinler.Last)
+                End Using
+            Finally
+                Sunucu.Deger("ALTER TABLE KIMLIKLER_YOK RENAME TO KIMLIKLER")
+            End Try
             Using New Diyalog(DialogResult.Yes)
                 Frm.btnTumUrunleriGetir.PerformClick()
             End Using
